@@ -1,0 +1,69 @@
+Imports UnitConversion
+
+Partial Class GenerateTableForm
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+	Friend WithEvents Label9 As System.Windows.Forms.Label
+	Friend WithEvents Label1 As System.Windows.Forms.Label
+	Friend WithEvents Label2 As System.Windows.Forms.Label
+	Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+	Friend WithEvents lblStatus As System.Windows.Forms.Label
+	Friend WithEvents pnlStg3 As System.Windows.Forms.Panel
+	Friend WithEvents Label27 As System.Windows.Forms.Label
+	Friend WithEvents Label31 As System.Windows.Forms.Label
+	Friend WithEvents lblStg3TInc As System.Windows.Forms.Label
+	Friend WithEvents ucStg3DeltaT As UnitConvert
+	Friend WithEvents lblStg3PInc As System.Windows.Forms.Label
+	Friend WithEvents ucStg3TdMax As UnitConvert
+	Friend WithEvents Label40 As System.Windows.Forms.Label
+	Friend WithEvents ucStg3DeltaP As UnitConvert
+	Friend WithEvents ucStg3TsMax As UnitConvert
+	Friend WithEvents Label42 As System.Windows.Forms.Label
+	Friend WithEvents ucStg3TsMin As UnitConvert
+	Friend WithEvents Label44 As Label
+	Friend WithEvents Label45 As Label
+	Friend WithEvents ucStg3Cols As UnitConvert
+	Friend WithEvents Label46 As Label
+	Friend WithEvents ucStg3PsMin As UnitConvert
+	Friend WithEvents ucStg3Rows As UnitConvert
+	Friend WithEvents Label47 As Label
+	Friend WithEvents Label48 As Label
+	Friend WithEvents ucStg3PdMax As UnitConvert
+	Friend WithEvents Label49 As Label
+	Friend WithEvents Label50 As Label
+	Friend WithEvents ucStg3PsMax As UnitConvert
+	Friend WithEvents lblEstimatedFileSize As System.Windows.Forms.Label
+	Friend WithEvents cmbClose As System.Windows.Forms.Button
+	Friend WithEvents cmdPlot As System.Windows.Forms.Button
+	Friend WithEvents pnlStg2 As System.Windows.Forms.Panel
+	Friend WithEvents Label28 As System.Windows.Forms.Label
+	Friend WithEvents Label16 As System.Windows.Forms.Label
+	Friend WithEvents lblStg2TInc As System.Windows.Forms.Label
+	Friend WithEvents ucStg2DeltaT As UnitConvert
+	Friend WithEvents lblStg2PInc As System.Windows.Forms.Label
+	Friend WithEvents ucStg2TdMax As UnitConvert
+	Friend WithEvents Label30 As System.Windows.Forms.Label
+	Friend WithEvents ucStg2DeltaP As UnitConvert
+	Friend WithEvents ucStg2TsMax As UnitConvert
+	Friend WithEvents Label10 As System.Windows.Forms.Label
+	Friend WithEvents ucStg2TsMin As UnitConvert
+	Friend WithEvents Label8 As System.Windows.Forms.Label
+	Friend WithEvents Label24 As System.Windows.Forms.Label
+	Friend WithEvents ucStg2Cols As UnitConvert
+	Friend WithEvents Label25 As System.Windows.Forms.Label
+	Friend WithEvents ucStg2PsMin As UnitConvert
+	Friend WithEvents ucStg2Rows As UnitConvert
+	Friend WithEvents Label26 As System.Windows.Forms.Label
+	Friend WithEvents Label29 As System.Windows.Forms.Label
+	Friend WithEvents ucStg2PdMax As UnitConvert
+	Friend WithEvents Label32 As System.Windows.Forms.Label
+	Friend WithEvents Label34 As System.Windows.Forms.Label
+	Friend WithEvents ucStg2PsMax As UnitConvert
+	Friend WithEvents pnlStg1 As System.Windows.Forms.Panel
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents ucStg1TdMax As UnitConvert
+	Friend WithEvents Label52 As Label
+	Friend WithEvents lblStg1TInc As System.Windows.Forms.Label
+	Friend WithEvents ucStg1DeltaT As UnitConvert
+End Class

@@ -1,0 +1,55 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuRLPinRevPlot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAnimatePlots As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOPCSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutomation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuManual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSoftwareLicense As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabPointPerf As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ucMaxAllowedLoad As UnitConversion.UnitConvert
+    Friend WithEvents ucMaxDriverLoad As UnitConversion.UnitConvert
+    Friend WithEvents ucRatedLoad As UnitConversion.UnitConvert
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents ucIsenEff As UnitConversion.UnitConvert
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ucFuelRate As UnitConversion.UnitConvert
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ucTorque As UnitConversion.UnitConvert
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ucFlow As UnitConversion.UnitConvert
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents ucLoad As UnitConversion.UnitConvert
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents gridThrows As System.Windows.Forms.DataGridView
+    Friend WithEvents lblStageUnits As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ValueLabel4 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel11 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel3 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel5 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel10 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel2 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel6 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel9 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel1 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel7 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel0 As System.Windows.Forms.Label
+    Friend WithEvents ValueLabel8 As System.Windows.Forms.Label
+    Friend WithEvents mnuSendViewerFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents pbVVPOptions As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuLSAllActive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLSAllInactive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLSCurrOnlyActive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents mnuPerfLoad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPerfFlow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPerfMisc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPerfStress As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPerfLS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPerfFixedPrs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFullMapCoverage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCompLoads As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadDist As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadPerUnitOfFlow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadTorque As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDesiredFlowRatesMaps As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFindBestFlow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlowRates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFuelRates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCompressionRatios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLowVE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIsentropicEff As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRodLoads As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPinReversals As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSizeOfLSChanges As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIdealLS As System.Windows.Forms.ToolStripMenuItem
+End Class

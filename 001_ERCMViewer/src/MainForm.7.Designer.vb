@@ -1,0 +1,56 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuWindowSize2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowSize3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWindowSize4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuXMLFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuXMLWindrock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnl2StgSpecialMode As System.Windows.Forms.Panel
+    Friend WithEvents uc2StgSpecialMode As UnitConversion.UnitConvert
+    Friend WithEvents lbl2StgSpecialMode As System.Windows.Forms.Label
+    Friend WithEvents TabPage15 As TabPage
+    Friend WithEvents lblLubedServiceEst As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents ucMaxFlowAC As UnitConversion.UnitConvert
+    Friend WithEvents Label56 As Label
+    Friend WithEvents ucMaxStgFlow56 As UnitConversion.UnitConvert
+    Friend WithEvents Label55 As Label
+    Friend WithEvents ucMaxStgFlow45 As UnitConversion.UnitConvert
+    Friend WithEvents Label54 As Label
+    Friend WithEvents ucMaxStgFlow34 As UnitConversion.UnitConvert
+    Friend WithEvents Label53 As Label
+    Friend WithEvents ucMaxStgFlow23 As UnitConversion.UnitConvert
+    Friend WithEvents Label52 As Label
+    Friend WithEvents ucMaxStgFlow12 As UnitConversion.UnitConvert
+    Friend WithEvents Label51 As Label
+    Friend WithEvents lblLSRestrictions As Label
+    Friend WithEvents Label49 As Label
+    Friend WithEvents ucMaxLoadPerThrow As UnitConversion.UnitConvert
+    Friend WithEvents Label48 As Label
+    Friend WithEvents ucMaxCompRatio As UnitConversion.UnitConvert
+    Friend WithEvents Label42 As Label
+    Friend WithEvents ucMinCompRatio As UnitConversion.UnitConvert
+    Friend WithEvents Label41 As Label
+    Friend WithEvents ucMaxStgDeltaPress As UnitConversion.UnitConvert
+    Friend WithEvents Label40 As Label
+    Friend WithEvents ucMinAllowOppForce As UnitConversion.UnitConvert
+    Friend WithEvents Label38 As Label
+    Friend WithEvents Label37 As Label
+    Friend WithEvents ucMinDegPinRev As UnitConversion.UnitConvert
+    Friend WithEvents Label35 As Label
+    Friend WithEvents ucMaxTd As UnitConversion.UnitConvert
+    Friend WithEvents Label34 As Label
+    Friend WithEvents ucMinDischVE As UnitConversion.UnitConvert
+    Friend WithEvents ucMinSuctVE As UnitConversion.UnitConvert
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents lblMaxStgDeltaPress As Label
+    Friend WithEvents mnuAutoUpdate As ToolStripMenuItem
+    Friend WithEvents pbFileEndDate As PictureBox
+    Friend WithEvents mnuGenerateMPRepDefLS As ToolStripMenuItem
+    Friend WithEvents mnuLSSequence As ToolStripMenuItem
+    Friend WithEvents mnuPotentialCylEndDeactChngs As ToolStripMenuItem
+    Friend WithEvents mnuOfflineSafeRectangles As ToolStripMenuItem
+    Friend WithEvents mnuCustomerFeedback As ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ucPerfVarDevice2 As UnitConversion.UnitConvert
+    Friend WithEvents ucPerfVarDevice5 As UnitConversion.UnitConvert
+    Friend WithEvents chkLockPerfVarDevice6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice10 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice8 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice7 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLockPerfVarDevice9 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblPerfVarDeviceDescCyl8 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl4 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl10 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl9 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl7 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl6 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl5 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl3 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl2 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceDescCyl1 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl3 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl7 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl6 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl4 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl9 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl1 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl10 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl8 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl5 As System.Windows.Forms.Label
+    Friend WithEvents lblPerfVarDeviceCyl2 As System.Windows.Forms.Label
+    Friend WithEvents cmbPerfLS_Devices As System.Windows.Forms.ComboBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbLSSelection As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents gridPerfErrors As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn21 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn22 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents pbAboutProSIm As PictureBox
+    Friend WithEvents mnuLSSelectionManual As ToolStripMenuItem
+    Friend WithEvents mnuLSSelectionBestLoad As ToolStripMenuItem
+    Friend WithEvents mnuLSSelectionBestFlow As ToolStripMenuItem
+    Friend WithEvents mnuLSSelectionBestLoadperFlow As ToolStripMenuItem
+End Class
