@@ -34,7 +34,7 @@ Partial Class AdDetailsForm
         Me.pbAds.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.pbAds.BackgroundImage = Global.ERCMViewer.ImageResources.NORLETEC_Ad0
+        Me.pbAds.BackgroundImage = Global.ERCMViewer.ImageResources.ACI_Ad0
         Me.pbAds.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.pbAds.Cursor = System.Windows.Forms.Cursors.Hand
         Me.pbAds.ImeMode = System.Windows.Forms.ImeMode.NoControl

@@ -47,22 +47,22 @@ Public Class AdjustRangesForm
       .Item(2, 2).Value = PlotHelpers.PaddingY
 
 
-      value = unitConv.Convert(AppForms.ScreenHost.GraphPanel.ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
       .Item(3, 0).Value = value
 
-      value = unitConv.Convert(AppForms.ScreenHost.GraphPanel.ucOptCond1.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond1.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
       .Item(3, 1).Value = value
 
-      .Item(3, 2).Value = AppForms.ScreenHost.GraphPanel.ucOptCond2.Min
+      .Item(3, 2).Value = MainForm.ucOptCond2.Min
 
 
-      value = unitConv.Convert(AppForms.ScreenHost.GraphPanel.ucOptCond0.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond0.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
       .Item(4, 0).Value = value
 
-      value = unitConv.Convert(AppForms.ScreenHost.GraphPanel.ucOptCond1.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond1.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
       .Item(4, 1).Value = value
 
-      .Item(4, 2).Value = AppForms.ScreenHost.GraphPanel.ucOptCond2.Max
+      .Item(4, 2).Value = MainForm.ucOptCond2.Max
 
       'Adjust columns...
       .Columns(0).Width = CInt(.Width * 0.18)
@@ -141,32 +141,32 @@ Public Class AdjustRangesForm
       ' A user min may equal the absolute min but must stay below the absolute max. A user max,
       ' further down, must be above the min and may equal the max.
       If value >= PlotHelpers.OffsetX And value < PlotHelpers.OffsetY Then
-        PlotHelpers.Kernel.NORLETEC_SetRangesSuctPressG(1, value)
+        PlotHelpers.Kernel.ACI_SetRangesSuctPressG(1, value)
       End If
 
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
       If value >= PlotHelpers.ScaleX And value < PlotHelpers.ScaleY Then
-        PlotHelpers.Kernel.NORLETEC_SetRangesDischPressG(1, value)
+        PlotHelpers.Kernel.ACI_SetRangesDischPressG(1, value)
       End If
 
       value = PlotHelpers.ParseFloatOrZero(.Item(3, 2).Value)
       If value >= PlotHelpers.PaddingX And value < PlotHelpers.PaddingY Then
-        PlotHelpers.Kernel.NORLETEC_SetRangesSpeed(1, value)
+        PlotHelpers.Kernel.ACI_SetRangesSpeed(1, value)
       End If
 
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
       If value > PlotHelpers.OffsetX And value <= PlotHelpers.OffsetY Then
-        PlotHelpers.Kernel.NORLETEC_SetRangesSuctPressG(2, value)
+        PlotHelpers.Kernel.ACI_SetRangesSuctPressG(2, value)
       End If
 
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
       If value > PlotHelpers.ScaleX And value <= PlotHelpers.ScaleY Then
-        PlotHelpers.Kernel.NORLETEC_SetRangesDischPressG(2, value)
+        PlotHelpers.Kernel.ACI_SetRangesDischPressG(2, value)
       End If
 
       value = PlotHelpers.ParseFloatOrZero(.Item(4, 2).Value)
       If value > PlotHelpers.PaddingX And value <= PlotHelpers.PaddingY Then
-        PlotHelpers.Kernel.NORLETEC_SetRangesSpeed(2, value)
+        PlotHelpers.Kernel.ACI_SetRangesSpeed(2, value)
       End If
 
     End With

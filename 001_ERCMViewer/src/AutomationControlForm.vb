@@ -64,20 +64,20 @@ Public Class AutomationControlForm
 
         ' Checked passes CInt(Not True) = 0. Unchecked passes CInt(True) = -1. Percentages become
         ' fractions, e.g. 20 gives 0.2.
-        kernelControl.ACI_SetAutomationVariables(CInt(Not chkControlFlow.Checked), incrementPercent / 100, maxLoadChng / 100, AppForms.ScreenHost.GraphPanel.ucOptCond0.ReturnValue, AppForms.ScreenHost.GraphPanel.ucOptCond1.ReturnValue, AppForms.ScreenHost.GraphPanel.ucOptCond2.ReturnValue)
+        kernelControl.ACI_SetAutomationVariables(CInt(Not chkControlFlow.Checked), incrementPercent / 100, maxLoadChng / 100, MainForm.ucOptCond0.ReturnValue, MainForm.ucOptCond1.ReturnValue, MainForm.ucOptCond2.ReturnValue)
 
         ' Must be set before NextLoadStepUp and NextLoadStepDown are read.
         kernelControl.CurrentLoadStep = tempLoadStep
 
         Dim nextLoadStep As Integer
         nextLoadStep = kernelControl.NextLoadStepUp
-        Grid1.Item(1, 0).Value = AppForms.ScreenHost.GraphPanel.LoadStepName(nextLoadStep) & " [" & nextLoadStep & "]"
+        Grid1.Item(1, 0).Value = MainForm.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
         nextLoadStep = tempLoadStep
-        Grid1.Item(1, 1).Value = AppForms.ScreenHost.GraphPanel.LoadStepName(nextLoadStep) & " [" & tempLoadStep & "]"
+        Grid1.Item(1, 1).Value = MainForm.GetStepName(nextLoadStep) & " [" & tempLoadStep & "]"
 
         nextLoadStep = kernelControl.NextLoadStepDown
-        Grid1.Item(1, 2).Value = AppForms.ScreenHost.GraphPanel.LoadStepName(nextLoadStep) & " [" & nextLoadStep & "]"
+        Grid1.Item(1, 2).Value = MainForm.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
         ' The same reset sequence appears four times. Keep the copies identical in content and
         ' order. Stage 1 suction temperature is set by ACI_ChangeOperatingConditionsTs1Ps1PdN, so
@@ -137,7 +137,7 @@ Public Class AutomationControlForm
         kernelControl.ACI_CalcSinglePoint(tempLoadStep, True, True)
 
         nextLoadStep = kernelControl.FindOptimalLoadStep(1, 0, -1)
-        Grid1.Item(1, 7).Value = AppForms.ScreenHost.GraphPanel.LoadStepName(nextLoadStep) & " [" & nextLoadStep & "]"
+        Grid1.Item(1, 7).Value = MainForm.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
         ' Pending window messages, including grid repaints, are handled here before the final
         ' recalculation.

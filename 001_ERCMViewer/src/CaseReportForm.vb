@@ -30,13 +30,13 @@ Public Class CaseReportForm
                 pos = 0
                 ' All case arrays are indexed from 1 by PageCount, so the bound of 100 allows at
                 ' most 100 cases.
-                ApplicationHost.Dialogs.AppResources.PageCount = 0
-                ApplicationHost.Dialogs.AppResources.PageNumbers = New Integer(100) {}
-                ApplicationHost.Dialogs.AppResources.Torques = New Single(100) {}
-                ApplicationHost.Dialogs.AppResources.Pressures = New Single(100) {}
-                ApplicationHost.Dialogs.AppResources.Speeds = New Integer(100) {}
-                ApplicationHost.Dialogs.AppResources.StageValues = New Single(6, 100) {}
-                ApplicationHost.Dialogs.AppResources.RatedTorques = New Single(100) {}
+                MainForm.PageCount = 0
+                MainForm.Indices = New Integer(100) {}
+                MainForm.Amplitudes = New Single(100) {}
+                MainForm.Phases = New Single(100) {}
+                MainForm.Counts = New Integer(100) {}
+                MainForm.Spectra = New Single(6, 100) {}
+                MainForm.Weights = New Single(100) {}
 
 
                 Dim tempFileName As String
@@ -51,45 +51,45 @@ Public Class CaseReportForm
                             ' A row is read only if a line break follows pos, so the last row
                             ' needs a trailing newline to be counted.
                             If Me.TextBox1.Text.IndexOf(vbNewLine & "", pos) <> 0 - 1 Then
-                                ApplicationHost.Dialogs.AppResources.PageCount = ApplicationHost.Dialogs.AppResources.PageCount + 1
+                                MainForm.PageCount = MainForm.PageCount + 1
                                 ' Row layout is a 3-character case number, then 9-character
                                 ' fields: torque, pressure, speed, stage 1, rated torque, then one
                                 ' field per extra stage. For 2 stages a row is 3 + 6 * 9 = 57
                                 ' characters.
-                                ApplicationHost.Dialogs.AppResources.PageNumbers(ApplicationHost.Dialogs.AppResources.PageCount) = CInt(Me.TextBox1.Text.Substring(pos, 3))
+                                MainForm.Indices(MainForm.PageCount) = CInt(Me.TextBox1.Text.Substring(pos, 3))
                                 pos = pos + 3
-                                ApplicationHost.Dialogs.AppResources.Torques(ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                MainForm.Amplitudes(MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                 pos = pos + 9
-                                ApplicationHost.Dialogs.AppResources.Pressures(ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                MainForm.Phases(MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                 pos = pos + 9
-                                ApplicationHost.Dialogs.AppResources.Speeds(ApplicationHost.Dialogs.AppResources.PageCount) = CInt(Me.TextBox1.Text.Substring(pos, 9))
+                                MainForm.Counts(MainForm.PageCount) = CInt(Me.TextBox1.Text.Substring(pos, 9))
                                 pos = pos + 9
-                                ApplicationHost.Dialogs.AppResources.StageValues(1, ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                MainForm.Spectra(1, MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                 pos = pos + 9
-                                ApplicationHost.Dialogs.AppResources.RatedTorques(ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                MainForm.Weights(MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                 pos = pos + 9
                                 ' The number of stage columns must match the stage count of the
                                 ' model already loaded in the kernel, or every later field is
                                 ' misaligned.
                                 If PlotHelpers.Kernel.NumberOfStages > 1 Then
-                                    ApplicationHost.Dialogs.AppResources.StageValues(2, ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                    MainForm.Spectra(2, MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                     pos = pos + 9
                                 End If
                                 If PlotHelpers.Kernel.NumberOfStages > 2 Then
-                                    ApplicationHost.Dialogs.AppResources.StageValues(3, ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                    MainForm.Spectra(3, MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                     pos = pos + 9
                                 End If
 
                                 If PlotHelpers.Kernel.NumberOfStages > 3 Then
-                                    ApplicationHost.Dialogs.AppResources.StageValues(4, ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                    MainForm.Spectra(4, MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                     pos = pos + 9
                                 End If
                                 If PlotHelpers.Kernel.NumberOfStages > 4 Then
-                                    ApplicationHost.Dialogs.AppResources.StageValues(5, ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                    MainForm.Spectra(5, MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                     pos = pos + 9
                                 End If
                                 If PlotHelpers.Kernel.NumberOfStages > 5 Then
-                                    ApplicationHost.Dialogs.AppResources.StageValues(6, ApplicationHost.Dialogs.AppResources.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
+                                    MainForm.Spectra(6, MainForm.PageCount) = CSng(Me.TextBox1.Text.Substring(pos, 9))
                                     pos = pos + 9
                                 End If
                                 ' Jumps past any remaining characters on the row to the start of
@@ -108,44 +108,44 @@ Public Class CaseReportForm
                 End Try
 
                 Me.ProgressBar1.Minimum = 0
-                Me.ProgressBar1.Maximum = ApplicationHost.Dialogs.AppResources.PageCount
+                Me.ProgressBar1.Maximum = MainForm.PageCount
                 Me.ProgressBar1.Value = Me.ProgressBar1.Minimum
                 Me.ProgressBar1.Visible = True
 
                 Me.lblMin.Visible = True
-                Me.lblMax.Text = ApplicationHost.Dialogs.AppResources.PageCount
+                Me.lblMax.Text = MainForm.PageCount
                 Me.lblMax.Visible = True
                 Try
-                    For i = 1 To ApplicationHost.Dialogs.AppResources.PageCount
+                    For i = 1 To MainForm.PageCount
                         ' Stepped before the page is built, so the bar reaches Maximum on the last
                         ' case.
                         Me.ProgressBar1.Value = Me.ProgressBar1.Value + 1
 
                         ' Case numbers start at 1 and list indexes at 0, so case 1 selects index
                         ' 0.
-                        ApplicationHost.Dialogs.AppResources.lstLoadSteps.SelectedIndex = ApplicationHost.Dialogs.AppResources.PageNumbers(i) - 1
-                        ApplicationHost.Dialogs.AppResources.ucOptCond0.ReturnValue = ApplicationHost.Dialogs.AppResources.Torques(i)
-                        ApplicationHost.Dialogs.AppResources.ucOptCond1.ReturnValue = ApplicationHost.Dialogs.AppResources.Pressures(i)
-                        ApplicationHost.Dialogs.AppResources.ucOptCond2.ReturnValue = ApplicationHost.Dialogs.AppResources.Speeds(i)
-                        ApplicationHost.Dialogs.AppResources.ucOptCond3.ReturnValue = ApplicationHost.Dialogs.AppResources.StageValues(1, i)
+                        MainForm.lstLoadSteps.SelectedIndex = MainForm.Indices(i) - 1
+                        MainForm.ucOptCond0.ReturnValue = MainForm.Amplitudes(i)
+                        MainForm.ucOptCond1.ReturnValue = MainForm.Phases(i)
+                        MainForm.ucOptCond2.ReturnValue = MainForm.Counts(i)
+                        MainForm.ucOptCond3.ReturnValue = MainForm.Spectra(1, i)
 
-                        If PlotHelpers.Kernel.NumberOfStages > 1 Then ApplicationHost.Dialogs.AppResources.ucOptCond4.ReturnValue = ApplicationHost.Dialogs.AppResources.StageValues(2, i)
-                        If PlotHelpers.Kernel.NumberOfStages > 2 Then ApplicationHost.Dialogs.AppResources.ucOptCond5.ReturnValue = ApplicationHost.Dialogs.AppResources.StageValues(3, i)
-                        If PlotHelpers.Kernel.NumberOfStages > 3 Then ApplicationHost.Dialogs.AppResources.ucOptCond6.ReturnValue = ApplicationHost.Dialogs.AppResources.StageValues(4, i)
-                        If PlotHelpers.Kernel.NumberOfStages > 4 Then ApplicationHost.Dialogs.AppResources.ucOptCond7.ReturnValue = ApplicationHost.Dialogs.AppResources.StageValues(5, i)
-                        If PlotHelpers.Kernel.NumberOfStages > 5 Then ApplicationHost.Dialogs.AppResources.ucOptCond8.ReturnValue = ApplicationHost.Dialogs.AppResources.StageValues(6, i)
+                        If PlotHelpers.Kernel.NumberOfStages > 1 Then MainForm.ucOptCond4.ReturnValue = MainForm.Spectra(2, i)
+                        If PlotHelpers.Kernel.NumberOfStages > 2 Then MainForm.ucOptCond5.ReturnValue = MainForm.Spectra(3, i)
+                        If PlotHelpers.Kernel.NumberOfStages > 3 Then MainForm.ucOptCond6.ReturnValue = MainForm.Spectra(4, i)
+                        If PlotHelpers.Kernel.NumberOfStages > 4 Then MainForm.ucOptCond7.ReturnValue = MainForm.Spectra(5, i)
+                        If PlotHelpers.Kernel.NumberOfStages > 5 Then MainForm.ucOptCond8.ReturnValue = MainForm.Spectra(6, i)
 
-                        ApplicationHost.Dialogs.AppResources.ucOptCond9.ReturnValue = ApplicationHost.Dialogs.AppResources.RatedTorques(i)
+                        MainForm.ucOptCond9.ReturnValue = MainForm.Weights(i)
 
                         With PlotHelpers.Kernel
                             ' Scaled by 0.01, so a column value of 95 is passed as 0.95.
-                            .ACI_SetFrameRatedTorque(ApplicationHost.Dialogs.AppResources.RatedTorques(i) * 0.01)
+                            .ACI_SetFrameRatedTorque(MainForm.Weights(i) * 0.01)
                             ' The maximum allowed BHP is looked up for this case's speed.
-                            .ACI_SetFrameMaxAllowedBHP(.ACI_FindMaxAllowedBHP(ApplicationHost.Dialogs.AppResources.Speeds(i)))
-                            .ACI_ChangeSpeed(ApplicationHost.Dialogs.AppResources.Speeds(i))
+                            .ACI_SetFrameMaxAllowedBHP(.ACI_FindMaxAllowedBHP(MainForm.Counts(i)))
+                            .ACI_ChangeSpeed(MainForm.Counts(i))
                         End With
 
-                        ApplicationHost.Dialogs.AppResources.ApplyOperatingConditions(ApplicationHost.Dialogs.AppResources.ucOptCond0)
+                        MainForm.RecalculateLoadStep(MainForm.ucOptCond0)
 
                         ' GetTempFileName creates an empty .tmp file. Only its base name is reused
                         ' with an "eViewer_" prefix and a .pdf extension, so the .tmp file is
@@ -154,11 +154,11 @@ Public Class CaseReportForm
                         strPDFFullNames(i) = System.IO.Path.GetTempPath & "eViewer_" & System.IO.Path.GetFileNameWithoutExtension(tempFileName)
                         System.IO.File.Delete(tempFileName)
                         strPDFFullNames(i) = strPDFFullNames(i) & ".pdf"
-                        ApplicationHost.Dialogs.AppResources.OutputPath = strPDFFullNames(i)
+                        MainForm.OutputFilePath = strPDFFullNames(i)
 
 
                         ' Writes this case's page to OutputPath.
-                        ApplicationHost.Dialogs.AppResources.CreatePdfReport(True)
+                        MainForm.GenerateReport(True)
 
                         System.Windows.Forms.Application.DoEvents()
                         If cancelRequested Then       'cancel report generation has been clicked
@@ -193,7 +193,7 @@ Public Class CaseReportForm
                         End Select
                     End Try
 
-                    If ApplicationHost.Dialogs.AppResources.PageCount = 1 Then
+                    If MainForm.PageCount = 1 Then
                         ' A single case is copied as it stands, with no merge, and is not opened
                         ' afterwards.
                         IO.File.Copy(strPDFFullNames(1), Me.SaveFileDialog1.FileName)
@@ -201,7 +201,7 @@ Public Class CaseReportForm
                     Else
                         PlotHelpers.PdfDocument = New PDFTech.PDFDocument(Me.SaveFileDialog1.FileName)
 
-                        For i = 1 To ApplicationHost.Dialogs.AppResources.PageCount
+                        For i = 1 To MainForm.PageCount
                             PlotHelpers.PdfDocument.LoadPdf(strPDFFullNames(i), "")
                         Next
                         PlotHelpers.PdfDocument.Pages.Delete(PlotHelpers.PdfDocument.Pages(0))
@@ -210,7 +210,7 @@ Public Class CaseReportForm
                         System.Diagnostics.Process.Start(Me.SaveFileDialog1.FileName)
                     End If
 
-                    For i = 1 To ApplicationHost.Dialogs.AppResources.PageCount
+                    For i = 1 To MainForm.PageCount
                         System.IO.File.Delete(strPDFFullNames(i))
                     Next
                     ' Closing here means the reset steps below also run after the window has

@@ -50,7 +50,7 @@ Public Class CellDetailsForm
         ' Needs _rowEnd - _rowStart + 1 no more than _rowCount, or writing past the last row
         ' throws.
         For mf2 = Me._rowStart To Me._rowEnd
-            Me.gridTable(0, nX2).Value = ApplicationHost.Dialogs.AppResources.FormatedRPM(mf2)
+            Me.gridTable(0, nX2).Value = MainForm.FormatedRPM(mf2)
             nX2 += 1
         Next mf2
 

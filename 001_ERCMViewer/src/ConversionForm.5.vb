@@ -10,11 +10,11 @@ Partial Public Class ConversionForm
     Private _pressureUnitsSyncing As Boolean
     Private _temperatureUnitsSyncing As Boolean
 
-    Private Sub FormKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub FormKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then _cancelRequested = True
     End Sub
 
-    Private Sub FormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim msg As New ACIMsgBox
 
         ' This runs before any ReturnValue is set, so every unit control already has the model's
@@ -31,9 +31,9 @@ Partial Public Class ConversionForm
         ucSpeed1.SpecificGravity = PlotHelpers.MaxPlotValue
         ucSpeed1.MoleWeight = PlotHelpers.GridStep
 
-        AppForms.ScreenHost.GraphPanel.tabPointPerf.SelectedIndex = 0
+        MainForm.tabPointPerf.SelectedIndex = 0
 
-        If AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items.Count > 0 Then
+        If MainForm.lstLoadSteps.Items.Count > 0 Then
 
             With PlotHelpers.Kernel
 
@@ -93,9 +93,9 @@ Partial Public Class ConversionForm
                 ucMaxTorque.ReturnValue = CType(.RangeInfo(2, 8) * 100, Single)
                 ucTorqueInc.ReturnValue = 5
 
-                For getStep As Integer = 0 To AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items.Count - 1
-                    cmbLoadStep1.Items.Add(AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items.Item(getStep).ToString)
-                    cmbLoadStep2.Items.Add(AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items.Item(getStep).ToString)
+                For getStep As Integer = 0 To MainForm.lstLoadSteps.Items.Count - 1
+                    cmbLoadStep1.Items.Add(MainForm.lstLoadSteps.Items.Item(getStep).ToString)
+                    cmbLoadStep2.Items.Add(MainForm.lstLoadSteps.Items.Item(getStep).ToString)
                 Next
 
                 cmbLoadStep1.SelectedIndex = 0
@@ -232,7 +232,7 @@ Partial Public Class ConversionForm
         End If
     End Sub
 
-    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Closing counts as a cancel, the same as pressing Escape.
         _cancelRequested = True
         PlotHelpers.IsSmoothed = False

@@ -390,10 +390,10 @@ Partial Public Class ConversionForm
                                                         ' Otherwise the steps below run in order.
                                                         If chkAutomationItems.Checked Then
                                                             'Load the Auto Items Screen with Ps and Pd values
-                                                            GraphPanel.ucOptCond0.ReturnValue = lnLoopPs
-                                                            GraphPanel.ucOptCond1.ReturnValue = lnLoopPd
+                                                            MainForm.ucOptCond0.ReturnValue = lnLoopPs
+                                                            MainForm.ucOptCond1.ReturnValue = lnLoopPd
 
-                                                            Call GraphPanel.ApplyAutoItems(nLdStepNum)
+                                                            Call MainForm.ApplyAutoItems(nLdStepNum)
 
                                                         Else
                                                             'no error codes.

@@ -14,7 +14,7 @@ Partial Public Class CrankAnalysisForm
     ''' A nonzero crank offset is reset and applied before the form closes. The kernel is then set
     ''' back to its user resolution and told to rebuild its arrays and every throw's inertia arrays.
     ''' </summary>
-    Private Sub ResetOnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub ResetOnFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim i As Integer
 
         If ParseFloatOrZero(txtCrankAngleOffset.Text) <> 0 Then
@@ -148,7 +148,7 @@ Partial Public Class CrankAnalysisForm
 
         Next
 
-        Clipboard.SetText(rawDataTotalString)
+        System.Windows.Forms.Clipboard.SetText(rawDataTotalString)
         exitBoxResult = exitBox.Display(LocalizedText.GetString("sDataInClip"), _
                                         MsgBoxStyle.OkOnly, "Fabrikam's eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
         tempeRCM = Nothing

@@ -5,7 +5,7 @@ Imports UnitConversion
 Partial Public Class CrankAnalysisForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs)
+    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         PlotHelpers.SetAtmPressureRecursive(Me, CSng(PlotHelpers.Kernel.AtmPress))
 
         Label4.Parent = pbCurves
@@ -347,7 +347,7 @@ Partial Public Class CrankAnalysisForm
             objAnswer.Display("This eRCM Viewer file prohibits printing of performance items.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
             Exit Sub
         End If
-        Clipboard.SetImage(PlotHelpers.CaptureControl(Me))
+        System.Windows.Forms.Clipboard.SetImage(PlotHelpers.CaptureControl(Me))
         objAnswer.Display(PlotHelpers.LocalizedText.GetString("sPlotImgInClip"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
     End Sub
 

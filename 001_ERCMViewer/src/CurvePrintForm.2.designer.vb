@@ -39,5 +39,5 @@ Partial Class CurvePrintForm
     Friend WithEvents PrintDialog1 As PrintDialog
     Friend WithEvents PrintDocument1 As Printing.PrintDocument
     Friend WithEvents SaveFileDialog1 As SaveFileDialog
-    Private WithEvents WindowResizer As FormResizer2
+    Private WithEvents WindowResizer As New FormResizer2
 End Class

@@ -43,7 +43,7 @@ Partial Public Class CurvePrintForm
         ci.AtmPressure = PlotHelpers.Kernel.AtmPress
         ' The caller's pen is changed here and stays changed when the method returns.
         chartPen.Width = 2
-        lineColor = PlotHelpers.Options.CapacityLineColor
+        lineColor = PlotHelpers.Options.LineColor
         With PlotHelpers.Kernel
             xMin = .RangeInfo(1, 1)
             xMax = .RangeInfo(1, 2)
@@ -311,7 +311,7 @@ Partial Public Class CurvePrintForm
                     ' below y = 0. level is in MMscfd and is shown in the chosen flow unit.
                     If peakY >= 0 And peakY <> 999999 Then
                         labelCount = labelCount + 1
-                        label = Format(CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(level, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)), "####0.00")
+                        label = Format(CSng(MainForm.ucFlow.Convert(level, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)), "####0.00")
 
                         ' A curve lying wholly above yMax gets its label pinned at yMax.
                         If peakY > yMax Then peakY = yMax
@@ -671,7 +671,7 @@ Partial Public Class CurvePrintForm
                         j = pct \ 5
                         labels(j).PeakX = peakX
                         labels(j).PeakY = peakY
-                        If PlotHelpers.Options.UseLetterLabels Then
+                        If PlotHelpers.Options.IsStageSeries Then
                             ' Letters follow the step index: 0% gives A, 5% gives B, and 100%
                             ' gives U.
                             label = Chr(65 + pct \ 5)
@@ -679,7 +679,7 @@ Partial Public Class CurvePrintForm
                             If pct <> 100 Then
                                 label = "(" & CStr(pct) & "%)"
                             Else
-                                If PlotHelpers.Options.ShowRatedLabel Then label = "(Rated)" Else label = "(Max Allowed)"
+                                If PlotHelpers.Options.IsRatedMark Then label = "(Rated)" Else label = "(Max Allowed)"
                             End If
                             ' A curve peaking above the chart keeps its label at yMax but loses
                             ' the percentage suffix. The power value is still shown.
@@ -706,7 +706,7 @@ Partial Public Class CurvePrintForm
                 peakX = labels(pct).LabelX
                 peakY = labels(pct).LabelY
                 If PlotHelpers.ReportMode = 2 Then
-                    label = " LS#=" & AppForms.ScreenHost.GraphPanel.lstLoadSteps.SelectedItem.ToString
+                    label = " LS#=" & MainForm.lstLoadSteps.SelectedItem.ToString
                 Else
                     label = " " & labels(pct).Text
                 End If
@@ -723,14 +723,14 @@ Partial Public Class CurvePrintForm
                 End If
                 pct = pct + 1
             Loop While pct <= 20
-            If PlotHelpers.Options.ShowUserPoints = True Then
+            If PlotHelpers.Options.ShowOutline = True Then
                 chartPen.Color = Color.Black
                 chartPen.Width = 4
                 hits = -1
-                For pct = 0 To PlotHelpers.Options.UserPointsX.GetUpperBound(0)
+                For pct = 0 To PlotHelpers.Options.XValues.GetUpperBound(0)
                     ' Points with either coordinate equal to -999999 are left out.
-                    If PlotHelpers.Options.UserPointsX(pct) <> -999999 And PlotHelpers.Options.UserPointsY(pct) <> -999999 Then
-                        cellX = PlotHelpers.Options.UserPointsX(pct) : cellY = PlotHelpers.Options.UserPointsY(pct)
+                    If PlotHelpers.Options.XValues(pct) <> -999999 And PlotHelpers.Options.YValues(pct) <> -999999 Then
+                        cellX = PlotHelpers.Options.XValues(pct) : cellY = PlotHelpers.Options.YValues(pct)
                         ' pts has room for at most 11 points.
                         hits = hits + 1 : pts(hits).X = cellX : pts(hits).Y = cellY
                     End If

@@ -39,9 +39,9 @@ Partial Public Class CurvePrintForm
         Dim labelPoint As PointF
         Dim lineStart As PointF
         Dim lineEnd As PointF
-        Dim stepFont As New Font("Times New Roman", Options.LabelFontSize, FontStyle.Regular)
+        Dim stepFont As New Font("Times New Roman", Options.SortOrder, FontStyle.Regular)
         Dim loadFont As New Font("Times New Roman", 8, FontStyle.Regular)
-        Dim lineWeight As Integer = Options.LoadStepCount
+        Dim lineWeight As Integer = Options.SeriesId
 
         ' Any other value leaves the pen width as passed in.
         Select Case lineWeight
@@ -59,9 +59,9 @@ Partial Public Class CurvePrintForm
 
             ' Fixed scale overrides the map. Otherwise power uses rows 5 and 4 of ACI_FullMap as
             ' max and min, and flow uses rows 7 and 6. Any other curveType leaves both at 0.
-            If Options.UseFixedScale = True Then
-                maxY = Options.FixedMaxY
-                minY = Options.FixedMinY
+            If Options.ShowMarkers = True Then
+                maxY = Options.LineWidth
+                minY = Options.MarkerSize
             Else
                 Select Case curveType
                     Case Is = 0
@@ -133,8 +133,8 @@ Partial Public Class CurvePrintForm
                         labelShown = False
 
                         'Don't include zero values
-                        If y > 0 And (y <= Options.ACI_ymax Or
-                                       Options.ACI_ymax = -999999) Then
+                        If y > 0 And (y <= Options.Threshold Or
+                                       Options.Threshold = -999999) Then
 
                             '20201022- version 5.10.1.2 - added code which cuts off peaks BHPs - for unrunables - to the max allowed bhp...so that we can see the actual unrunable
                             If curveType = 1 Then
@@ -165,8 +165,8 @@ Partial Public Class CurvePrintForm
                     'Draw loadstep graph after each loadstep is done
                     If pointCount > 0 Then
                         DrawLoadStepSegment(g, pen, firstPoint, labelShown, loadStep, pointCount, minY, maxY, points, lastIndex)
-                        If lastIndex > 1 And Options.ShowLoadStepLabels = True Then
-                            label = AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items(loadStep - 1).ToString
+                        If lastIndex > 1 And Options.IsVisible = True Then
+                            label = MainForm.lstLoadSteps.Items(loadStep - 1).ToString
                             pos = InStr(label, ":", CompareMethod.Binary)
                             If pos > 0 Then
                                 label = Strings.Left(label, pos - 1)
@@ -207,7 +207,7 @@ Partial Public Class CurvePrintForm
 
                 ' Converted from HP to PowerUnit and shown with one decimal, so 1250.46 becomes
                 ' "1250.5". The text's top-left corner sits on the rated line at the left edge.
-                g.DrawString("Rated Load = " & Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.ACI_FrameRatedBHP, UnitConversion.UnitTypeEnum.TypePower, "HP", PowerUnit), "######0.0"), loadFont, Brushes.Black, labelPoint.X, labelPoint.Y)
+                g.DrawString("Rated Load = " & Format(MainForm.ucFlow.Convert(.ACI_FrameRatedBHP, UnitConversion.UnitTypeEnum.TypePower, "HP", PowerUnit), "######0.0"), loadFont, Brushes.Black, labelPoint.X, labelPoint.Y)
 
                 If .ACI_FrameRatedBHP <> maxAllowedBHP Then
                     x = 0
@@ -220,10 +220,10 @@ Partial Public Class CurvePrintForm
                                                             .ACI_MaxResolution, pbCurves)
                     End If
 
-                    g.DrawString("Max Allowed Load = " & Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(maxAllowedBHP, UnitConversion.UnitTypeEnum.TypePower, "HP", PowerUnit), "######0.0"), loadFont, Brushes.Black, labelPoint.X, labelPoint.Y)
+                    g.DrawString("Max Allowed Load = " & Format(MainForm.ucFlow.Convert(maxAllowedBHP, UnitConversion.UnitTypeEnum.TypePower, "HP", PowerUnit), "######0.0"), loadFont, Brushes.Black, labelPoint.X, labelPoint.Y)
                 End If
             End If
-            If Options.ShowLoadStepLabels = True Then
+            If Options.IsVisible = True Then
                 'Load step labels
                 For pos = 1 To .NumberOfLoadSteps
                     x = _crossingXs(pos)
@@ -273,7 +273,7 @@ Partial Public Class CurvePrintForm
             ' earlier one. At index 0 the out-of-range branch therefore never reads points(-1).
             penUp = True
 
-            If Options.ShowLoadStepLabels = True Then
+            If Options.IsVisible = True Then
                 ' Reset on every flush, so with labels on, each segment that has an in-range point
                 ' overwrites the stored crossing position. The last such segment wins.
                 labelPlaced = False
@@ -282,7 +282,7 @@ Partial Public Class CurvePrintForm
             End If
             ' -999999 means no step is highlighted. The highlighted step is always drawn red
             ' instead of its own colour.
-            If Options.HighlightedLoadStep = -999999 Or Options.HighlightedLoadStep <> loadStep Then
+            If Options.LineStyle = -999999 Or Options.LineStyle <> loadStep Then
                 ' The lowest three bytes are taken as red, green and blue with full alpha.
                 ' BitConverter gives little-endian bytes here, so a stored 255 draws pure red and
                 ' 65280 pure green.
@@ -296,7 +296,7 @@ Partial Public Class CurvePrintForm
                 If labelPlaced = False Then
                     If points(i).Y >= minY And points(i).Y <= maxY Then
                         labelPlaced = True
-                        stepName = AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items(loadStep - 1).ToString
+                        stepName = MainForm.lstLoadSteps.Items(loadStep - 1).ToString
                         colonPos = InStr(stepName, ":", CompareMethod.Binary)
                         If colonPos > 0 Then
                             stepName = Strings.Left(stepName, colonPos - 1)

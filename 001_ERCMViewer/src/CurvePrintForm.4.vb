@@ -45,14 +45,14 @@ Partial Public Class CurvePrintForm
 
             Try
                 Using fs As New StreamWriter(File.Open(TheFileName, FileMode.OpenOrCreate, FileAccess.Write))
-                    fs.WriteLine("Graph: " & TempSingleInfo & AppForms.ScreenHost.GraphPanel.tabCurves.SelectedTab.Text)
+                    fs.WriteLine("Graph: " & TempSingleInfo & MainForm.tabCurves.SelectedTab.Text)
                     fs.WriteLine("Date: " & TempSingleInfo & System.DateTime.Now.ToString("yyyy-MMM-dd"))
                     fs.WriteLine("Time: " & TempSingleInfo & System.DateTime.Now.ToString("h:mm tt"))
                     fs.WriteLine()
-                    fs.WriteLine("Ts (" & PlotHelpers.TemperatureLabel & "):" & TempSingleInfo & AppForms.ScreenHost.GraphPanel.ucOptCond3.DisplayValue)
-                    fs.WriteLine("Speed (rpm):" & TempSingleInfo & AppForms.ScreenHost.GraphPanel.ucOptCond2.DisplayValue)
-                    If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex = 4 Then
-                        fs.WriteLine("Load Step: " & TempSingleInfo & AppForms.ScreenHost.GraphPanel.lstLoadSteps.SelectedItem.ToString)
+                    fs.WriteLine("Ts (" & PlotHelpers.TemperatureLabel & "):" & TempSingleInfo & MainForm.ucOptCond3.DisplayValue)
+                    fs.WriteLine("Speed (rpm):" & TempSingleInfo & MainForm.ucOptCond2.DisplayValue)
+                    If MainForm.tabCurves.SelectedIndex = 4 Then
+                        fs.WriteLine("Load Step: " & TempSingleInfo & MainForm.lstLoadSteps.SelectedItem.ToString)
 
                         ' bhp map
                         FirstValue = PlotHelpers.Kernel.RangeInfo(1, 1)
@@ -98,23 +98,23 @@ Partial Public Class CurvePrintForm
                     Else
                         ' Tab indexes outside 0–4 match no case here, so the header text stays
                         ' empty and the range stays zero.
-                        Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+                        Select Case MainForm.tabCurves.SelectedIndex
                             Case 0, 2
                                 SingleInfo = "Load (" & PlotHelpers.PowerUnit & ")"
                             Case 1, 3
                                 SingleInfo = "Flow (" & PlotHelpers.FlowRateUnit & ")"
                         End Select
-                        Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+                        Select Case MainForm.tabCurves.SelectedIndex
                             Case 0, 1
                                 TempYstr = "Suction"
-                                fs.WriteLine("Pd (" & PlotHelpers.FlowUnit & ")" & TempSingleInfo & AppForms.ScreenHost.GraphPanel.ucOptCond1.DisplayValue)
+                                fs.WriteLine("Pd (" & PlotHelpers.FlowUnit & ")" & TempSingleInfo & MainForm.ucOptCond1.DisplayValue)
                                 FirstValue = PlotHelpers.Kernel.RangeInfo(1, 1)
                                 LastValue = PlotHelpers.Kernel.RangeInfo(1, 2)
                                 FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
                                 LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
                             Case 2, 3
                                 TempYstr = "Discharge"
-                                fs.WriteLine("Ps (" & PlotHelpers.FlowUnit & ")" & TempSingleInfo & AppForms.ScreenHost.GraphPanel.ucOptCond0.DisplayValue)
+                                fs.WriteLine("Ps (" & PlotHelpers.FlowUnit & ")" & TempSingleInfo & MainForm.ucOptCond0.DisplayValue)
                                 FirstValue = PlotHelpers.Kernel.RangeInfo(1, 3)
                                 LastValue = PlotHelpers.Kernel.RangeInfo(1, 4)
                                 FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
@@ -127,7 +127,7 @@ Partial Public Class CurvePrintForm
                         For i = 1 To PlotHelpers.Kernel.NumberOfLoadSteps
                             ' If the list holds fewer items than NumberOfLoadSteps, Item throws
                             ' and the Catch reports the failure.
-                            TempYstr = AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items.Item(i - 1).ToString
+                            TempYstr = MainForm.lstLoadSteps.Items.Item(i - 1).ToString
                             ' Column headers take the load-step text before the first colon. For
                             ' example, "3: 80%" gives "LS-3". Without a colon, the 1-based
                             ' position is used. ii is only borrowed here; the next For loop resets
@@ -153,11 +153,11 @@ Partial Public Class CurvePrintForm
                                 CritY = PlotHelpers.Kernel.ACI_FullMapYBHP(ii, i)
                                 ' Even tabs (0, 2) are the load tabs and odd tabs (1, 3) the flow
                                 ' tabs, matching the Select Case blocks above.
-                                If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex Mod 2 = 0 Then
+                                If MainForm.tabCurves.SelectedIndex Mod 2 = 0 Then
                                     CritY = objConversion.Convert(CritY, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit)
                                 ElseIf CritY > 0 And CritY < MaxAllowedBHP Then
                                     CritY = PlotHelpers.Kernel.ACI_FullMapYFlow(ii, i)
-                                    CritY = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(CritY, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)
+                                    CritY = MainForm.ucFlow.Convert(CritY, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)
                                 Else
                                     CritY = -2000000000
                                 End If
@@ -188,21 +188,21 @@ Partial Public Class CurvePrintForm
         frmSettingsdlg.ShowDialog(Me)
         ' The user message is always replaced, even with an empty string. An empty title keeps the
         ' current one.
-        lblUserMsg.Text = PlotHelpers.Options.UserMsg
-        If PlotHelpers.Options.TitleStr <> "" Then lblTitle.Text = PlotHelpers.Options.TitleStr
+        lblUserMsg.Text = PlotHelpers.Options.Subtitle
+        If PlotHelpers.Options.Title <> "" Then lblTitle.Text = PlotHelpers.Options.Title
 
-        If PlotHelpers.Options.Limit Then
-            Dim MaxY As Single = PlotHelpers.Options.MaxY
-            Dim MinY As Single = PlotHelpers.Options.MinY
-            Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+        If PlotHelpers.Options.ShowMarkers Then
+            Dim MaxY As Single = PlotHelpers.Options.LineWidth
+            Dim MinY As Single = PlotHelpers.Options.MarkerSize
+            Select Case MainForm.tabCurves.SelectedIndex
                 Case 0, 2
                     ' The option limits are held in HP or MMscfd and are shown in the user's
                     ' units.
-                    MaxY = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(MaxY, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit)
-                    MinY = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(MinY, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit)
+                    MaxY = MainForm.ucFlow.Convert(MaxY, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit)
+                    MinY = MainForm.ucFlow.Convert(MinY, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit)
                 Case 1, 3
-                    MaxY = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(MaxY, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)
-                    MinY = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(MinY, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)
+                    MaxY = MainForm.ucFlow.Convert(MaxY, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)
+                    MinY = MainForm.ucFlow.Convert(MinY, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)
             End Select
             ' h is one fifth of the span, so the six labels run from top to bottom. For example, a
             ' minimum of 0 and a maximum of 100 give 100, 80, 60, 40, 20, 0.

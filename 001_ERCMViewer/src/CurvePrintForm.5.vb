@@ -31,28 +31,28 @@ Partial Public Class CurvePrintForm
         ' Open an unclipped curve.
         If Trim(_customPressures) <> "" Then
             ' Find corresponding record in named data range.
-            If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex < 2 Then
+            If MainForm.tabCurves.SelectedIndex < 2 Then
                 ' Outlet data.
                 pressure = Math.Max(Math.Min(CSng(_pendingVariant(_pageIndex)), PlotHelpers.Kernel.RangeInfo(1, 4)), PlotHelpers.Kernel.RangeInfo(1, 3))
                 lblOptCond.Text = "Pd=" & pressure & " " & PlotHelpers.FlowUnit & ", " &
-                    "Ts=" & AppForms.ScreenHost.GraphPanel.ucOptCond3.DisplayValue &
+                    "Ts=" & MainForm.ucOptCond3.DisplayValue &
                     " " & PlotHelpers.TemperatureLabel & ", " &
-                    AppForms.ScreenHost.GraphPanel.ucOptCond2.DisplayValue &
+                    MainForm.ucOptCond2.DisplayValue &
                     " rpm"
                 ' The clamped pressure is written back and the map recalculated before
                 ' RenderCurves below, so each page draws the curves for its own pressure.
-                AppForms.ScreenHost.GraphPanel.ucOptCond1.DisplayValue = pressure
+                MainForm.ucOptCond1.DisplayValue = pressure
                 PlotHelpers.Kernel.ACI_ChangeDischPressG(pressure, PlotHelpers.Kernel.NumberOfStages, False)
                 PlotHelpers.Kernel.ACI_CalcWholeMap(True)
             Else
                 ' Inlet data.
                 pressure = Math.Max(Math.Min(CSng(_pendingVariant(_pageIndex)), PlotHelpers.Kernel.RangeInfo(1, 2)), PlotHelpers.Kernel.RangeInfo(1, 1))
                 lblOptCond.Text = "Ps=" & pressure & " " & PlotHelpers.FlowUnit & ", " &
-                    "Ts=" & AppForms.ScreenHost.GraphPanel.ucOptCond3.DisplayValue &
+                    "Ts=" & MainForm.ucOptCond3.DisplayValue &
                     " " & PlotHelpers.TemperatureLabel & ", " &
-                    AppForms.ScreenHost.GraphPanel.ucOptCond2.DisplayValue &
+                    MainForm.ucOptCond2.DisplayValue &
                     " rpm"
-                AppForms.ScreenHost.GraphPanel.ucOptCond0.DisplayValue = pressure
+                MainForm.ucOptCond0.DisplayValue = pressure
                 PlotHelpers.Kernel.ACI_ChangeSuctPressG(pressure, 1, False)
                 PlotHelpers.Kernel.ACI_CalcWholeMap(False)
             End If
@@ -236,16 +236,16 @@ Partial Public Class CurvePrintForm
         converter.AtmPressure = PlotHelpers.Kernel.AtmPress
         ' Index 4 is rejected before anything else, so a pressure list is never collected for that
         ' tab.
-        If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex = 4 Then
+        If MainForm.tabCurves.SelectedIndex = 4 Then
             CType(msgBox, ACI_Message_Box.ACIMsgBox).Display("This feature is not available for Thumbnail curves.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
             Exit Sub
         End If
-        If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex < 2 Then
+        If MainForm.tabCurves.SelectedIndex < 2 Then
             sideName = "Discharge"
-            entry = AppForms.ScreenHost.GraphPanel.ucOptCond1.DisplayValue
+            entry = MainForm.ucOptCond1.DisplayValue
         Else
             sideName = "Suction"
-            entry = AppForms.ScreenHost.GraphPanel.ucOptCond0.DisplayValue
+            entry = MainForm.ucOptCond0.DisplayValue
         End If
         ' A previous list is offered again. It was stored with a leading ";", which the loop below
         ' strips.

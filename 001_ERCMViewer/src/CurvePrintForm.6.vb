@@ -58,10 +58,10 @@ Partial Public Class CurvePrintForm
 
         'Get the load step definitions
         sLoadSteps = ""
-        For idx = 0 To GraphPanel.lstLoadSteps.Items.Count - 1
+        For idx = 0 To MainForm.lstLoadSteps.Items.Count - 1
             ' "\line " is the RTF line-break control word, and its trailing space ends the control
             ' word, so each load step shows on its own line in the report.
-            sLoadSteps = sLoadSteps & GraphPanel.lstLoadSteps.Items(idx).ToString & "\line "
+            sLoadSteps = sLoadSteps & MainForm.lstLoadSteps.Items(idx).ToString & "\line "
         Next
         sReturn = sReturn.Replace("[LSDEF]", sLoadSteps)
 
@@ -103,14 +103,14 @@ Partial Public Class CurvePrintForm
         Result = New ACI_Message_Box.ACIMsgBox()
         ' Pending window messages are processed before the panel is captured for the clipboard.
         Application.DoEvents()
-        Clipboard.SetImage(PlotHelpers.CaptureControl(pnlPrintArea))
+        System.Windows.Forms.Clipboard.SetImage(PlotHelpers.CaptureControl(pnlPrintArea))
 
         Result.Display("Graph copied to Clipboard.",
                        MsgBoxStyle.OkOnly,
                        "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
     End Sub
 
-    Private Sub ShowPrintHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
+    Private Sub ShowPrintHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpMenuItem.Click
         Dim Result As ACI_Message_Box.ACIMsgBox
 
         Dim Msg As String
@@ -126,7 +126,7 @@ Partial Public Class CurvePrintForm
 
     End Sub
 #Region "Resizing"
-    Private Sub RedrawOnResize(sender As Object, e As EventArgs)
+    Private Sub RedrawOnResize(sender As Object, e As EventArgs) Handles Me.ResizeEnd
         If AutoSize = False Then
             ' Redraw only when the size really changed, so repeated resize events with the same
             ' size do not reallocate the bitmap.
@@ -153,7 +153,7 @@ Partial Public Class CurvePrintForm
         End If
     End Sub
 
-    Private Sub RedrawOnWindowStateChange(sender As Object, e As EventArgs)
+    Private Sub RedrawOnWindowStateChange(sender As Object, e As EventArgs) Handles Me.SizeChanged
         If AutoSize = False Then
             ' A minimized state is neither drawn nor recorded, so restoring to the state held
             ' before minimizing does not redraw.

@@ -7,35 +7,35 @@ Partial Public Class CurvePrintForm
     Private _gridPen As Pen
     Private _isPrinting As Boolean
 
-    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Select Case My.Forms.GraphPanel.tabCurves.SelectedIndex
+    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Select Case My.Forms.MainForm.tabCurves.SelectedIndex
             Case 0 'suction vs load
                 lblYAxisTitle.Text = "Load (" & PlotHelpers.PowerUnit & ")"
                 lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.FlowUnit & ")"
                 lblTitle.Text = "Suction vs Load"
-                lblOptCond.Text = "Pd=" & My.Forms.GraphPanel.ucOptCond1.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.GraphPanel.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.GraphPanel.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Pd=" & My.Forms.MainForm.ucOptCond1.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 1 'suction vs flow
                 lblYAxisTitle.Text = "Flow (" & PlotHelpers.FlowRateUnit & ")"
                 lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.FlowUnit & ")"
                 lblTitle.Text = "Suction vs Flow"
-                lblOptCond.Text = "Pd=" & My.Forms.GraphPanel.ucOptCond1.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.GraphPanel.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.GraphPanel.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Pd=" & My.Forms.MainForm.ucOptCond1.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 2 ' Discharge vs Load
                 lblYAxisTitle.Text = "Load (" & PlotHelpers.PowerUnit & ")"
                 lblXAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.FlowUnit & ")"
                 lblTitle.Text = "Discharge vs Load"
-                lblOptCond.Text = "Ps=" & My.Forms.GraphPanel.ucOptCond0.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.GraphPanel.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.GraphPanel.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Ps=" & My.Forms.MainForm.ucOptCond0.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 3 ' discharge vs flow
                 lblYAxisTitle.Text = "Flow (" & PlotHelpers.FlowRateUnit & ")"
                 lblXAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.FlowUnit & ")"
                 lblTitle.Text = "Discharge vs Flow"
-                lblOptCond.Text = "Ps=" & My.Forms.GraphPanel.ucOptCond0.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.GraphPanel.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.GraphPanel.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Ps=" & My.Forms.MainForm.ucOptCond0.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 4 ' Load Curves
                 lblYAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.FlowUnit & ")"
                 lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.FlowUnit & ")"
                 ' Requires a load step to be selected in lstLoadSteps. With none selected,
                 ' SelectedItem is Nothing and ToString throws.
-                lblTitle.Text = "Load Curves for Load Step " & My.Forms.GraphPanel.lstLoadSteps.SelectedItem.ToString
-                lblOptCond.Text = "Ts=" & My.Forms.GraphPanel.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.GraphPanel.ucOptCond2.DisplayValue & " rpm"
+                lblTitle.Text = "Load Curves for Load Step " & My.Forms.MainForm.lstLoadSteps.SelectedItem.ToString
+                lblOptCond.Text = "Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
         End Select
 
         Dim lblToUpdate As Label
@@ -43,16 +43,16 @@ Partial Public Class CurvePrintForm
         ' print panel. Both containers must hold a label for each name, or the cast result has no
         ' Text to read or set.
         For i = 0 To 5
-            lblToUpdate = CType(PlotHelpers.FindControlByName(My.Forms.GraphPanel.TabPage16, "lblYAxis" & i), Label)
+            lblToUpdate = CType(PlotHelpers.FindControlByName(My.Forms.MainForm.TabPage16, "lblYAxis" & i), Label)
             CType(PlotHelpers.FindControlByName(pnlPrintArea, "lblYAxis" & i), Label).Text = lblToUpdate.Text
-            lblToUpdate = CType(PlotHelpers.FindControlByName(My.Forms.GraphPanel.TabPage16, "lblXAxis" & i), Label)
+            lblToUpdate = CType(PlotHelpers.FindControlByName(My.Forms.MainForm.TabPage16, "lblXAxis" & i), Label)
             CType(PlotHelpers.FindControlByName(pnlPrintArea, "lblXAxis" & i), Label).Text = lblToUpdate.Text
         Next
-        lblUnclipped.Visible = My.Forms.GraphPanel.mnuNoClipCurves.Checked
+        lblUnclipped.Visible = My.Forms.MainForm.mnuNoClipCurves.Checked
         lblUnitName.Text = PlotHelpers.Kernel.UnitName
         ' Four-digit year, month abbreviation for the current culture, and two-digit day.
         lblDate.Text = Date.Now.ToString("yyyy-MMM-dd")
-        lblUserMsg.Text = PlotHelpers.Options.UserMessage
+        lblUserMsg.Text = PlotHelpers.Options.Subtitle
         WindowResizer.FindAllControls(Me)
         ' The bitmap takes the picture box size at load, after the resizer has scanned the
         ' controls. A later resize of the picture box does not resize this bitmap.
@@ -81,7 +81,7 @@ Partial Public Class CurvePrintForm
         Dim CurveNum As Integer
         ' Tabs 0 and 2 share curve 0 (load), tabs 1 and 3 share curve 1 (flow), and tab 4 is curve
         ' 2 (load-step curves). Any other index leaves CurveNum at 0.
-        Select Case My.Forms.GraphPanel.tabCurves.SelectedIndex
+        Select Case My.Forms.MainForm.tabCurves.SelectedIndex
             Case 0, 2
                 CurveNum = 0
             Case 1, 3
@@ -103,9 +103,9 @@ Partial Public Class CurvePrintForm
         ' On screen the shared chart routine draws the grid from pbCurves. When printing, this
         ' form's own chart routine is used instead.
         If _isPrinting = False Then 'not printing, so draw background
-            PlotHelpers.DrawPerformanceChart(gCurve, pbCurves, _gridPen, pFrontPen, gWidth, PlotHelpers.Options.ShowCurvePoints, PlotHelpers.Options.CurveLineWeight, True)
+            PlotHelpers.DrawPerformanceChart(gCurve, pbCurves, _gridPen, pFrontPen, gWidth, PlotHelpers.Options.IsEnabled, PlotHelpers.Options.Tension, True)
         Else
-            DrawPerformanceChart(gCurve, pFrontPen, gWidth, PlotHelpers.Options.ShowCurvePoints, PlotHelpers.Options.CurveLineWeight)
+            DrawPerformanceChart(gCurve, pFrontPen, gWidth, PlotHelpers.Options.IsEnabled, PlotHelpers.Options.Tension)
         End If
         Cursor = Cursors.Default
     End Sub

@@ -24,7 +24,7 @@ Public Class FixedPsPdForm
         Select Case PlotHelpers.Kernel.Special2StageMode
             Case 1
                 lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & _
-                                          Format(AppResources.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), _
+                                          Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), _
                                                                              UnitTypeEnum.TypePressure, _
                                                                              "psiG", _
                                                                              PlotHelpers.FlowUnit), _
@@ -32,7 +32,7 @@ Public Class FixedPsPdForm
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & _
-                                          Format(AppResources.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), _
+                                          Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), _
                                                                              UnitTypeEnum.TypeFlowRate, _
                                                                              "MMscfd", _
                                                                              PlotHelpers.FlowRateUnit), _
@@ -68,8 +68,8 @@ Public Class FixedPsPdForm
 
         ' The designer item sits at index 0, so combo index n is load step n and index 0 means
         ' every load step.
-        For I = 0 To AppResources.lstLoadSteps.Items.Count - 1
-            cmbLSSelection.Items.Add(AppResources.lstLoadSteps.Items(I))
+        For I = 0 To MainForm.lstLoadSteps.Items.Count - 1
+            cmbLSSelection.Items.Add(MainForm.lstLoadSteps.Items(I))
         Next
 
         ' Defaults to load step 1; this needs at least one entry in lstLoadSteps.
@@ -168,7 +168,7 @@ Public Class FixedPsPdForm
         'Collect the op condition temperatures from the ucOptCond controls for each stage.
         For K = 1 To ACIcc.NumberOfStages
             ' Stage K reads ucOptCond(K + 2), so stage 1 reads ucOptCond3.
-            MyUcs = CType(PlotHelpers.FindControlByName(AppResources.Panel8, "ucOptCond" & CStr(K + 2)), UnitConvert)
+            MyUcs = CType(PlotHelpers.FindControlByName(MainForm.Panel8, "ucOptCond" & CStr(K + 2)), UnitConvert)
             MyDataArray(K) = MyUcs.ReturnValue
         Next K
 

@@ -49,10 +49,10 @@ Public Class FlowMapForm
             Case 1
                 ' Only modes 1 and 2 set this text. Any other mode leaves lblSpecial2StgText
                 ' unchanged.
-                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(CSng(Kernel.StageInfo(1, 139)), UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
+                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(CSng(Kernel.StageInfo(1, 139)), UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
                 lblSpecial2StgText.Visible = True
             Case 2
-                lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(CSng(Kernel.StageInfo(1, 130)), UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
+                lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(MainForm.ucFlow.Convert(CSng(Kernel.StageInfo(1, 130)), UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
                 lblSpecial2StgText.Visible = True
         End Select
 
@@ -580,7 +580,7 @@ Public Class FlowMapForm
     Private Sub cmdCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
         Dim MsgB As New ACI_Message_Box.ACIMsgBox
         ' The whole form is captured, so the axis labels and legend are copied along with the map.
-        Clipboard.SetImage(CaptureControl(Me))
+        System.Windows.Forms.Clipboard.SetImage(CaptureControl(Me))
         MsgB.Display(LocalizedText.GetString("sPlotImgInClip"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
     End Sub
 #End Region

@@ -33,7 +33,7 @@ Partial Public Class GenerateTableForm
     Private _stageData As PlotHelpers.PerformanceData
 
 #Region " ProSim Thermo methods "
-    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ReDim _stageData.GridCells(9)
 
         _flashCalculator.FlashIsLLV = True

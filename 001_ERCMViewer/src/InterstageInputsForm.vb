@@ -71,12 +71,12 @@ Public Class InterstageInputsForm
 
             ' Column j of gridStages maps to column j + 1 here, because this grid has an extra
             ' units column.
-            For colIndex = 1 To AppForms.ScreenHost.GraphPanel.gridStages.Columns.Count - 1 'Stage Data Columns
+            For colIndex = 1 To MainForm.gridStages.Columns.Count - 1 'Stage Data Columns
                 ' The Copy loop stops at the first hidden stage column, so this visibility decides
                 ' what gets copied.
-                .Columns(colIndex + 1).Visible = AppForms.ScreenHost.GraphPanel.gridStages.Columns(colIndex).Visible 'Important...
-                For rowIndex = 0 To AppForms.ScreenHost.GraphPanel.gridStages.Rows.Count - 2
-                    .Item(colIndex + 1, rowIndex).Value = AppForms.ScreenHost.GraphPanel.gridStages.Item(colIndex, rowIndex).Value
+                .Columns(colIndex + 1).Visible = MainForm.gridStages.Columns(colIndex).Visible 'Important...
+                For rowIndex = 0 To MainForm.gridStages.Rows.Count - 2
+                    .Item(colIndex + 1, rowIndex).Value = MainForm.gridStages.Item(colIndex, rowIndex).Value
                 Next
             Next colIndex
 
@@ -103,7 +103,7 @@ Public Class InterstageInputsForm
 
             ' User point mode is on for the whole stage loop and turned off only after the last
             ' stage.
-            PlotHelpers.Kernel.NORLETEC_SetInUserPointMode(True)
+            PlotHelpers.Kernel.ACI_SetInUserPointMode(True)
             For stage = 1 To PlotHelpers.Kernel.NumberOfStages
                 ' Column stage + 1 holds the stage, because column 0 has the row titles and column
                 ' 1 the units.
@@ -111,33 +111,33 @@ Public Class InterstageInputsForm
                 ' Only a positive K is applied. A zero or negative entry leaves the kernel's
                 ' current K, and 1/K is never taken with zero.
                 If tempValue > 0 Then
-                    PlotHelpers.Kernel.NORLETEC_SetStageDataKValue(stage, CDbl(tempValue))
-                    PlotHelpers.Kernel.NORLETEC_SetStageDataInverseK(stage, 1 / tempValue)
-                    PlotHelpers.Kernel.NORLETEC_SetStageDataOneMinusInvK(stage, 1 - 1 / tempValue)
+                    PlotHelpers.Kernel.ACI_SetStageDataKValue(stage, CDbl(tempValue))
+                    PlotHelpers.Kernel.ACI_SetStageDataInverseK(stage, 1 / tempValue)
+                    PlotHelpers.Kernel.ACI_SetStageDataOneMinusInvK(stage, 1 - 1 / tempValue)
                 End If
 
                 ' Gage pressures are converted from the display unit to psiG before they go to the
                 ' kernel.
-                inputValue = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 0).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
-                PlotHelpers.Kernel.NORLETEC_ChangeSuctPressG(CDbl(inputValue), stage, True)
-                inputValue = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 1).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
-                PlotHelpers.Kernel.NORLETEC_ChangeDischPressG(CDbl(inputValue), stage, True)
-                inputValue = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 2).Value), UnitConversion.UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel, "deg F")
-                PlotHelpers.Kernel.NORLETEC_ChangeSuctTempF(CDbl(inputValue), stage, False)
-                inputValue = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 3).Value), UnitConversion.UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel, "deg F")
-                PlotHelpers.Kernel.NORLETEC_SetStageDataDischTempF(stage, CDbl(inputValue))
+                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 0).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+                PlotHelpers.Kernel.ACI_ChangeSuctPressG(CDbl(inputValue), stage, True)
+                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 1).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+                PlotHelpers.Kernel.ACI_ChangeDischPressG(CDbl(inputValue), stage, True)
+                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 2).Value), UnitConversion.UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel, "deg F")
+                PlotHelpers.Kernel.ACI_ChangeSuctTempF(CDbl(inputValue), stage, False)
+                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 3).Value), UnitConversion.UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel, "deg F")
+                PlotHelpers.Kernel.ACI_SetStageDataDischTempF(stage, CDbl(inputValue))
                 ' Rankine is Fahrenheit plus 459.67, e.g. 100 deg F gives 559.67 R.
-                PlotHelpers.Kernel.NORLETEC_SetStageDataDischTempR(stage, inputValue + 459.67)
+                PlotHelpers.Kernel.ACI_SetStageDataDischTempR(stage, inputValue + 459.67)
 
                 inputValue = PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 4).Value)
-                PlotHelpers.Kernel.NORLETEC_SetStageDataZs(stage, CDbl(inputValue))
+                PlotHelpers.Kernel.ACI_SetStageDataZs(stage, CDbl(inputValue))
 
                 inputValue = PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 5).Value)
-                PlotHelpers.Kernel.NORLETEC_SetStageDataZd(stage, CDbl(inputValue))
+                PlotHelpers.Kernel.ACI_SetStageDataZd(stage, CDbl(inputValue))
 
                 ' Recalculates after this stage's inputs are set, so the results read below
                 ' include them.
-                PlotHelpers.Kernel.NORLETEC_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+                PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
 
                 'Make the stuff to be displayed....readable...
                 .Item(stage + 1, 7).Value = Format(PlotHelpers.Kernel.StageInfo(stage, MW_StageInfo.iRp), "#0.0000")
@@ -154,14 +154,14 @@ Public Class InterstageInputsForm
                 tempValue = CSng(converter.Convert(tempValue, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
                 .Item(stage + 1, 10).Value = Format(tempValue, "#######0.00")
 
-                tempValue = CSng(PlotHelpers.Kernel.NORLETEC_CompressorFlow(stage))
+                tempValue = CSng(PlotHelpers.Kernel.ACI_FlowPerStage(stage))
                 tempValue = CSng(converter.Convert(tempValue, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
                 .Item(stage + 1, 11).Value = Format(tempValue, "#######0.00")
 
             Next
 
         End With
-        PlotHelpers.Kernel.NORLETEC_SetInUserPointMode(False)
+        PlotHelpers.Kernel.ACI_SetInUserPointMode(False)
 
     End Sub
 
@@ -170,12 +170,12 @@ Public Class InterstageInputsForm
     End Sub
 
     Private Sub cmdCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
-        Dim infoBox As NORLETEC_Message_Box.NORLETECMsgBox
+        Dim infoBox As ACI_Message_Box.ACIMsgBox
         Dim copyText As String
         Dim rowIndex As Integer
         Dim colIndex As Integer
 
-        infoBox = New NORLETEC_Message_Box.NORLETECMsgBox
+        infoBox = New ACI_Message_Box.ACIMsgBox
         copyText = ""
 
         With Grid
@@ -229,9 +229,9 @@ Public Class InterstageInputsForm
                 ' Only a positive saved K is put back, so a stage whose K was zero or negative at
                 ' load keeps whatever K the user applied.
                 If Me.originalGasK(stageIndex) > 0 Then
-                    .NORLETEC_SetStageDataKValue(stageIndex, Me.originalGasK(stageIndex))
-                    .NORLETEC_SetStageDataInverseK(stageIndex, 1 / Me.originalGasK(stageIndex))
-                    .NORLETEC_SetStageDataOneMinusInvK(stageIndex, 1 - 1 / Me.originalGasK(stageIndex))
+                    .ACI_SetStageDataKValue(stageIndex, Me.originalGasK(stageIndex))
+                    .ACI_SetStageDataInverseK(stageIndex, 1 / Me.originalGasK(stageIndex))
+                    .ACI_SetStageDataOneMinusInvK(stageIndex, 1 - 1 / Me.originalGasK(stageIndex))
                 End If
             Next
         End With

@@ -19,7 +19,7 @@ Public Class LicenseForm
     Private Sub cmdAccept_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAccept.Click
         Dim key As RegistryKey
         key =
-        Registry.CurrentUser.OpenSubKey("Software\NORLETEC's eRCM Viewer\", True)
+        Registry.CurrentUser.OpenSubKey("Software\ACI's eRCM Viewer\", True)
         key.SetValue("LicenseAccept", "1")
         key.Close()
         Me.Close()

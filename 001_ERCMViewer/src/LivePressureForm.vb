@@ -9,7 +9,7 @@ Public Class LivePressureForm
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '==========================================================================
 
-        Icon = AppForms.ScreenHost.GraphPanel.Icon
+        Icon = MainForm.Icon
 
         ' Stage 1 is always shown; rows above the kernel's stage count are hidden.
         lblStgPd2.Visible = PlotHelpers.Kernel.NumberOfStages >= 2
@@ -44,7 +44,7 @@ Public Class LivePressureForm
         '============================================================
 
         Dim oKernel As eRCM_Kernel.eRCM_KernelControl = PlotHelpers.Kernel
-        AppForms.ScreenHost.GraphPanel.GetOperatingCondition(AppForms.ScreenHost.GraphPanel.ucOptCond0)
+        MainForm.RecalculateLoadStep(MainForm.ucOptCond0)
 
         ' The force flag goes in before processing so the result reflects the current checkbox.
         If chkUseLivePressures.Checked = True Then

@@ -13,12 +13,12 @@ Partial Public Class LoadStepForm
 
     Private Sub PushLivePressuresToEngine()
         With PlotHelpers.Kernel
-            StageSuctionPressure1.ReturnValue = AppForms.ScreenHost.GraphPanel.ucOptCond0.ReturnValue
+            StageSuctionPressure1.ReturnValue = MainForm.ucOptCond0.ReturnValue
             ' The last stage's discharge control is loaded from ucOptCond1 before the loop below,
             ' so the loop sends that live value for the final stage. Controls named ucStgPd1 to
             ' ucStgPdN must exist on TabPage4 for every stage.
             Dim stageControl As UnitConvert = PlotHelpers.FindControlByName(TabPage4, "ucStgPd" & .NumberOfStages)
-            stageControl.ReturnValue = AppForms.ScreenHost.GraphPanel.ucOptCond1.ReturnValue
+            stageControl.ReturnValue = MainForm.ucOptCond1.ReturnValue
             ' Live pressures are forced only while they are processed and queried, and are cleared
             ' again before the point performance values are read.
             .SetForceLivePressures(1)
@@ -38,16 +38,16 @@ Partial Public Class LoadStepForm
 
             lblLoadStep.Text = .GetLivePressuresApparentLS()
             .SetForceLivePressures(0)
-            AppForms.ScreenHost.GraphPanel.ucLoad.ReturnValue = CSng(.ACI_SinglePointUnitBHP())
+            MainForm.ucLoad.ReturnValue = CSng(.ACI_SinglePointUnitBHP())
             ' Each secondary control mirrors its primary so both graph panels show the same load,
             ' flow and torque.
-            AppForms.ScreenHost.GraphPanel.ucLoad2.ReturnValue = AppForms.ScreenHost.GraphPanel.ucLoad.ReturnValue
-            AppForms.ScreenHost.GraphPanel.ucFlow.ReturnValue = CSng(.ACI_SinglePointUnitFlow())
-            AppForms.ScreenHost.GraphPanel.ucFlow2.ReturnValue = AppForms.ScreenHost.GraphPanel.ucFlow.ReturnValue
+            MainForm.ucLoad2.ReturnValue = MainForm.ucLoad.ReturnValue
+            MainForm.ucFlow.ReturnValue = CSng(.ACI_SinglePointUnitFlow())
+            MainForm.ucFlow2.ReturnValue = MainForm.ucFlow.ReturnValue
             ' The torque point is scaled by 100 for display, so 0.85 is shown as 85.
-            AppForms.ScreenHost.GraphPanel.ucTorque.ReturnValue = CSng(.ACI_TorquePoint(.ACI_SinglePointUnitBHP()) * 100)
-            AppForms.ScreenHost.GraphPanel.ucTorque2.ReturnValue = AppForms.ScreenHost.GraphPanel.ucTorque.ReturnValue
-            AppForms.ScreenHost.GraphPanel.RefreshDisplay(True)
+            MainForm.ucTorque.ReturnValue = CSng(.ACI_TorquePoint(.ACI_SinglePointUnitBHP()) * 100)
+            MainForm.ucTorque2.ReturnValue = MainForm.ucTorque.ReturnValue
+            MainForm.RefreshResults(True)
         End With
     End Sub
 
@@ -114,17 +114,17 @@ Partial Public Class LoadStepForm
     Private Sub OnAutoDriverMaxLoadChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ucAutoDriverMaxLoad.Leave
         ' A zero or negative entry is replaced by the default and is not sent to the kernel.
         If ucAutoDriverMaxLoad.ReturnValue <= 0.0F Then
-            ucAutoDriverMaxLoad.ReturnValue = AppForms.ScreenHost.GraphPanel.DefaultDriverMaxLoad
+            ucAutoDriverMaxLoad.ReturnValue = MainForm.temp_DriverMaxLoad
         Else
-            AppForms.ScreenHost.GraphPanel.ucMaxDriverLoad.ReturnValue = ucAutoDriverMaxLoad.ReturnValue
+            MainForm.ucMaxDriverLoad.ReturnValue = ucAutoDriverMaxLoad.ReturnValue
             PlotHelpers.Kernel.ACI_SetEngineDataDriverBHP(CDbl(ucAutoDriverMaxLoad.ReturnValue))
             ' The rated torque is set before the allowed load is found, because the allowed load
             ' at the current RPM is computed next. The input is scaled by 0.01, so 95 becomes
             ' 0.95.
-            PlotHelpers.Kernel.ACI_SetFrameRatedTorque(AppForms.ScreenHost.GraphPanel.ucOptCond9.ReturnValue * 0.01)
+            PlotHelpers.Kernel.ACI_SetFrameRatedTorque(MainForm.ucOptCond9.ReturnValue * 0.01)
             PlotHelpers.Kernel.ACI_SetFrameMaxAllowedBHP(PlotHelpers.Kernel.ACI_FindMaxAllowedBHP(PlotHelpers.Kernel.ACI_CurrentRPM()))
-            AppForms.ScreenHost.GraphPanel.ucMaxAllowedLoad.ReturnValue = CSng(PlotHelpers.Kernel.ACI_FrameMaxAllowedBHP())
-            AppForms.ScreenHost.GraphPanel.UpdateLoadLimits()
+            MainForm.ucMaxAllowedLoad.ReturnValue = CSng(PlotHelpers.Kernel.ACI_FrameMaxAllowedBHP())
+            MainForm.OnCurveMouseMove()
         End If
     End Sub
 
@@ -134,7 +134,7 @@ Partial Public Class LoadStepForm
             Dim msgBox As New ACI_Message_Box.ACIMsgBox()
             msgBox.Display("This feature is not available for 1-stage units.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
         Else
-            AppForms.ScreenHost.GraphPanel.tabPointPerf.SelectedIndex = 2
+            MainForm.tabPointPerf.SelectedIndex = 2
             PushLivePressuresToEngine()
         End If
     End Sub
@@ -157,10 +157,10 @@ Partial Public Class LoadStepForm
         End If
     End Sub
 
-    Private Sub OnExpressModeFormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+    Private Sub OnExpressModeFormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
         ' Closing this form unchecks the express mode menu item so that it matches the form's
         ' state.
-        AppForms.ScreenHost.GraphPanel.mnueRCMExpressMode.Checked = False
+        MainForm.mnueRCMExpressMode.Checked = False
     End Sub
 
     Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmbNextStepSafeNeighborhood.SelectedIndexChanged

@@ -22,24 +22,24 @@ Partial Public Class LoadStepForm
             .Columns(5).Width = .Width * 0.25
             'the following line adds the appropriate number of rows to the grid
             'based on the number of load steps
-            If Me.DataGridView1.Rows.Count <= 0 Then .Rows.Add(AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items.Count)
+            If Me.DataGridView1.Rows.Count <= 0 Then .Rows.Add(MainForm.lstLoadSteps.Items.Count)
             For j As Integer = 0 To .Rows.Count - 1
                 ' StepNames is indexed from 1, while the list items are indexed from 0.
                 .Item(1, j).Value = "[" & (j + 1) & "]:" & PlotHelpers.StepNames(j + 1)
-                .Item(1, j).ToolTipText = AppForms.ScreenHost.GraphPanel.lstLoadSteps.Items(j).ToString
+                .Item(1, j).ToolTipText = MainForm.lstLoadSteps.Items(j).ToString
             Next
         End With
         'finally, this part of startup accomplishes some
         'tab page mirroring
-        Me.cmbIncrements.Text = AppForms.ScreenHost.GraphPanel.cmbIncrements.Text
-        Me.cmbLSvsRPMMode.SelectedIndex = AppForms.ScreenHost.GraphPanel.cmbLSvsRPMMode.SelectedIndex
-        Me.cmbMaxLoadChng.Text = AppForms.ScreenHost.GraphPanel.cmbMaxLoadChng.Text
+        Me.cmbIncrements.Text = MainForm.cmbIncrements.Text
+        Me.cmbLSvsRPMMode.SelectedIndex = MainForm.cmbLSvsRPMMode.SelectedIndex
+        Me.cmbMaxLoadChng.Text = MainForm.cmbMaxLoadChng.Text
         ' Setting this index can raise HandleNextStepMethodChanged, so a recalculation may run
         ' here, before the stage fields and units below are set. If the mirrored index is 7 to 10,
         ' that handler shows its message and puts this box back to 0.
-        Me.cmbNxtLSBasedOn.SelectedIndex = AppForms.ScreenHost.GraphPanel.cmbNxtLSBasedOn.SelectedIndex
-        Me.cmbShutDownAvoidOpt.SelectedIndex = AppForms.ScreenHost.GraphPanel.cmbShutDownAvoidOpt.SelectedIndex
-        Me.ucLSvsRPMBlockSize.ReturnValue = AppForms.ScreenHost.GraphPanel.ucLSvsRPMBlockSize.ReturnValue
+        Me.cmbNxtLSBasedOn.SelectedIndex = MainForm.cmbNxtLSBasedOn.SelectedIndex
+        Me.cmbShutDownAvoidOpt.SelectedIndex = MainForm.cmbShutDownAvoidOpt.SelectedIndex
+        Me.ucLSvsRPMBlockSize.ReturnValue = MainForm.ucLSvsRPMBlockSize.ReturnValue
         ' This setting is not mirrored and always starts at its first entry.
         Me.cmbNextStepSafeNeighborhood.SelectedIndex = 0
         'logic to turn on/off stage pressure fields depending on number of stages
@@ -99,7 +99,7 @@ Partial Public Class LoadStepForm
         Me.ucMaxPd2.DisplayUnit = _pressureUnit
     End Sub
 
-    Private Sub HandleFormLoad(sender As Object, e As EventArgs)
+    Private Sub HandleFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Atmospheric pressure is pushed to all child controls before any display units are
         ' assigned.
         PlotHelpers.SetAtmPressureRecursive(Me, PlotHelpers.Kernel.AtmPress)
@@ -141,8 +141,8 @@ Partial Public Class LoadStepForm
 
                 ' The kernel arrays hold HP and MMscfd and are indexed from 1, so grid row j shows
                 ' step j + 1.
-                .Item(2, j).Value = Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.LoadArray(loadStep), UnitTypeEnum.TypePower, "HP", _powerUnit), "#######0.0")
-                .Item(3, j).Value = Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.FlowArray(loadStep), UnitTypeEnum.TypeFlowRate, "MMscfd", _flowUnit), "########0.000")
+                .Item(2, j).Value = Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.LoadArray(loadStep), UnitTypeEnum.TypePower, "HP", _powerUnit), "#######0.0")
+                .Item(3, j).Value = Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.FlowArray(loadStep), UnitTypeEnum.TypeFlowRate, "MMscfd", _flowUnit), "########0.000")
                 ' The overload check uses the kernel's HP value with a 0.5% tolerance, so the
                 ' display unit has no effect on it. For example, with MaxAllowedLoad 1000 HP a
                 ' step is flagged at 1005 HP or more.
@@ -209,7 +209,7 @@ Partial Public Class LoadStepForm
                 selStr += ControlChars.NewLine
             Next
         End With
-        Clipboard.SetText(selStr)
+        System.Windows.Forms.Clipboard.SetText(selStr)
         ACI_Message.Display("Table copied to Windows clipboard.", MsgBoxStyle.OkOnly, "Northwind")
     End Sub
 
@@ -304,14 +304,14 @@ Partial Public Class LoadStepForm
             ' Percent entries are passed as fractions, so entering 5 passes 0.05.
             .ACI_SetAutomationVariables(mNextLSBasedOn, CDbl(mfltIncrements / 100),
                                         CDbl(mfltMaxLoadChng / 100),
-                                        CDbl(AppForms.ScreenHost.GraphPanel.ucOptCond0.ReturnValue),
-                                        CDbl(AppForms.ScreenHost.GraphPanel.ucOptCond1.ReturnValue),
-                                        CDbl(AppForms.ScreenHost.GraphPanel.ucOptCond2.ReturnValue))
+                                        CDbl(MainForm.ucOptCond0.ReturnValue),
+                                        CDbl(MainForm.ucOptCond1.ReturnValue),
+                                        CDbl(MainForm.ucOptCond2.ReturnValue))
             'The following just sets a value that will be checked by the kernel after
             'next step up/down is calculated.
             .SetEnableNextStepSafeNeighborhood(cmbNextStepSafeNeighborhood.SelectedIndex)
             .BestLoadStep = .FindOptimalLoadStep(1, 0, -1)
-            lblIdealLS.Text = AppForms.ScreenHost.GraphPanel.LoadStepAsString(.BestLoadStep)
+            lblIdealLS.Text = MainForm.GetStepDisplayText(.BestLoadStep)
             .NSUandNSD(C_LSInit)
             ' Find speed range
             .ACI_FindSpeedRange()
@@ -350,7 +350,7 @@ Partial Public Class LoadStepForm
 
             'this tests if parameters has errors/warnings with the following:
             'and updates the vline text with this code added.
-            .ACI_SetOneVLineYErrors(.CurrentLoadStep, AppForms.ScreenHost.GraphPanel.gridPerfErrors.Tag)
+            .ACI_SetOneVLineYErrors(.CurrentLoadStep, MainForm.gridPerfErrors.Tag)
             .SetLoadUnloadModeforLSvsRPM(cmbLSvsRPMMode.SelectedIndex)
             .SetRPMBlockSizeforLSvsRPM(ucLSvsRPMBlockSize.ReturnValue)
             .FindLSVsSpeedSuggestion()
@@ -397,22 +397,22 @@ Partial Public Class LoadStepForm
             End Select
             '<>*<>***<>*<>***<>*<>***<>*<>***<>*<>***<>*<>***<>*<>***<>*<>***<>*<>*
             ' --- Results/Suggestions for 'Good' and 'Better' load steps
-            [lblCurrLS].Text = AppForms.ScreenHost.GraphPanel.LoadStepAsString(.CurrentLoadStep)
-            lblNSD.Text = AppForms.ScreenHost.GraphPanel.LoadStepAsString(.NextLoadStepDown)
+            [lblCurrLS].Text = MainForm.GetStepDisplayText(.CurrentLoadStep)
+            lblNSD.Text = MainForm.GetStepDisplayText(.NextLoadStepDown)
             lblNSDPercChange.Text = Format(.NextLSDownPercentChange, "####0.0")
-            lblNSU.Text = AppForms.ScreenHost.GraphPanel.LoadStepAsString(.NextLoadStepUp)
+            lblNSU.Text = MainForm.GetStepDisplayText(.NextLoadStepUp)
             lblNSUPercChange.Text = Format(.NextLSUpPercentChange, "####0.0")
             ' --- Update Data grid
             Me.RefreshGridRows()
             Me.UpdateOfflineSafePressures()
 
             ' --- Update Auto-Driver section ''
-            Me.StageSuctionPressure1.ReturnValue = AppForms.ScreenHost.GraphPanel.ucOptCond0.ReturnValue
+            Me.StageSuctionPressure1.ReturnValue = MainForm.ucOptCond0.ReturnValue
             ' The converter variable is reused here for the last stage's discharge field, which
             ' ConfigureGridColumns locks. A control named "ucStgPd" plus the stage count must
             ' exist on TabPage4, so the stage count must be 1 to 6.
             fUnitConversion = DirectCast(PlotHelpers.FindControlByName(TabPage4, "ucStgPd" & .NumberOfStages), UnitConversion.UnitConvert)
-            fUnitConversion.ReturnValue = AppForms.ScreenHost.GraphPanel.ucOptCond1.ReturnValue
+            fUnitConversion.ReturnValue = MainForm.ucOptCond1.ReturnValue
             ' This processes pending window messages before returning, so other event handlers can
             ' run at this point.
             Application.DoEvents()

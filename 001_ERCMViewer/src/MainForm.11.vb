@@ -946,7 +946,7 @@ Partial Public Class MainForm
 
             If mnuDisplaySafetyCushion.Checked Then CalculateCurves()
             If tabPointPerf.SelectedIndex = 8 Then UpdateStatusBarLabels()
-            If PlotHelpers.IsMetric = True Then PlotHelpers.Helpers.RefreshViewer()
+            If PlotHelpers.IsMetric = True Then PlotHelpers.Helpers.RunLoadStepCalculation()
             If suppressViewerRefresh = False Then RefreshViewer()
             For i = 1 To PlotHelpers.Kernel.NumberOfStages
                 lbl = PlotHelpers.FindControlByName(Panel8, "lblOptTs" & i)

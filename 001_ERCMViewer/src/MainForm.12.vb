@@ -23,7 +23,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 0).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 0).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 0).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 0).Value = _highPdText
+            gridPerfErrors.Item(1, 0).Value = _cylPressureErrors
             ErrorVal = ErrorVal Xor 1UL
         Else
             gridPerfErrors.Item(0, 0).Style.BackColor = gridPerfErrors.DefaultCellStyle.BackColor
@@ -36,7 +36,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 1).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 1).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 1).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 1).Value = _highTdText
+            gridPerfErrors.Item(1, 1).Value = _cylTempErrors
             ErrorVal = ErrorVal Xor 2UL
         Else
             gridPerfErrors.Item(0, 1).Style.BackColor = gridPerfErrors.DefaultCellStyle.BackColor
@@ -49,7 +49,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 2).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 2).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 2).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 2).Value = _lowVolEffText
+            gridPerfErrors.Item(1, 2).Value = _cylVolEffErrors
             ErrorVal = ErrorVal Xor 16UL
         Else
             gridPerfErrors.Item(0, 2).Style.BackColor = gridPerfErrors.DefaultCellStyle.BackColor
@@ -62,7 +62,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 3).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 3).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 3).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 3).Value = _lowPressRatioText
+            gridPerfErrors.Item(1, 3).Value = _stageRatioLowErrors
             ErrorVal = ErrorVal Xor 262144UL
         Else
             gridPerfErrors.Item(0, 3).Style.BackColor = gridPerfErrors.DefaultCellStyle.BackColor
@@ -75,7 +75,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 4).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 4).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 4).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 4).Value = _highPressRatioText
+            gridPerfErrors.Item(1, 4).Value = _stageRatioHighErrors
             ErrorVal = ErrorVal Xor 524288UL
         Else
             gridPerfErrors.Item(0, 4).Style.BackColor = gridPerfErrors.DefaultCellStyle.BackColor
@@ -90,7 +90,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 5).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 5).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 5).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 5).Value = _rodLoadsText
+            gridPerfErrors.Item(1, 5).Value = _throwOverloadErrors
             If (ErrorVal And 4UL) <> 0 Then
                 ErrorVal = ErrorVal Xor 4UL
             End If
@@ -109,7 +109,7 @@ Partial Public Class MainForm
             gridPerfErrors.Item(0, 6).Style.ForeColor = Color.Black
             gridPerfErrors.Item(1, 6).Style.BackColor = Color.Yellow
             gridPerfErrors.Item(1, 6).Style.ForeColor = Color.Black
-            gridPerfErrors.Item(1, 6).Value = _pinReversalText
+            gridPerfErrors.Item(1, 6).Value = _throwReversalErrors
             ErrorVal = ErrorVal Xor 2048UL
         Else
             gridPerfErrors.Item(0, 6).Style.BackColor = gridPerfErrors.DefaultCellStyle.BackColor

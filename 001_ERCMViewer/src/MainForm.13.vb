@@ -6,14 +6,14 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' A missing file is silently ignored. CurrentFileName is set first because OpenCurrentFile
+    ''' A missing file is silently ignored. CurrentFileName is set first because OpenViewerFile
     ''' takes no argument.
     ''' </summary>
     Private Sub LoadSettingsFile(ByVal strFileName As String)
         If File.Exists(strFileName) Then
             PlotHelpers.CurrentFileName = strFileName
             Dim sExt As String = Path.GetExtension(strFileName)
-            OpenCurrentFile()
+            OpenViewerFile()
         End If
     End Sub
 
@@ -263,6 +263,8 @@ Partial Public Class MainForm
         ' Bound 11 gives 12 entries, indexes 0 to 11.
         ReDim PlotHelpers.Options.sStages(11)
         ReDim PlotHelpers.Options.fGaugPSet(11)
+        ReDim PlotHelpers.Options.XValues(10)
+        ReDim PlotHelpers.Options.YValues(10)
     End Sub
 
     Private Sub InitializeGrids()
@@ -388,7 +390,7 @@ Partial Public Class MainForm
         cmbShutDownAvoidOpt.SelectedIndex = 0
     End Sub
 
-    Private Sub ShowWebsite(sender As Object, e As EventArgs) Handles pbACI.Click
+    Private Sub ShowWebsite(sender As Object, e As EventArgs) Handles NorletecPictureBox.Click
         ' Starting a URL opens it in the user's default browser.
         System.Diagnostics.Process.Start("http://www.vendor.example/")
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class MainForm
         Dim j As Integer
         Dim s As String
         Try
-            If PlotHelpers.Report.sOPCServerName = "" Or _isLoading Then
+            If PlotHelpers.Report.Name = "" Or _isLoading Then
                 If mnuActivateMonitoring.Checked Then mnuActivateMonitoring.Checked = False
                 Exit Sub 'Abort as no OPC server is set or the activation of live monitoring has previously failed and was not able to run
             End If
@@ -33,7 +33,7 @@ Partial Public Class MainForm
 
                 ' Only non-empty tags are added, so positions are packed. If only TitleText and
                 ' NoteText are set, Title is item 1, Note is item 2, and _sectorCounts(3) = 2.
-                With PlotHelpers.Report.oPointDetails
+                With PlotHelpers.Report.Labels
                     If .TitleText <> "" Then
                         iOpcItemCount += 1
                         sOPCItem(iOpcItemCount) = .TitleText
@@ -102,11 +102,11 @@ Partial Public Class MainForm
                     PlotHelpers.Converter.sOPCItem(j) = sOPCItem(j)
                 Next
 
-                PlotHelpers.Converter.sServerName = PlotHelpers.Report.sOPCServerName
+                PlotHelpers.Converter.sServerName = PlotHelpers.Report.Name
                 PlotHelpers.Converter.bActive = True
                 ' CInt throws on a non-numeric FooterText, and the Catch below then unchecks the
                 ' menu.
-                PlotHelpers.Converter.tUpdateRate = CInt(PlotHelpers.Report.oPointDetails.FooterText)
+                PlotHelpers.Converter.tUpdateRate = CInt(PlotHelpers.Report.Labels.FooterText)
 
                 If Not (PlotHelpers.Converter.bInitializeOpc()) Then 'Try to connect to the server 
                     ' A non-zero iOPCDFire is the item position that failed. It is matched back
@@ -149,7 +149,7 @@ Partial Public Class MainForm
                 SetMonitoringEnabled(True)
 
                 ' With an update rate of 1000 the timer fires every 1050 ms.
-                timerOPC.Interval = CInt(PlotHelpers.Report.oPointDetails.FooterText) + 50 'Make it slightly longer than the postcount collects data so I do not have thread locking issues
+                timerOPC.Interval = CInt(PlotHelpers.Report.Labels.FooterText) + 50 'Make it slightly longer than the postcount collects data so I do not have thread locking issues
                 timerOPC.Enabled = True
             Else
                 ' The timer is stopped before the connection is closed so no tick reads from a
@@ -187,14 +187,14 @@ Partial Public Class MainForm
                 Select Case iCount
                     ' Formatting before CSng rounds the value to the shown precision, so 12.345
                     ' becomes 12.3 and the load step rounds to a whole number.
-                    Case 1 : PlotHelpers.Bounds.dPs = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 2 : PlotHelpers.Bounds.dPd = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 3 : PlotHelpers.Bounds.dTs1 = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 4 : PlotHelpers.Bounds.dTs2 = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 5 : PlotHelpers.Bounds.iRPM = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0"))
-                    Case 6 : PlotHelpers.Bounds.iLoadStep = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "##0"))
-                    Case 7 : PlotHelpers.Bounds.dLoad = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 8 : PlotHelpers.Bounds.dFlow = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "####0.000"))
+                    Case 1 : PlotHelpers.Bounds.Left = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 2 : PlotHelpers.Bounds.Top = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 3 : PlotHelpers.Bounds.Right = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 4 : PlotHelpers.Bounds.Bottom = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 5 : PlotHelpers.Bounds.Width = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0"))
+                    Case 6 : PlotHelpers.Bounds.[Step] = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "##0"))
+                    Case 7 : PlotHelpers.Bounds.Scale = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 8 : PlotHelpers.Bounds.AxisOffset = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "####0.000"))
                     Case 9
                         Dim bOffline As Boolean = False
                         ' The unit counts as offline when the value is numeric 4 or when it
@@ -203,28 +203,28 @@ Partial Public Class MainForm
                             bOffline = (CInt(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount))) = 4)
                         End If
                         bOffline = bOffline Or CBool(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)))
-                        PlotHelpers.Bounds.bOfflineStatus = bOffline
-                    Case 10 : PlotHelpers.Bounds.dTorque = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#0.000"))
+                        PlotHelpers.Bounds.IsAuto = bOffline
+                    Case 10 : PlotHelpers.Bounds.Padding = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#0.000"))
                 End Select
                 'Update the conditon grid
-                ucOptCond0.DisplayValue = PlotHelpers.Bounds.dPs
-                ucOptCond1.DisplayValue = PlotHelpers.Bounds.dPd
-                ucOptCond2.DisplayValue = PlotHelpers.Bounds.iRPM
-                ucOptCond3.DisplayValue = PlotHelpers.Bounds.dTs1
+                ucOptCond0.DisplayValue = PlotHelpers.Bounds.Left
+                ucOptCond1.DisplayValue = PlotHelpers.Bounds.Top
+                ucOptCond2.DisplayValue = PlotHelpers.Bounds.Width
+                ucOptCond3.DisplayValue = PlotHelpers.Bounds.Right
                 If PlotHelpers.Kernel.NumberOfStages > 1 Then
-                    ucOptCond4.DisplayValue = PlotHelpers.Bounds.dTs2
+                    ucOptCond4.DisplayValue = PlotHelpers.Bounds.Bottom
                 End If
                 ' Torque is shown as a percentage, so 0.853 is displayed as 85.3.
-                ucOptCond9.DisplayValue = PlotHelpers.Bounds.dTorque * 100.0F
-                ucLoadInfo0.DisplayValue = PlotHelpers.Bounds.dLoad
-                ucLoadInfo1.DisplayValue = PlotHelpers.Bounds.dFlow
-                lblOPCLoadInfoCurrLS.Text = PlotHelpers.Bounds.iLoadStep
-                If PlotHelpers.Bounds.iLoadStep >= 1 And PlotHelpers.Bounds.iLoadStep <= PlotHelpers.Kernel.NumberOfLoadSteps Then
-                    Dim iLS As Integer = PlotHelpers.Bounds.iLoadStep
+                ucOptCond9.DisplayValue = PlotHelpers.Bounds.Padding * 100.0F
+                ucLoadInfo0.DisplayValue = PlotHelpers.Bounds.Scale
+                ucLoadInfo1.DisplayValue = PlotHelpers.Bounds.AxisOffset
+                lblOPCLoadInfoCurrLS.Text = PlotHelpers.Bounds.[Step]
+                If PlotHelpers.Bounds.[Step] >= 1 And PlotHelpers.Bounds.[Step] <= PlotHelpers.Kernel.NumberOfLoadSteps Then
+                    Dim iLS As Integer = PlotHelpers.Bounds.[Step]
                     Me.mnuLSSelectionManual.Checked = True
                     ' Only the first character of the first list entry is read. It tells whether
                     ' the list runs upward from 0 or 1 or downward from a higher step.
-                    Dim dDesiredLS As Single = PlotHelpers.ParseFloatOrZero(Left(lstLoadSteps.Items(0).ToString, 1))
+                    Dim dDesiredLS As Single = PlotHelpers.ParseFloatOrZero(Strings.Left(lstLoadSteps.Items(0).ToString, 1))
                     ' Upward list: first entry 1 and step 3 give index 2. Downward list: first
                     ' entry 5 and step 3 give index 2.
                     If dDesiredLS = 0 Or dDesiredLS = 1 Then
@@ -239,10 +239,10 @@ Partial Public Class MainForm
                 If txtOPCItemValue.Visible Then
                     ' Each value is right-aligned in 8 characters. Wider text keeps only its last
                     ' 8 characters, so 1,234.5000 shows as 234.5000.
-                    sData = sData & CStr(PlotHelpers.Converter.sOPCItem(_sectorCounts(iCount))) & ": " & Right(Space(8) & Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#,##0.0000"), 8) & vbNewLine
+                    sData = sData & CStr(PlotHelpers.Converter.sOPCItem(_sectorCounts(iCount))) & ": " & Strings.Right(Space(8) & Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#,##0.0000"), 8) & vbNewLine
                 End If
                 ' The label is shown while bOfflineStatus is False.
-                lblOffline.Visible = Not PlotHelpers.Bounds.bOfflineStatus
+                lblOffline.Visible = Not PlotHelpers.Bounds.IsAuto
             End If
         Next
 
@@ -281,7 +281,7 @@ Partial Public Class MainForm
     Private Sub FillDataRow()
         Dim iCount As Integer
 
-        With PlotHelpers.Report.oPointDetails
+        With PlotHelpers.Report.Labels
             PlotHelpers.LabelNames(1) = .TitleText
             PlotHelpers.LabelNames(2) = .SubtitleText
             PlotHelpers.LabelNames(3) = .NoteText
@@ -300,7 +300,7 @@ Partial Public Class MainForm
             PlotHelpers.LabelNames(ColumnPadding) = .HelpText
             ' Slot 11 holds the server name instead of a tag, and slots 12 to 20 are cleared so no
             ' earlier names remain.
-            PlotHelpers.LabelNames(11) = PlotHelpers.Report.sOPCServerName
+            PlotHelpers.LabelNames(11) = PlotHelpers.Report.Name
         End With
 
         For iCount = 12 To 20

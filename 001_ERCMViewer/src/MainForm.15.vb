@@ -418,7 +418,7 @@ Partial Public Class MainForm
         ' opens. The original tab is restored afterwards.
         tabPointPerf.SelectedIndex = 0
         Application.DoEvents()
-        AppForms.ScreenHost.frmUnitsMeasure.ShowDialog(Me)
+        SetUnitsForm.ShowDialog(Me)
 
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()

@@ -201,7 +201,7 @@ Partial Public Class MainForm
 
         ' Value names differ from the PlotHelpers property names, for example "ForceUnits" holds
         ' VolumeUnit. The pairing written here is the stored one.
-        With (Registry.CurrentUser.OpenSubKey("Software\NORLETEC's eRCM Viewer\", True))
+        With (Registry.CurrentUser.OpenSubKey("Software\ACI's eRCM Viewer\", True))
             .SetValue("PressureUnits", PlotHelpers.FlowUnit)
             .SetValue("TempUnits", PlotHelpers.TemperatureLabel)
             .SetValue("PowerUnits", PlotHelpers.PowerUnit)

@@ -35,7 +35,7 @@ Partial Public Class MainForm
             ' the tab strip.
             e.Cancel = True
             Dim img As Image = Nothing
-            msg.Display(PlotHelpers.LocalizedStrings.GetString("sViewPointPerfDenied"), 0, "Northwind's eRCM Viewer", "", PlotHelpers.LocalizedStrings.GetString("sOk"), "", img, Nothing)
+            msg.Display(PlotHelpers.LocalizedText.GetString("sViewPointPerfDenied"), 0, "Northwind's eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", img, Nothing)
         End If
     End Sub
 

@@ -155,7 +155,7 @@ Partial Public Class MainForm
                     Next
                     ' imgThumbnail is the image DrawCrosshair(True) repaints from, to erase an
                     ' earlier crosshair.
-                    imgThumbnail = CType(imgLast.Clone, System.Drawing.Bitmap)
+                    imgThumbnail = CType(N90CurvePic.Clone, System.Drawing.Bitmap)
                     DrawCrosshair(False)
                     Exit Sub
                 End If
@@ -173,8 +173,8 @@ Partial Public Class MainForm
                 ' With the full map active, the kernel's flow limits are overwritten and then read
                 ' back, so the labels show what the kernel stored.
                 If _fullMapActive Then
-                    SFA.ACI_SetFullMap(7, 0, UpscaleToReachFlowRate)
-                    SFA.ACI_SetFullMap(6, 0, UpscaleToReachFlowRate2)
+                    SFA.ACI_SetFullMap(7, 0, sngYAxisMax)
+                    SFA.ACI_SetFullMap(6, 0, sngYAxisMin)
                     nFlowMax = SFA.ACI_FullMap(7, 0)
                     nFlowMin = SFA.ACI_FullMap(6, 0)
                 End If
@@ -189,8 +189,8 @@ Partial Public Class MainForm
 
                 ' The load limits are overwritten with the same two values as the flow limits.
                 If _fullMapActive Then
-                    SFA.ACI_SetFullMap(5, 0, UpscaleToReachFlowRate)
-                    SFA.ACI_SetFullMap(4, 0, UpscaleToReachFlowRate2)
+                    SFA.ACI_SetFullMap(5, 0, sngYAxisMax)
+                    SFA.ACI_SetFullMap(4, 0, sngYAxisMin)
                     nLoadMax = SFA.ACI_FullMap(5, 0)
                     nLoadMin = SFA.ACI_FullMap(4, 0)
                 End If
@@ -297,7 +297,7 @@ Partial Public Class MainForm
                 End If
                 ucItem.Tag = ""
             Next
-            imgThumbnail = CType(imgLast.Clone, System.Drawing.Bitmap)
+            imgThumbnail = CType(N90CurvePic.Clone, System.Drawing.Bitmap)
             ' While smearing, no crosshair is drawn, so the overlaid curves are not marked.
             If Not _curveSmearEnabled Then DrawCrosshair(False)
             pbCurves.Refresh()

@@ -20,7 +20,7 @@ Partial Class MainForm
             ' wrong or cancelled entry leaves it False.
             PlotHelpers.IsDirty = False
             shiftClickCount = 0
-            Dim box As New NORLETEC_Message_Box.NORLETECInputBox
+            Dim box As New ACI_Message_Box.ACIInputBox
             Dim seed As String = "0000xxh"
             Dim code As String = ""
             Dim i, digit As Integer
@@ -38,7 +38,7 @@ Partial Class MainForm
                 code &= CStr(digit)
             Next
             If String.Equals(box.Display("????????", "???????", "Ok", "", Nothing, Nothing, False), code) Then
-                Dim notice As New NORLETEC_Message_Box.NORLETECMsgBox
+                Dim notice As New ACI_Message_Box.ACIMsgBox
                 notice.Display("Developer access granted.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
                 PlotHelpers.IsDirty = True
             End If
@@ -62,7 +62,7 @@ Partial Class MainForm
 
 #Region "Toolbar items"
     Private Sub ShowVerifierMessage(sender As System.Object, e As System.EventArgs) Handles lblVerifiedCurves.Click
-        Dim dlg As New NORLETEC_Message_Box.NORLETECMsgBox
+        Dim dlg As New ACI_Message_Box.ACIMsgBox
         Dim msgText As String
         msgText = "Message from person who verified curves:" & vbCrLf & vbCrLf : msgText = msgText & strLoadCurveVerified
         dlg.Display(msgText, MsgBoxStyle.OkOnly, "NORLETEC's eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
@@ -89,7 +89,7 @@ Partial Class MainForm
     Private Sub OnStagesDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuMaintainInterstage.Click
         ' Interstage data needs at least two stages, so single-stage models only get a notice.
         If PlotHelpers.Kernel.NumberOfStages = 1 Then
-            Dim notice As NORLETEC_Message_Box.NORLETECMsgBox = New NORLETEC_Message_Box.NORLETECMsgBox
+            Dim notice As ACI_Message_Box.ACIMsgBox = New ACI_Message_Box.ACIMsgBox
             notice.Display(PlotHelpers.LocalizedText.GetString("sNotForSingStg"), MsgBoxStyle.OkOnly, "NORLETEC's eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
         Else
             Dim dlg As New StagesDialog
@@ -198,12 +198,12 @@ Partial Class MainForm
             Dim frm As New CrankAnalysisForm
             ' The graph target must be set before CalcSinglePoint so the point is calculated with
             ' cylinder data, and cleared with -1 after the dialog closes.
-            PlotHelpers.Kernel.NORLETEC_SetCylinderToGraph(1)
-            PlotHelpers.Kernel.NORLETEC_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+            PlotHelpers.Kernel.ACI_SetCylinderToGraph(1)
+            PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
             ' The list index is 0-based and step numbers are 1-based, so index 0 is step 1.
-            frm.StepNum = lstLoadSteps.SelectedIndex + 1
+            frm.loadStepId = lstLoadSteps.SelectedIndex + 1
             frm.ShowDialog(Me)
-            PlotHelpers.Kernel.NORLETEC_SetCylinderToGraph(-1)
+            PlotHelpers.Kernel.ACI_SetCylinderToGraph(-1)
             If PlotHelpers.HasData Then
                 ApplyUnitSettings()
                 PlotHelpers.HasData = False
@@ -216,18 +216,18 @@ Partial Class MainForm
             If PlotHelpers.Kernel.OEMID = enumMfg.sfAPI_618 Or PlotHelpers.Kernel.OEMID = enumMfg.sfMariemont Then Exit Sub
             ' Both ends need a positive actual pressure ratio and the frame a non-zero connecting
             ' rod length, or there is nothing to plot.
-            If PlotHelpers.Kernel.ThrowInfo(enumInfoSetting.sfCrankEnd, enumInfoKW.sfActualPR) <= 0 Or PlotHelpers.Kernel.ThrowInfo(enumInfoSetting.sfHeadEnd, enumInfoKW.sfActualPR) <= 0 Or PlotHelpers.Kernel.NORLETEC_FrameConnRodLength() = 0 Then Exit Sub
+            If PlotHelpers.Kernel.ThrowInfo(enumInfoSetting.sfCrankEnd, enumInfoKW.sfActualPR) <= 0 Or PlotHelpers.Kernel.ThrowInfo(enumInfoSetting.sfHeadEnd, enumInfoKW.sfActualPR) <= 0 Or PlotHelpers.Kernel.ACI_FrameConnRodLength() = 0 Then Exit Sub
             Dim frm As RawDataSettings = New RawDataSettings
-            PlotHelpers.Kernel.NORLETEC_SetNRL_Resolution(1)  ' single points are always calculated at 1 degree
-            PlotHelpers.Kernel.NORLETEC_SetThrowToGraph(1)   ' forces the kernel to analyze and store load and dAP at each degree
-            PlotHelpers.Kernel.NORLETEC_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+            PlotHelpers.Kernel.ACI_SetNRL_Resolution(1)  ' single points are always calculated at 1 degree
+            PlotHelpers.Kernel.ACI_SetThrowToGraph(1)   ' forces the kernel to analyze and store load and dAP at each degree
+            PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
             frm.StepNum = lstLoadSteps.SelectedIndex + 1
             frm.CurrentCurvePoint = 1&
             frm.ShowDialog(Me)
-            PlotHelpers.Kernel.NORLETEC_SetThrowToGraph(-1)
+            PlotHelpers.Kernel.ACI_SetThrowToGraph(-1)
             ' The user's pin-reversal resolution is restored only after the dialog closes, because
             ' the dialog reads the 1-degree data.
-            PlotHelpers.Kernel.NORLETEC_SetNRL_Resolution(PlotHelpers.Kernel.NORLETEC_PinRevUserDegree)
+            PlotHelpers.Kernel.ACI_SetNRL_Resolution(PlotHelpers.Kernel.ACI_PinRevUserDegree)
             If PlotHelpers.HasData Then
                 ApplyUnitSettings()
                 PlotHelpers.HasData = False
@@ -278,13 +278,13 @@ Partial Class MainForm
 
     Private Sub ShowFileInfo(sender As System.Object, e As System.EventArgs) Handles mnuFileInfo.Click
         Dim strFileDetails, strGasMethod As String
-        Dim infoBox As New NORLETEC_Message_Box.NORLETECMsgBox
+        Dim infoBox As New ACI_Message_Box.ACIMsgBox
 
         If PlotHelpers.CurrentFileName <> "" Then
             With PlotHelpers.Kernel
                 ' An empty result from SafeDir means no details box is shown. A non-empty result
                 ' is only a check and is overwritten on the next line.
-                strFileDetails = .NORLETEC_SafeDir(PlotHelpers.CurrentFileName, 0)
+                strFileDetails = .ACI_SafeDir(PlotHelpers.CurrentFileName, 0)
                 If strFileDetails <> "" Then
                     strFileDetails = "Date Created: " & .DateViewerFileCreated & vbCrLf
                     strFileDetails = strFileDetails & "    Created by: " & .UsersName & vbCrLf & vbCrLf

@@ -398,7 +398,7 @@ Partial Public Class MainForm
 	Private Sub CopyScreenToClipboard(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCaptureViewerWindow.Click
 		Dim myMsgBox = New ACIMsgBox
 		Application.DoEvents()		 'Let it repaint before capture
-		Clipboard.SetImage(PlotHelpers.CaptureControl(Me))
+		System.Windows.Forms.Clipboard.SetImage(PlotHelpers.CaptureControl(Me))
 		myMsgBox.Display(PlotHelpers.LocalizedText.GetString("sViewerScreenCaptured"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
 	End Sub
 

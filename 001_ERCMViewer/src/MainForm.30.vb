@@ -435,7 +435,7 @@ Partial Public Class MainForm
             If Not (Me.Width = mWidth And Me.Height = mHeight) Then
                 mWidth = Me.Width
                 mHeight = Me.Height
-                LayoutHelper.ScaleFonts(Me, 0F)
+                LayoutHelper.ResizeForm(Me, 0F)
                 ' A new bitmap at the picture box's current size replaces the old image, and the
                 ' Graphics object is rebuilt on it. Drawing through the old one would keep the old
                 ' dimensions.
@@ -455,7 +455,7 @@ Partial Public Class MainForm
                     ' Panel3 grows by the label height, the picture height and the span from
                     ' picture top to label bottom, e.g. 20 + 40 + (100 - 60) = 100 pixels. This is
                     ' added on every redraw while Express mode is checked.
-                    Panel3.Height += lblVerifiedCurves.Height + AciPictureBox.Height + (lblVerifiedCurves.Bottom - AciPictureBox.Top)
+                    Panel3.Height += lblVerifiedCurves.Height + NorletecPictureBox.Height + (lblVerifiedCurves.Bottom - NorletecPictureBox.Top)
                 End If
 
             End If
@@ -473,7 +473,7 @@ Partial Public Class MainForm
             If Not (w = Me.WindowState) And Not Me.WindowState = FormWindowState.Minimized Then
                 w = Me.WindowState
 
-                LayoutHelper.ScaleFonts(Me, 0F)
+                LayoutHelper.ResizeForm(Me, 0F)
                 N90CurvePic = New Bitmap(pbCurves.Width, pbCurves.Height)
                 pbCurves.Image = N90CurvePic
                 _curveGraphics = Graphics.FromImage(N90CurvePic)
@@ -485,7 +485,7 @@ Partial Public Class MainForm
                 RenderCurves(True, False)
 
                 If mnueRCMExpressMode.Checked Then
-                    Panel3.Height += lblVerifiedCurves.Height + AciPictureBox.Height + (lblVerifiedCurves.Bottom - AciPictureBox.Top)
+                    Panel3.Height += lblVerifiedCurves.Height + NorletecPictureBox.Height + (lblVerifiedCurves.Bottom - NorletecPictureBox.Top)
                 End If
 
             End If

@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Xml
 Imports UnitConversion
-Imports UnitConversion.UnitTypeEnum
 Imports ACI_Message_Box
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
@@ -182,11 +181,11 @@ Partial Public Class MainForm
                 CompressorReportsXML.WriteAttributeString("CrossHeadMass", Format(0, "#########0.0"))
                 CompressorReportsXML.WriteAttributeString("PisRodMass", Format(0, "#########0.0"))
             ElseIf .ThrowInfo([Throw], 22) = .ThrowInfo([Throw], 23) Then
-                CompressorReportsXML.WriteAttributeString("CrossHeadMass", Format(convert.Convert(.ThrowInfo([Throw], 23), TypeMass, "lb", MassUnits), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("CrossHeadMass", Format(convert.Convert(.ThrowInfo([Throw], 23), UnitTypeEnum.TypeMass, "lb", MassUnits), "#########0.0"))
                 CompressorReportsXML.WriteAttributeString("PisRodMass", Format(0, "#########0.0"))
             ElseIf .ThrowInfo([Throw], 23) > .ThrowInfo([Throw], 22) Then
-                CompressorReportsXML.WriteAttributeString("CrossHeadMass", Format(convert.Convert(.ThrowInfo([Throw], 23) - .ThrowInfo([Throw], 22), TypeMass, "lb", MassUnits), "#########0.0"))
-                CompressorReportsXML.WriteAttributeString("PisRodMass", Format(convert.Convert(.ThrowInfo([Throw], 22), TypeMass, "lb", MassUnits), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("CrossHeadMass", Format(convert.Convert(.ThrowInfo([Throw], 23) - .ThrowInfo([Throw], 22), UnitTypeEnum.TypeMass, "lb", MassUnits), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("PisRodMass", Format(convert.Convert(.ThrowInfo([Throw], 22), UnitTypeEnum.TypeMass, "lb", MassUnits), "#########0.0"))
             Else
                 CompressorReportsXML.WriteAttributeString("CrossHeadMass", Format(0, "#########0.0"))
                 CompressorReportsXML.WriteAttributeString("PisRodMass", Format(0, "#########0.0"))
@@ -195,23 +194,23 @@ Partial Public Class MainForm
             ' fall back to indexes 12 and 11, so tension and compression always come from the same
             ' pair.
             If .ThrowInfo([Throw], 15) > 0 And .ThrowInfo([Throw], 16) > 0 Then
-                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 16), TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
-                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 15), TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 16), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 15), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
             Else
-                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 12), TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
-                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 11), TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 12), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 11), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
             End If
 
 
-            CompressorReportsXML.WriteAttributeString("HE_TailRodDiam", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 19), TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
-            CompressorReportsXML.WriteAttributeString("CE_RodDiam", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 19), TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
-            CompressorReportsXML.WriteAttributeString("LenConRod", Format(convert.Convert(.ConnRodLen, TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
-            CompressorReportsXML.WriteAttributeString("Stroke", Format(convert.Convert(.Stroke, TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
-            CompressorReportsXML.WriteAttributeString("CE_Bore", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 18), TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
-            CompressorReportsXML.WriteAttributeString("HE_Bore", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 18), TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
+            CompressorReportsXML.WriteAttributeString("HE_TailRodDiam", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 19), UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
+            CompressorReportsXML.WriteAttributeString("CE_RodDiam", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 19), UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
+            CompressorReportsXML.WriteAttributeString("LenConRod", Format(convert.Convert(.ConnRodLen, UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
+            CompressorReportsXML.WriteAttributeString("Stroke", Format(convert.Convert(.Stroke, UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
+            CompressorReportsXML.WriteAttributeString("CE_Bore", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 18), UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
+            CompressorReportsXML.WriteAttributeString("HE_Bore", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 18), UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
             ' Working pressures are gauge values, converted from psiG to the selected gauge unit.
-            CompressorReportsXML.WriteAttributeString("CE_MWP", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 24), TypePressure, "psiG", PlotHelpers.FlowUnit), "#########0.0"))
-            CompressorReportsXML.WriteAttributeString("HE_MWP", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 24), TypePressure, "psiG", PlotHelpers.FlowUnit), "#########0.0"))
+            CompressorReportsXML.WriteAttributeString("CE_MWP", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 24), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#########0.0"))
+            CompressorReportsXML.WriteAttributeString("HE_MWP", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 24), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#########0.0"))
             ' Stage is written raw, with no unit conversion.
             CompressorReportsXML.WriteAttributeString("CE_Stage", .CECylinderInfo(CE_CylinderNum, 17))
             CompressorReportsXML.WriteAttributeString("HE_Stage", .HECylinderInfo(HE_CylinderNum, 17))
@@ -240,9 +239,9 @@ Partial Public Class MainForm
             End If
             CompressorReportsXML.WriteAttributeString("RelHumidityPerc", .RelativeHumidity)
             ' Base temperature is held in deg R and exported in the single-letter unit set above.
-            CompressorReportsXML.WriteAttributeString("BaseTemp", Format(convert.Convert(.ACI_FrameBaseTempRForFlow, TypeTemperature, "deg R", PlotHelpers.TemperatureLabel), "########0.0"))
-            CompressorReportsXML.WriteAttributeString("BasePressABS", Format(convert.Convert(.ACI_FrameBasePressAbsForFlow, TypeAbsPressure, "psiA", TempPressUnit), "########0.00"))
-            CompressorReportsXML.WriteAttributeString("AtmPressABS", Format(convert.Convert(.AtmPress, TypeAbsPressure, "psiA", TempPressUnit), "########0.00"))
+            CompressorReportsXML.WriteAttributeString("BaseTemp", Format(convert.Convert(.ACI_FrameBaseTempRForFlow, UnitTypeEnum.TypeTemperature, "deg R", PlotHelpers.TemperatureLabel), "########0.0"))
+            CompressorReportsXML.WriteAttributeString("BasePressABS", Format(convert.Convert(.ACI_FrameBasePressAbsForFlow, UnitTypeEnum.TypeAbsPressure, "psiA", TempPressUnit), "########0.00"))
+            CompressorReportsXML.WriteAttributeString("AtmPressABS", Format(convert.Convert(.AtmPress, UnitTypeEnum.TypeAbsPressure, "psiA", TempPressUnit), "########0.00"))
             ' Percent to fraction, so 95 is written as 0.95.
             CompressorReportsXML.WriteAttributeString("MechEff", .MechanicalEfficiency * 0.01)
             OKFlag = True
@@ -275,9 +274,9 @@ Partial Public Class MainForm
                 Case Else
                     CompressorReportsXML.WriteAttributeString("RLoadMethod", 2)  'Default value for rod load method.
             End Select
-            CompressorReportsXML.WriteAttributeString("AuxLoad", Format(convert.Convert(.Auxload, TypePower, "HP", PlotHelpers.PowerUnit), "#######0.0"))
+            CompressorReportsXML.WriteAttributeString("AuxLoad", Format(convert.Convert(.Auxload, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit), "#######0.0"))
             CompressorReportsXML.WriteAttributeString("RatedSpeed", .RatedSpeed)
-            CompressorReportsXML.WriteAttributeString("RatedLoad", Format(convert.Convert(.RatedLoad, TypePower, "HP", PlotHelpers.PowerUnit), "#######0.0"))
+            CompressorReportsXML.WriteAttributeString("RatedLoad", Format(convert.Convert(.RatedLoad, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit), "#######0.0"))
             CompressorReportsXML.WriteAttributeString("NumLoadSteps", .NumberOfLoadSteps)
             CompressorReportsXML.WriteAttributeString("NumThrows", .NumberOfThrows)
             CompressorReportsXML.WriteAttributeString("NumCyls", .NumberOfCylinders)

@@ -133,7 +133,7 @@ Partial Public Class MainForm
         Dim MessageBox As New ACIMsgBox
         ' Clipboard.SetText throws on an empty string, so an empty tooltip copies nothing.
         If ToolTip1.GetToolTip(Label11) = "" Then Exit Sub
-        Clipboard.SetText(ToolTip1.GetToolTip(Label11))
+        System.Windows.Forms.Clipboard.SetText(ToolTip1.GetToolTip(Label11))
         Label11.BackColor = Color.LightYellow
         ' The label is repainted explicitly because the 50 ms Sleep blocks the UI thread and the
         ' flash would otherwise never be drawn.
@@ -147,7 +147,7 @@ Partial Public Class MainForm
     Private Sub OnCopyLabel16Click(sender As Object, e As System.EventArgs) Handles Label16.DoubleClick
         Dim MessageBox As New ACIMsgBox
         If ToolTip1.GetToolTip(Label16) = "" Then Exit Sub
-        Clipboard.SetText(ToolTip1.GetToolTip(Label16))
+        System.Windows.Forms.Clipboard.SetText(ToolTip1.GetToolTip(Label16))
         Label16.BackColor = Color.LightYellow
         Label16.Refresh()
         Threading.Thread.Sleep(50)

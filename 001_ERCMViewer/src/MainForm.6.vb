@@ -380,7 +380,7 @@ Public Partial Class MainForm
 
             ACI_Message_Box.ACIMsgBox.SetCompany(ACI_Message_Box.ACIMsgBox.CompanyList.ACI)
 
-            srtCurrentTitle = Me.Text
+            _defaultCaption = Me.Text
             Dim rststry As RegistryKey
             ' This key is opened read-only and must exist, or GetValue throws.
             rststry = Registry.CurrentUser.OpenSubKey("Software\ACI's eRCM Viewer\")
@@ -423,9 +423,9 @@ Public Partial Class MainForm
             LoadUnitSettings()
 
             'Create picture box bitmap
-            PlotLine = New Bitmap(pbCurves.Width, pbCurves.Height)
-            pbCurves.Image = PlotLine
-            _curveGraphics = Graphics.FromImage(PlotLine)
+            N90CurvePic = New Bitmap(pbCurves.Width, pbCurves.Height)
+            pbCurves.Image = N90CurvePic
+            _curveGraphics = Graphics.FromImage(N90CurvePic)
             _curveGraphics.Clear(Color.White)
             _curveGraphics.SmoothingMode = SmoothingMode.HighQuality
             _curveGraphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
@@ -455,34 +455,34 @@ Public Partial Class MainForm
             FirstLoad.Show()
             FirstLoad.Close()
 
-            PlotHelpers.Options.FlowControl = 0
-            PlotHelpers.Options.Throws = 6
-            PlotHelpers.Options.GetLSDatafromFile = True
-            PlotHelpers.Options.RawSelectData = ""
-            PlotHelpers.Options.OriginalSelectData = ""
+            PlotHelpers.Options.SeriesId = 0
+            PlotHelpers.Options.SortOrder = 6
+            PlotHelpers.Options.IsEnabled = True
+            PlotHelpers.Options.Title = ""
+            PlotHelpers.Options.Subtitle = ""
 
-            PlotHelpers.Options.CompCalcSGLimit = -999999
-            PlotHelpers.Options.StopMs = False
+            PlotHelpers.Options.LineStyle = -999999
+            PlotHelpers.Options.ShowMarkers = False
 
-            PlotHelpers.Options.StageFColor = System.Drawing.Color.Black
-            PlotHelpers.Options.CalcAverages = False
+            PlotHelpers.Options.LineColor = System.Drawing.Color.Black
+            PlotHelpers.Options.IsStageSeries = False
 
-            PlotHelpers.Options.LocalHelpView = False
-            PlotHelpers.Options.mnuTrendsChecked = False
-            PlotHelpers.Options.FDeltaStep = 0.1
+            PlotHelpers.Options.IsRatedMark = False
+            PlotHelpers.Options.ShowOutline = False
+            PlotHelpers.Options.Tension = 0.1
 
-            PlotHelpers.Options.TempMinFilter = -999999
-            PlotHelpers.Options.TempMedFilter = -999999
-            PlotHelpers.Options.TempHighVEFilter = -999999
+            PlotHelpers.Options.LineWidth = -999999
+            PlotHelpers.Options.MarkerSize = -999999
+            PlotHelpers.Options.Threshold = -999999
 
-            PlotHelpers.Options.SelListTest = False
+            PlotHelpers.Options.IsVisible = False
 
             ' -999999 marks an unset entry. ArrayOriginalSelectData must be at least as long
             ' as ArraySelectData.
-            For n As Integer = 0 To PlotHelpers.Options.ArraySelectData.GetUpperBound(0)
+            For n As Integer = 0 To PlotHelpers.Options.XValues.GetUpperBound(0)
 
-                PlotHelpers.Options.ArraySelectData(n) = -999999
-                PlotHelpers.Options.ArrayOriginalSelectData(n) = -999999
+                PlotHelpers.Options.XValues(n) = -999999
+                PlotHelpers.Options.YValues(n) = -999999
 
             Next
 

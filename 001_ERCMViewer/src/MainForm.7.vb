@@ -44,7 +44,7 @@ Partial Public Class MainForm
                     ' because Path.GetExtension returns values like ".txt".
                     If String.Equals(Path.GetExtension(filePath).ToLower, fileExtension.ToLower) Then
                         CurrentFileName = filePath
-                        LoadCurrentFile()
+                        OpenViewerFile()
 
                         Return True
                     Else
@@ -69,6 +69,51 @@ Partial Public Class MainForm
 
 
     End Function
+
+    ''' <summary>
+    ''' Loads PlotHelpers.CurrentFileName into the kernel and shows the unit: load-step lists,
+    ''' ranges and defaults, limits, file information and the recent lists.
+    ''' </summary>
+    Private Sub OpenViewerFile()
+
+        Dim msgBox As New ACIMsgBox
+        Dim filePath As String = PlotHelpers.CurrentFileName
+
+        ResetForm()
+
+        If Not File.Exists(filePath) Then
+            msgBox.Display("File " & filePath & " not found.", , "File Load Error",,,, Nothing)
+            Exit Sub
+        End If
+        If Kernel.LoadViewerFile(filePath) <> "" Then
+            msgBox.Display("File is not an eRCM Viewer file.", , "File Load Error",,,, Nothing)
+            Exit Sub
+        End If
+
+        PlotHelpers.CurrentFileName = filePath
+        Me.Text = _defaultCaption & " - " & Path.GetFileName(filePath)
+
+        For i As Integer = 1 To Kernel.NumberOfLoadSteps
+            StepNames(i) = Kernel.LoadStepName(i)
+            lstLoadSteps.Items.Add(StepNames(i), Kernel.ACI_LoadStepActive(i))
+        Next
+
+        RefreshPerformanceView()
+        UpdateLimitDisplays()
+        LoadPressureDropData()
+        ShowFileInfo()
+        AddRecentFile(filePath)
+        AddRecentPlace(Path.GetDirectoryName(filePath))
+
+        mnuPrintGraph.Enabled = True
+        mnuPrintPointReport.Enabled = True
+        mnuAutomationRpt.Enabled = True
+
+        _isLoading = False
+        lstLoadSteps.SelectedIndex = 0
+        RefreshLoadStepList(Me, EventArgs.Empty)
+
+    End Sub
 
     ''' <summary>
     ''' Loads the picture data of the report logo from the logo RTF file

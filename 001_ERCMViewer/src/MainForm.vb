@@ -3,7 +3,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     'Globals
-    Private _reader As New FormResizer2
+    Private LayoutHelper As New FormResizer2
 
     'Global Formatting of lines
     Dim _axisPen As New Pen(Brushes.Black, 2)

@@ -76,36 +76,36 @@ next_pt:                iLine += 1
                         V = PlotHelpers.ParseFloatOrZero(IN_Line(0))
                         sw.Write(V & ";")
                         Ok = CheckBC(0, V)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond0.DisplayValue = V
+                        MainForm.ucOptCond0.DisplayValue = V
 
                         V = PlotHelpers.ParseFloatOrZero(IN_Line(1))
                         sw.Write(V & ";")
                         Ok = Ok And CheckBC(1, V)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond1.DisplayValue = V
+                        MainForm.ucOptCond1.DisplayValue = V
 
                         V = PlotHelpers.ParseFloatOrZero(IN_Line(2))
                         sw.Write(V & ";")
                         Ok = Ok And CheckBC(2, V)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond2.DisplayValue = V
+                        MainForm.ucOptCond2.DisplayValue = V
 
                         V = PlotHelpers.ParseFloatOrZero(IN_Line(3))
                         sw.Write(V & ";")
                         ' CheckBC case numbers do not follow column order: column 3 uses case 4
                         ' and column 4 uses case 3.
                         Ok = Ok And CheckBC(4, V)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond9.DisplayValue = V
+                        MainForm.ucOptCond9.DisplayValue = V
 
                         V = PlotHelpers.ParseFloatOrZero(IN_Line(4))
                         sw.Write(V & ";")
                         Ok = Ok And CheckBC(3, V)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond3.DisplayValue = V
+                        MainForm.ucOptCond3.DisplayValue = V
 
 
                         For iStage = 2 To .NumberOfStages
                             ' Stage n's temperature is in column n+3 and goes to ucOptCond(n+2),
                             ' checked with case n+4. For example, stage 2 uses column 5,
                             ' ucOptCond4 and case 6.
-                            Dim ucOptCondtry As UnitConversion.UnitConvert = PlotHelpers.FindControlByName(AppForms.ScreenHost.GraphPanel.Panel8, "ucOptCond" & iStage + 2)
+                            Dim ucOptCondtry As UnitConversion.UnitConvert = PlotHelpers.FindControlByName(MainForm.Panel8, "ucOptCond" & iStage + 2)
                             V = PlotHelpers.ParseFloatOrZero(IN_Line(iStage + 3))
                             sw.Write(V & ";")
                             Ok = Ok And CheckBC(4 + iStage, V)
@@ -117,7 +117,7 @@ next_pt:                iLine += 1
                         For iStage = .NumberOfStages + 3 + 1 To IN_Line.Length - 1
                             sw.Write(IN_Line(iStage) & ";")
                         Next iStage
-                        AppForms.ScreenHost.GraphPanel.ClearBlankInputData()
+                        MainForm.RefreshTaggedConditions()
 
                         ' These -1 placeholders keep each row aligned with the header: one each
                         ' for load, flow and step, plus one per stage.
@@ -127,12 +127,12 @@ next_pt:                iLine += 1
                                 sw.Write("-1;")
                             Next iStage
                         Else
-                            sw.Write(AppForms.ScreenHost.GraphPanel.ucLoad.DisplayValue & ";" & AppForms.ScreenHost.GraphPanel.ucFlow.DisplayValue & ";" & PlotHelpers.StepNames(PlotHelpers.RowIndex) & ";")
+                            sw.Write(MainForm.ucLoad.DisplayValue & ";" & MainForm.ucFlow.DisplayValue & ";" & PlotHelpers.StepNames(PlotHelpers.RowIndex) & ";")
 
                             For iStage = 1 To .NumberOfStages
                                 ' StageInfo(iStage, 23) is read as Rankine and written in the
                                 ' display temperature unit.
-                                sw.Write(Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.StageInfo(iStage, 23), _
+                                sw.Write(Format(MainForm.ucFlow.Convert(.StageInfo(iStage, 23), _
                                                                                  UnitTypeEnum.TypeTemperature, "R", PlotHelpers.TemperatureLabel), "####0.0") & ";")
                             Next iStage
 
@@ -143,7 +143,7 @@ next_pt:                iLine += 1
                         ElseIf .ACI_ErrorsFound = 8192 Then
                             IN_LineREAD = "Current Operating Point does not lead to safe operation."
                         Else
-                            IN_LineREAD = Trim(ck_For_Errors_too(AppForms.ScreenHost.GraphPanel.ErrorText))
+                            IN_LineREAD = Trim(ck_For_Errors_too(MainForm.LoadWarning))
                         End If
 
                         ' An out-of-range input replaces any model message for the row.
@@ -293,13 +293,13 @@ all_done:               sw.WriteLine("")
         Select Case PlotHelpers.Kernel.Special2StageMode
             Case 1
                 lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & _
-                             Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), _
+                             Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), _
                                                          UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#######0.000") & _
                              " " & PlotHelpers.FlowUnit
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & _
-                             Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), _
+                             Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), _
                                                          UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit), "#######0.000") & _
                              " " & PlotHelpers.FlowRateUnit
                 lblSpecial2StgText.Visible = True

@@ -55,7 +55,7 @@ Public Class MultipointLoadStepForm
                 Loop
             End Using
             iRowCount = 0
-            PlotHelpers.DisableRedraw(AppForms.ScreenHost.GraphPanel)
+            PlotHelpers.DisableRedraw(MainForm)
             Using sr As StreamReader = New StreamReader(File.Open(psInputFileName, FileMode.Open, FileAccess.Read, FileShare.Read))
                 Using sw As New StreamWriter(File.Open(psOutputFileName, FileMode.Create, FileAccess.Write))
                     ' The input header is copied through and extended with the result columns, so
@@ -88,35 +88,35 @@ Public Class MultipointLoadStepForm
                         sw.Write(rLS & ";")
                         bToCont = bValidForImplementation(0, rLS)
                         ' Load steps in the file are 1-based and the list index is 0-based.
-                        AppForms.ScreenHost.GraphPanel.lstLoadSteps.SelectedIndex = rLS - 1
+                        MainForm.lstLoadSteps.SelectedIndex = rLS - 1
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(1))
                         sw.Write(rLS & ";")
                         bToCont = bValidForImplementation(1, rLS)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond0.DisplayValue = rLS
+                        MainForm.ucOptCond0.DisplayValue = rLS
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(2))
                         sw.Write(rLS & ";")
                         bToCont = bToCont And bValidForImplementation(2, rLS)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond1.DisplayValue = rLS
+                        MainForm.ucOptCond1.DisplayValue = rLS
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(3))
                         sw.Write(rLS & ";")
                         bToCont = bToCont And bValidForImplementation(3, rLS)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond2.DisplayValue = rLS
+                        MainForm.ucOptCond2.DisplayValue = rLS
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(4))
                         sw.Write(rLS & ";")
                         ' The torque column is checked against condition 5, whose range is
                         ' RangeInfo(1,7..8) scaled by 100. Ts1 uses condition 4, so column order
                         ' and condition numbers differ here.
                         bToCont = bToCont And bValidForImplementation(5, rLS)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond9.DisplayValue = rLS
+                        MainForm.ucOptCond9.DisplayValue = rLS
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(5))
                         sw.Write(rLS & ";")
                         bToCont = bToCont And bValidForImplementation(4, rLS)
-                        AppForms.ScreenHost.GraphPanel.ucOptCond3.DisplayValue = rLS
+                        MainForm.ucOptCond3.DisplayValue = rLS
                         ' Stage n reads column n+4, sets ucOptCond(n+2) and is checked as
                         ' condition n+4. For example, stage 2 uses column 6, ucOptCond4 and
                         ' condition 6.
                         For iStage = 2 To PlotHelpers.Kernel.NumberOfStages
-                            Dim ucTmp As UnitConvert = CType(PlotHelpers.FindControlByName(AppForms.ScreenHost.GraphPanel.Panel8, "ucOptCond" & (iStage + 2)), UnitConvert)
+                            Dim ucTmp As UnitConvert = CType(PlotHelpers.FindControlByName(MainForm.Panel8, "ucOptCond" & (iStage + 2)), UnitConvert)
                             rLS = PlotHelpers.ParseFloatOrZero(sArr(iStage + 4))
                             sw.Write(rLS & ";")
                             bToCont = bToCont And bValidForImplementation(4 + iStage, rLS)
@@ -129,7 +129,7 @@ Public Class MultipointLoadStepForm
                         Next
                         ' Calculation reads the panel controls, so every input above must be set
                         ' before this call.
-                        AppForms.ScreenHost.GraphPanel.Calculation()
+                        MainForm.RefreshTaggedConditions()
 
                         ' Without a valid result, -1 placeholders keep the columns aligned with
                         ' the header.
@@ -139,11 +139,11 @@ Public Class MultipointLoadStepForm
                                 sw.Write("-1;")
                             Next iStage
                         Else
-                            sw.Write(AppForms.ScreenHost.GraphPanel.ucLoad.DisplayValue & ";" & AppForms.ScreenHost.GraphPanel.ucFlow.DisplayValue & ";")
+                            sw.Write(MainForm.ucLoad.DisplayValue & ";" & MainForm.ucFlow.DisplayValue & ";")
                             For iStage = 1 To PlotHelpers.Kernel.NumberOfStages
                                 ' StageInfo(n, 23) is converted from Rankine to the display
                                 ' temperature unit.
-                                sw.Write(Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(iStage, 23), UnitTypeEnum.TypeTemperature, "R", PlotHelpers.TemperatureLabel), "####0.0") & ";")
+                                sw.Write(Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(iStage, 23), UnitTypeEnum.TypeTemperature, "R", PlotHelpers.TemperatureLabel), "####0.0") & ";")
                             Next iStage
                         End If
                         ' The error text is taken here, before any recalculation at the ideal load
@@ -153,7 +153,7 @@ Public Class MultipointLoadStepForm
                         ElseIf PlotHelpers.Kernel.ACI_ErrorsFound() = 8192 Then
                             sIn = "Current Operating Point does not lead to safe operation."
                         Else
-                            sIn = Trim(FormatErrorMessages(AppForms.ScreenHost.GraphPanel.Build_eRCM_WarningsFound_Text))
+                            sIn = Trim(FormatErrorMessages(MainForm.LoadWarning))
                         End If
                         If chkOutputAdditional.Checked Then
                             If PlotHelpers.RowIndex < 1 Then
@@ -162,7 +162,7 @@ Public Class MultipointLoadStepForm
                                 sw.Write("-1;")
                                 sw.Write("-1;")
                             Else
-                                rActPwr = AppForms.ScreenHost.GraphPanel.ucTorque.ReturnValue
+                                rActPwr = MainForm.ucTorque.ReturnValue
                                 ' The torque control value is scaled by 0.01 for output, the
                                 ' reverse of the 100 factor used in the range check.
                                 sw.Write(Format(rActPwr * 0.01, "#0.000") & ";")
@@ -175,9 +175,9 @@ Public Class MultipointLoadStepForm
                                     ' Recalculates at the ideal load step. This changes the panel
                                     ' selection and results, so every value for this row must
                                     ' already be written.
-                                    AppForms.ScreenHost.GraphPanel.lstLoadSteps.SelectedIndex = iOptLS - 1
-                                    AppForms.ScreenHost.GraphPanel.Calculation()
-                                    rOptPwr = AppForms.ScreenHost.GraphPanel.ucTorque.ReturnValue
+                                    MainForm.lstLoadSteps.SelectedIndex = iOptLS - 1
+                                    MainForm.RefreshTaggedConditions()
+                                    rOptPwr = MainForm.ucTorque.ReturnValue
                                     sw.Write(Format(rOptPwr * 0.01, "#0.000") & ";")
                                     ' Utilization is actual over ideal torque. For example, 8000 /
                                     ' 10000 gives 0.800.
@@ -341,10 +341,10 @@ Public Class MultipointLoadStepForm
         Select Case PlotHelpers.Kernel.Special2StageMode
             Case 1
                 'Typically this would be 50 psiG, but display unit may be different. 
-                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#######0.000") & " " & PlotHelpers.FlowUnit
+                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#######0.000") & " " & PlotHelpers.FlowUnit
                 lblSpecial2StgText.Visible = True
             Case 2
-                lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit), "#######0.000") & " " & PlotHelpers.FlowRateUnit
+                lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit), "#######0.000") & " " & PlotHelpers.FlowRateUnit
                 lblSpecial2StgText.Visible = True
         End Select
     End Sub

@@ -15,7 +15,7 @@ Public Class OpcServerListForm
     ''' Shared by Continue and double-click; stores the chosen name before closing.
     ''' </summary>
     Private Sub GetSelectedServerName()
-        PlotHelpers.Report.OpcServerName = lstOPCServers.SelectedItem.ToString
+        PlotHelpers.Report.Name = lstOPCServers.SelectedItem.ToString
         Close()
     End Sub
 

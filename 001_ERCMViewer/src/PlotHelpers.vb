@@ -563,17 +563,11 @@ Module PlotHelpers
 
         bufferGraphics = Graphics.FromImage(buffer)
 
-        Dim sourceHdc As IntPtr = sourceGraphics.GetHdc
-        Dim bufferHdc As IntPtr = bufferGraphics.GetHdc
-
-        BitBlt(bufferHdc, 0, 0, CInt(region.Width), CInt(region.Height), _
-            sourceHdc, CInt(region.X), CInt(region.Y), &HCC0020)
+        bufferGraphics.CopyFromScreen(source.PointToScreen(New Point(CInt(region.X), CInt(region.Y))), Point.Empty, _
+            New Size(CInt(region.Width), CInt(region.Height)))
 
         result = CType(buffer.Clone, Bitmap)
 
-        ' Each device context is handed back before its Graphics object is disposed.
-        sourceGraphics.ReleaseHdc(sourceHdc)
-        bufferGraphics.ReleaseHdc(bufferHdc)
         sourceGraphics.Dispose()
         bufferGraphics.Dispose()
         bufferGraphics.Dispose()
@@ -675,7 +669,7 @@ Module PlotHelpers
     ''' </summary>
     Public Sub EnableRedraw(ByVal target As Control, ByVal refreshNow As Boolean)
 
-        SendMessageA(CInt(target.Handle), WM_SETREDRAW, 1, 0)
+        target.ResumeLayout()
 
         If refreshNow Then target.Refresh()
 
@@ -685,7 +679,7 @@ Module PlotHelpers
     ''' </summary>
     Public Sub DisableRedraw(ByVal target As Control)
 
-        SendMessageA(CInt(target.Handle), WM_SETREDRAW, 0, 0)
+        target.SuspendLayout()
 
     End Sub
 
@@ -960,7 +954,7 @@ Module PlotHelpers
 
             ' The blue line marks the frame limit and the sandy brown line marks the torque limit.
             ' Both are hidden while curve smear is checked.
-            If curveType = 0 And Not AppForms.ScreenHost.GraphPanel.mnuCurveSmear.Checked Then
+            If curveType = 0 And Not MainForm.mnuCurveSmear.Checked Then
                 'This draws the horizontal max BHP and torque limit lines
                 value = maxBhp
                 curvePen.Color = Drawing.Color.Blue
@@ -1318,7 +1312,7 @@ Module PlotHelpers
                         ' Levels are converted from MMscfd into the selected flow unit, using the
                         ' flow converter on the graph panel.
                         labelCount = labelCount + 1
-                        labelText = Format(CSng(AppForms.ScreenHost.GraphPanel.ucFlow. _
+                        labelText = Format(CSng(MainForm.ucFlow. _
                             Convert(level, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)), "####0.00")
 
                         'Keep the label inside the graph
@@ -1761,7 +1755,7 @@ Module PlotHelpers
                     labelY = labels(labelIndex).LabelY
 
                     If ReportMode = 2 Then
-                        labelText = " LS#=" & AppForms.ScreenHost.GraphPanel.lstLoadSteps.SelectedItem.ToString
+                        labelText = " LS#=" & MainForm.lstLoadSteps.SelectedItem.ToString
                     Else
                         labelText = " " & labels(labelIndex).Text
                     End If
@@ -1847,7 +1841,7 @@ Module PlotHelpers
                     For column = 0 To exportCount
                         labelText = labelText & exportPoints(column).X & vbTab & exportPoints(column).Y & vbCrLf
                     Next
-                    Clipboard.SetText(labelText)
+                    System.Windows.Forms.Clipboard.SetText(labelText)
                 End If
             End If
 

@@ -38,36 +38,36 @@ Public Class PrintPreviewForm
 		Dim axis As Integer
 		' The tab indexes are: 0 suction vs load, 1 suction vs flow, 2 discharge vs load, 3
 		' discharge vs flow, and 4 curves for one load step.
-		Select Case GraphPanel.tabCurves.SelectedIndex
+		Select Case MainForm.tabCurves.SelectedIndex
 			Case 0
 				Me.lblYAxisTitle.Text = "Load (" & PowerUnit & ")"
 				Me.lblXAxisTitle.Text = "Suction Pressure (" & FlowUnit & ")"
 				Me.lblTitle.Text = "Suction vs Load"
-				Me.lblOptCond.Text = "Pd=" & CStr(GraphPanel.ucOptCond1.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Pd=" & CStr(MainForm.ucOptCond1.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 1
 				Me.lblYAxisTitle.Text = "Flow (" & FlowRateUnit & ")"
 				Me.lblXAxisTitle.Text = "Suction Pressure (" & FlowUnit & ")"
 				Me.lblTitle.Text = "Suction vs Flow"
-				Me.lblOptCond.Text = "Pd=" & CStr(GraphPanel.ucOptCond1.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Pd=" & CStr(MainForm.ucOptCond1.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 2
 				Me.lblYAxisTitle.Text = "Load (" & PowerUnit & ")"
 				Me.lblXAxisTitle.Text = "Discharge Pressure (" & FlowUnit & ")"
 				Me.lblTitle.Text = "Discharge vs Load"
-				Me.lblOptCond.Text = "Ps=" & CStr(GraphPanel.ucOptCond0.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 3
 				Me.lblYAxisTitle.Text = "Flow (" & PowerUnit & ")"
 				Me.lblXAxisTitle.Text = "Discharge Pressure (" & FlowUnit & ")"
 				Me.lblTitle.Text = "Discharge vs Flow"
-				Me.lblOptCond.Text = "Ps=" & CStr(GraphPanel.ucOptCond0.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 4
 				Me.lblYAxisTitle.Text = "Discharge Pressure (" & FlowUnit & ")"
 				Me.lblXAxisTitle.Text = "Suction Pressure (" & FlowUnit & ")"
-				Me.lblTitle.Text = "Load Curves for Load Step " & GraphPanel.lstLoadSteps.SelectedItem.ToString
-				Me.lblOptCond.Text = "Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblTitle.Text = "Load Curves for Load Step " & MainForm.lstLoadSteps.SelectedItem.ToString
+				Me.lblOptCond.Text = "Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 		End Select
 
@@ -75,18 +75,18 @@ Public Class PrintPreviewForm
 		For axis = 0 To 5
 			' Both the graph panel tab and this panel must contain labels named lblYAxis0..5 and
 			' lblXAxis0..5.
-			Dim tempLabel As Label = CType(FindControlByName(GraphPanel.TabPage16, "lblYAxis" & axis), Label)
+			Dim tempLabel As Label = CType(FindControlByName(MainForm.TabPage16, "lblYAxis" & axis), Label)
 			CType(FindControlByName(Me.pnlPrintArea, "lblYAxis" & axis), Label).Text = tempLabel.Text
 
-			tempLabel = CType(FindControlByName(GraphPanel.TabPage16, "lblXAxis" & axis), Label)
+			tempLabel = CType(FindControlByName(MainForm.TabPage16, "lblXAxis" & axis), Label)
 			CType(FindControlByName(Me.pnlPrintArea, "lblXAxis" & axis), Label).Text = tempLabel.Text
 		Next
 
-		Me.lblUnclipped.Visible = GraphPanel.mnuNoClipCurves.Checked
+		Me.lblUnclipped.Visible = MainForm.mnuNoClipCurves.Checked
 
 		Me.lblUnitName.Text = Kernel.UnitName
 		Me.lblDate.Text = DateTime.Now.ToString("yyyy-MMM-dd")
-		Me.lblUserMsg.Text = Options.sUserMsgLine1
+		Me.lblUserMsg.Text = Options.Subtitle
 
 		WindowResizer.AttachToForm(Me)
 		' set up the bitmap we will draw on
@@ -126,7 +126,7 @@ Public Class PrintPreviewForm
 		graph.Clear(Color.White)
 
 		Dim iLoopResolution As Integer
-		Select Case GraphPanel.tabCurves.SelectedIndex
+		Select Case MainForm.tabCurves.SelectedIndex
 			' 0 draws load curves, 1 draws flow curves, and 2 draws the load step performance
 			' chart.
 			Case 0, 2
@@ -165,8 +165,8 @@ Public Class PrintPreviewForm
 		Dim istart As Integer
 		Dim pSignal As PointF 'the x,y point for the signal that a load step crossed the min/max
 
-		Dim fnt As New Font("Times New Roman", CSng(Options.m_iPrintFontSize), FontStyle.Regular)
-		Select Case Options.m_ilinethickness
+		Dim fnt As New Font("Times New Roman", CSng(Options.SortOrder), FontStyle.Regular)
+		Select Case Options.SeriesId
 			Case 0
 				writep.Width = 2
 			Case 1
@@ -180,10 +180,10 @@ Public Class PrintPreviewForm
 		With Kernel
 			'get the overridden maxes or mins if set by user
 			iMaxAllowed = CSng(.ACI_FrameMaxAllowedBHP())
-			If Options.m_OverrideYValue Then
+			If Options.ShowMarkers Then
 				' get the override max and min value
-				sngYVal = Options.m_OverrideYMax
-				sngYVal = Options.m_OverrideYMin
+				sngYVal = Options.LineWidth
+				sngYVal = Options.MarkerSize
 			Else
 				Select Case iLoopResolution
 					Case 0
@@ -225,7 +225,7 @@ Public Class PrintPreviewForm
 						bClipping = False
 						' Only positive values are kept. They must also not exceed the Y axis
 						' limit, unless the limit is -999999, which means no limit.
-						If sngCurveVal > 0 And (sngCurveVal <= Options.m_YAxisLimit Or Options.m_YAxisLimit = -999999) Then
+						If sngCurveVal > 0 And (sngCurveVal <= Options.Threshold Or Options.Threshold = -999999) Then
 							If iLoopResolution = 1 Then
 								' In flow mode, points whose load exceeds the max allowed BHP are
 								' left out unless unrunnable points are allowed. The segment
@@ -260,8 +260,8 @@ Public Class PrintPreviewForm
 						addCurve(bRangeCrossed, bClipping, loadstep, index, sngYValOverride, sngYVal, pts, p)
 
 						'set the x,y locations for drawing the save signal at
-						If p > 1 And Options.b_ShowCurveIndex Then
-							stemp = GraphPanel.lstLoadSteps.Items(loadstep - 1).ToString()
+						If p > 1 And Options.IsVisible Then
+							stemp = MainForm.lstLoadSteps.Items(loadstep - 1).ToString()
 							istart = InStr(stemp, ":")
 							If istart > 0 Then
 								stemp = Strings.Left(stemp, istart - 1)
@@ -296,7 +296,7 @@ Public Class PrintPreviewForm
 			End If
 
 			'draw curve label if indicated
-			If Options.b_ShowCurveIndex Then
+			If Options.IsVisible Then
 				For p = 1 To .NumberOfLoadSteps
 					'the label position arrays are filled when drawing load curves.
 					sngXVal = xrSuctDisch(p)
@@ -325,7 +325,7 @@ Public Class PrintPreviewForm
 
 		With Kernel
 			bDrawingCurve = True
-			If Options.b_ShowCurveIndex Then
+			If Options.IsVisible Then
 				' With curve labels on, this starts False so the first visible point records the
 				' label position. With labels off it starts True, and no position is recorded.
 				bShowSignal = False
@@ -335,7 +335,7 @@ Public Class PrintPreviewForm
 
 			' -999999 means no curve is highlighted. Otherwise only the selected load step is
 			' drawn in red.
-			If Options.i_CurveIndex = -999999 Or Not (Options.i_CurveIndex = loadstep) Then
+			If Options.LineStyle = -999999 Or Not (Options.LineStyle = loadstep) Then
 				' The least significant byte is taken as red, which reads the value as 0x00BBGGRR.
 				' Alpha is forced to 255.
 				bytes = BitConverter.GetBytes(.ACI_LoadStepColor(loadstep))
@@ -350,7 +350,7 @@ Public Class PrintPreviewForm
 				If Not bShowSignal AndAlso (pts(p).Y >= sngYValMin And pts(p).Y <= sngYValMax) Then
 					bShowSignal = True
 
-					stemp = GraphPanel.lstLoadSteps.Items(loadstep - 1).ToString()
+					stemp = MainForm.lstLoadSteps.Items(loadstep - 1).ToString()
 					istart = InStr(stemp, ":")
 					If istart > 0 Then
 						stemp = Strings.Left(stemp, istart - 1)
@@ -403,7 +403,7 @@ Public Class PrintPreviewForm
 
 		Me.Cursor = Cursors.WaitCursor
 
-		DrawPerformanceChart(graph, pbCurves, eraserp, writep, iType, Options.b_DrawGrid, Options.m_ChartYMax, True)
+		DrawPerformanceChart(graph, pbCurves, eraserp, writep, iType, Options.IsEnabled, Options.Tension, True)
 
 		Me.Cursor = Cursors.Default
 
@@ -443,15 +443,15 @@ Public Class PrintPreviewForm
 					File.Open(sFileName, FileMode.Create, FileAccess.Write))
 
 					'output header informaton
-					writer.WriteLine("Graph: " & TabChar & GraphPanel.tabCurves.SelectedTab.Text)
+					writer.WriteLine("Graph: " & TabChar & MainForm.tabCurves.SelectedTab.Text)
 					writer.WriteLine("Date: " & TabChar & DateTime.Now.ToString("yyyy-MMM-dd"))
 					writer.WriteLine("Time: " & TabChar & DateTime.Now.ToString("h:mm tt"))
 					writer.WriteLine()
-					writer.WriteLine("Ts (" & TemperatureLabel & "):" & TabChar & CStr(GraphPanel.ucOptCond3.DisplayValue))
-					writer.WriteLine("Speed (rpm):" & TabChar & CStr(GraphPanel.ucOptCond2.DisplayValue))
+					writer.WriteLine("Ts (" & TemperatureLabel & "):" & TabChar & CStr(MainForm.ucOptCond3.DisplayValue))
+					writer.WriteLine("Speed (rpm):" & TabChar & CStr(MainForm.ucOptCond2.DisplayValue))
 
-					If (GraphPanel.tabCurves.SelectedIndex = 4) Then
-						writer.WriteLine("Load Step: " & TabChar & GraphPanel.lstLoadSteps.SelectedItem.ToString)
+					If (MainForm.tabCurves.SelectedIndex = 4) Then
+						writer.WriteLine("Load Step: " & TabChar & MainForm.lstLoadSteps.SelectedItem.ToString)
 
 						'get range values in correct units
 						PressureMin = CSng(Kernel.RangeInfo(1, 1))
@@ -505,7 +505,7 @@ Public Class PrintPreviewForm
 						' rows = yaxis, columns = xaxis
 
 						'get type
-						Select Case GraphPanel.tabCurves.SelectedIndex
+						Select Case MainForm.tabCurves.SelectedIndex
 							Case 0, 2
 								stemp2 = "Load (" & PowerUnit & ")"
 
@@ -514,11 +514,11 @@ Public Class PrintPreviewForm
 						End Select
 
 						'get the type
-						Select Case GraphPanel.tabCurves.SelectedIndex
+						Select Case MainForm.tabCurves.SelectedIndex
 
 							Case 0, 1
 								stemp3 = "Suction"
-								writer.WriteLine("Pd (" & FlowUnit & ")" & TabChar & CStr(GraphPanel.ucOptCond1.DisplayValue))
+								writer.WriteLine("Pd (" & FlowUnit & ")" & TabChar & CStr(MainForm.ucOptCond1.DisplayValue))
 								'determine how big the x axis is - use max/mins and convert
 								PressureMin = CSng(Kernel.RangeInfo(1, 1))
 								PressureMax = CSng(Kernel.RangeInfo(1, 2))
@@ -529,7 +529,7 @@ Public Class PrintPreviewForm
 							Case 2, 3
 								stemp3 = "Discharge"
 
-								writer.WriteLine("Ps (" & FlowUnit & ")" & TabChar & CStr(GraphPanel.ucOptCond0.DisplayValue))
+								writer.WriteLine("Ps (" & FlowUnit & ")" & TabChar & CStr(MainForm.ucOptCond0.DisplayValue))
 								'determine how big the x axis is - use max/mins and convert
 								PressureMin = CSng(Kernel.RangeInfo(1, 3))
 								PressureMax = CSng(Kernel.RangeInfo(1, 4))
@@ -549,7 +549,7 @@ Public Class PrintPreviewForm
 						'x axis labels should be same for all curve types, but yaxis labels will differ based on tab type
 						stemp = "Pressure"
 						For i = 1 To Kernel.NumberOfLoadSteps
-							stemp3 = GraphPanel.lstLoadSteps.Items(i - 1).ToString()
+							stemp3 = MainForm.lstLoadSteps.Items(i - 1).ToString()
 							p1 = InStr(stemp3, ":")
 
 							If p1 = 0 Then
@@ -578,13 +578,13 @@ Public Class PrintPreviewForm
 								Load = CSng(Kernel.ACI_FullMapYBHP(i, j))
 								' Tabs 0 and 2 are load graphs and tabs 1 and 3 are flow graphs,
 								' so an even index means load.
-								If GraphPanel.tabCurves.SelectedIndex Mod 2 = 0 Then
+								If MainForm.tabCurves.SelectedIndex Mod 2 = 0 Then
 									'Load values.
 									Load = CSng(convertU.Convert(Load, UnitTypeEnum.TypePower, "HP", PowerUnit))
 								ElseIf Load > 0 And Load < loadMax Then
 									'Flow rate values. Do not want negative values.
 									Load = CSng(Kernel.ACI_FullMapYFlow(i, j))
-									GraphPanel.ucFlow.Convert(Load, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
+									MainForm.ucFlow.Convert(Load, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
 								Else
 									' This negative value makes the ">= 0" test below write an
 									' empty cell for flow points that are zero, negative or over
@@ -615,10 +615,10 @@ Public Class PrintPreviewForm
 	Private Sub mnuSettings_Click(sender As Object, e As EventArgs) Handles mnuSettings.Click
 		Dim F As New PrintPreviewOptionsForm
 		F.ShowDialog(Me)
-		Me.lblUserMsg.Text = Options.sUserMsgLine1
+		Me.lblUserMsg.Text = Options.Subtitle
 		' An empty custom title leaves the current title as it is.
-		If Options.sUserCustomTitle <> "" Then
-			Me.lblTitle.Text = Options.sUserCustomTitle
+		If Options.Title <> "" Then
+			Me.lblTitle.Text = Options.Title
 		End If
 
 		showPicture()
@@ -668,11 +668,11 @@ Public Class PrintPreviewForm
 			For iLoop = 0 To UBound(vaUserDefineCurves) - 1
 				'build the plot information
 				Dim value As Single
-				If GraphPanel.tabCurves.SelectedIndex < 2 Then
+				If MainForm.tabCurves.SelectedIndex < 2 Then
 					'suction pressure curves
 					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), Kernel.RangeInfo(1, 4)), Kernel.RangeInfo(1, 3)))
-					lblOptCond.Text = "Pd=" & value & " " & FlowUnit & ", Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
-					GraphPanel.ucOptCond1.DisplayValue = value
+					lblOptCond.Text = "Pd=" & value & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+					MainForm.ucOptCond1.DisplayValue = value
 					' The kernel and the graph panel keep the last pressure in the list after this
 					' loop ends. ACI_CalcWholeMap must run before showPicture, or the capture
 					' shows the previous map.
@@ -680,8 +680,8 @@ Public Class PrintPreviewForm
 				Else
 					'pd curves
 					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), Kernel.RangeInfo(1, 12)), Kernel.RangeInfo(1, 1)))
-					lblOptCond.Text = "Ps=" & value & " " & FlowUnit & ", Ts=" & CStr(GraphPanel.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(GraphPanel.ucOptCond2.DisplayValue) & " rpm"
-					GraphPanel.ucOptCond0.DisplayValue = value
+					lblOptCond.Text = "Ps=" & value & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+					MainForm.ucOptCond0.DisplayValue = value
 					Kernel.ACI_ChangeSuctPressG(CDbl(value), 1, False)
 				End If
 
@@ -753,15 +753,15 @@ Public Class PrintPreviewForm
 		convU.AtmPressure = CSng(Kernel.AtmPress)
 
 		'no sense in allowing this for thumbnail curves
-		If GraphPanel.tabCurves.SelectedIndex = 4 Then
+		If MainForm.tabCurves.SelectedIndex = 4 Then
 			Call msgBox.Display("This feature is not available for Thumbnail curves.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
 			Exit Sub
-		ElseIf GraphPanel.tabCurves.SelectedIndex < 2 Then
+		ElseIf MainForm.tabCurves.SelectedIndex < 2 Then
 			sCurve = "Discharge"
-			sDefault = CStr(GraphPanel.ucOptCond1.DisplayValue)
+			sDefault = CStr(MainForm.ucOptCond1.DisplayValue)
 		Else
 			sCurve = "Suction"
-			sDefault = CStr(GraphPanel.ucOptCond0.DisplayValue)
+			sDefault = CStr(MainForm.ucOptCond0.DisplayValue)
 		End If
 
 		If sSavedUserInput <> "" Then
@@ -888,10 +888,10 @@ Public Class PrintPreviewForm
 
 		'Make a table row of each load step data.
 		sLSDef = ""
-		For iLS = 0 To GraphPanel.lstLoadSteps.Items.Count - 1
+		For iLS = 0 To MainForm.lstLoadSteps.Items.Count - 1
 			' "\line " is an RTF line break. Load step text is inserted into the RTF as is, so
 			' backslashes or braces in it are read as RTF markup.
-			sLSDef = sLSDef & GraphPanel.lstLoadSteps.Items(iLS).ToString & "\line "
+			sLSDef = sLSDef & MainForm.lstLoadSteps.Items(iLS).ToString & "\line "
 		Next
 		sLSTemplate = sLSTemplate.Replace("[LSDEF]", sLSDef)
 		'This is the logo needed for reports

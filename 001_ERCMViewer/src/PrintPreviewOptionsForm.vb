@@ -28,7 +28,7 @@ Public Class PrintPreviewOptionsForm
         Grid1.Rows.Add(10)
 
         'put flow in desired units for displaying.
-        Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+        Select Case MainForm.tabCurves.SelectedIndex
             Case 0, 2
                 lblYUnits1.Text = PlotHelpers.PowerUnit
                 lblYUnits2.Text = PlotHelpers.PowerUnit
@@ -78,15 +78,15 @@ Public Class PrintPreviewOptionsForm
 
             'put flow in desired units for displaying.  Doing here in case user wants them different.
             '  The conversion to eRCM standard units are done later in the cmdOk_click sub
-            Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+            Select Case MainForm.tabCurves.SelectedIndex
                 Case 0, 2
-                    If Not txtUserYMax.Text = "" Then txtUserYMax.Text = CStr(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMax.Text), UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
-                    If Not txtUserYMin.Text = "" Then txtUserYMin.Text = CStr(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMin.Text), UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
-                    If Not txtUserMaxVal.Text = "" Then txtUserMaxVal.Text = CStr(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserMaxVal.Text), UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    If Not txtUserYMax.Text = "" Then txtUserYMax.Text = CStr(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMax.Text), UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    If Not txtUserYMin.Text = "" Then txtUserYMin.Text = CStr(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMin.Text), UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    If Not txtUserMaxVal.Text = "" Then txtUserMaxVal.Text = CStr(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserMaxVal.Text), UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
                 Case 1, 3
-                    If Not txtUserYMax.Text = "" Then txtUserYMax.Text = CStr(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMax.Text), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
-                    If Not txtUserYMin.Text = "" Then txtUserYMin.Text = CStr(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMin.Text), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
-                    If Not txtUserMaxVal.Text = "" Then txtUserMaxVal.Text = CStr(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserMaxVal.Text), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    If Not txtUserYMax.Text = "" Then txtUserYMax.Text = CStr(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMax.Text), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    If Not txtUserYMin.Text = "" Then txtUserYMin.Text = CStr(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserYMin.Text), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    If Not txtUserMaxVal.Text = "" Then txtUserMaxVal.Text = CStr(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(txtUserMaxVal.Text), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
             End Select
 
             Call UpdateYValues()
@@ -121,12 +121,12 @@ Public Class PrintPreviewOptionsForm
                     Else
                         ' Polygon points are stored in psiG and shown in FlowUnit. cmdOk_Click
                         ' converts them back.
-                        Grid1.Item(1, i).Value = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.XValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                        Grid1.Item(1, i).Value = MainForm.ucFlow.Convert(.XValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
                     End If
                     If .YValues(i) = -999999 Then
                         Grid1.Item(2, i).Value = ""
                     Else
-                        Grid1.Item(2, i).Value = AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.YValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                        Grid1.Item(2, i).Value = MainForm.ucFlow.Convert(.YValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
                     End If
                 Next i
             Else
@@ -249,7 +249,7 @@ Public Class PrintPreviewOptionsForm
         Dim MsgBox As New ACIMsgBox
 
         ' Tab indexes above 3 have no Y-axis limits in this dialog.
-        If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex > 3 Then
+        If MainForm.tabCurves.SelectedIndex > 3 Then
             MsgBox.Display("This option is NOT for Thumbnail curves!", MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
             Exit Sub
         End If
@@ -267,7 +267,7 @@ Public Class PrintPreviewOptionsForm
                         ' Even tab indexes scale on BHP data and odd ones on flow data. Load steps
                         ' are indexed from 1, and resolution points from 0 through
                         ' ACI_MaxResolution inclusive.
-                        If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex Mod 2 = 0 Then
+                        If MainForm.tabCurves.SelectedIndex Mod 2 = 0 Then
                             ySuct = CSng(.ACI_FullMapYBHP(i, j))
                         Else
                             ySuct = CSng(.ACI_FullMapYFlow(i, j))
@@ -329,13 +329,13 @@ Public Class PrintPreviewOptionsForm
             End If
             ' The scale is worked out in HP or MMscfd and only converted to display units at the
             ' end. Setting the two text boxes fires txtUserY_Change and redraws the sample axis.
-            Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+            Select Case MainForm.tabCurves.SelectedIndex
                 Case 0, 2
-                    yTop = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(yTop, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
-                    dTemp = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(dTemp, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    yTop = CSng(MainForm.ucFlow.Convert(yTop, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    dTemp = CSng(MainForm.ucFlow.Convert(dTemp, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
                 Case 1, 3
-                    yTop = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(yTop, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
-                    dTemp = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(dTemp, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    yTop = CSng(MainForm.ucFlow.Convert(yTop, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    dTemp = CSng(MainForm.ucFlow.Convert(dTemp, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
             End Select
             txtUserYMax.Text = Format(yTop, "######0.00")
             txtUserYMin.Text = Format(dTemp, "######0.00")
@@ -382,15 +382,15 @@ Public Class PrintPreviewOptionsForm
             End If
 
             'convert flow in desired units to flow in eRCM standard units.
-            Select Case AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex
+            Select Case MainForm.tabCurves.SelectedIndex
                 Case 0, 2
-                    If .LineWidth <> -999999 Then .LineWidth = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.LineWidth, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit, "HP"))
-                    If .MarkerSize <> -999999 Then .MarkerSize = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.MarkerSize, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit, "HP"))
-                    If .Threshold <> -999999 Then .Threshold = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.Threshold, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit, "HP"))
+                    If .LineWidth <> -999999 Then .LineWidth = CSng(MainForm.ucFlow.Convert(.LineWidth, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit, "HP"))
+                    If .MarkerSize <> -999999 Then .MarkerSize = CSng(MainForm.ucFlow.Convert(.MarkerSize, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit, "HP"))
+                    If .Threshold <> -999999 Then .Threshold = CSng(MainForm.ucFlow.Convert(.Threshold, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit, "HP"))
                 Case 1, 3
-                    If .LineWidth <> -999999 Then .LineWidth = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.LineWidth, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
-                    If .MarkerSize <> -999999 Then .MarkerSize = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.MarkerSize, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
-                    If .Threshold <> -999999 Then .Threshold = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(.Threshold, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
+                    If .LineWidth <> -999999 Then .LineWidth = CSng(MainForm.ucFlow.Convert(.LineWidth, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
+                    If .MarkerSize <> -999999 Then .MarkerSize = CSng(MainForm.ucFlow.Convert(.MarkerSize, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
+                    If .Threshold <> -999999 Then .Threshold = CSng(MainForm.ucFlow.Convert(.Threshold, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
             End Select
 
             .IsEnabled = chkShowFlowCurves.Checked
@@ -406,12 +406,12 @@ Public Class PrintPreviewOptionsForm
                 If CStr(Grid1.Item(1, i).Value) = "" Then
                     .XValues(i) = -999999
                 Else
-                    .XValues(i) = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(1, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+                    .XValues(i) = CSng(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(1, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
                 End If
                 If CStr(Grid1.Item(2, i).Value) = "" Then
                     .YValues(i) = -999999
                 Else
-                    .YValues(i) = CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(2, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+                    .YValues(i) = CSng(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(2, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
                 End If
             Next i
         End With

@@ -6,10 +6,10 @@ Partial Public Class SensitivityCheckForm
         ' Only modes 1 and 2 show the note; any other value leaves it hidden.
         Select Case Kernel.Special2StageMode
             Case 1
-                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
+                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
                 lblSpecial2StgText.Visible = True
             Case 2
-                lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Kernel.StageInfo(1, 130), UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
+                lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(MainForm.ucFlow.Convert(Kernel.StageInfo(1, 130), UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
                 lblSpecial2StgText.Visible = True
         End Select
 
@@ -65,8 +65,8 @@ Partial Public Class SensitivityCheckForm
 
         ' Initialize the combo box.
         cmbLS.Items.Clear()
-        For i As Integer = 0 To ApplicationHost.Dialogs.AppResources.lstLoadSteps.Items.Count - 1
-            cmbLS.Items.Add(ApplicationHost.Dialogs.AppResources.lstLoadSteps.Items(i))
+        For i As Integer = 0 To MainForm.lstLoadSteps.Items.Count - 1
+            cmbLS.Items.Add(MainForm.lstLoadSteps.Items(i))
         Next i
         ' lstLoadSteps must hold at least one item, or setting index 0 throws.
         cmbLS.SelectedIndex = 0
@@ -315,18 +315,18 @@ Partial Public Class SensitivityCheckForm
             ' you wish to go.
 
             ' convert the BHP values from HP to the selected power units.
-            Mx_Load = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Mx_Load, UnitTypeEnum.TypePower, "HP", PowerUnit)
+            Mx_Load = MainForm.ucFlow.Convert(Mx_Load, UnitTypeEnum.TypePower, "HP", PowerUnit)
             ' The kernel results are taken as HP and MMscfd here and converted to the display
             ' units.
-            Sm_Load = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Sm_Load, UnitTypeEnum.TypePower, "HP", PowerUnit)
-            Sm2_Load = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Sm2_Load, UnitTypeEnum.TypePower, "HP", PowerUnit)
-            Mx_Load2 = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Mx_Load2, UnitTypeEnum.TypePower, "HP", PowerUnit)
+            Sm_Load = MainForm.ucFlow.Convert(Sm_Load, UnitTypeEnum.TypePower, "HP", PowerUnit)
+            Sm2_Load = MainForm.ucFlow.Convert(Sm2_Load, UnitTypeEnum.TypePower, "HP", PowerUnit)
+            Mx_Load2 = MainForm.ucFlow.Convert(Mx_Load2, UnitTypeEnum.TypePower, "HP", PowerUnit)
 
             ' convert the Flow values from MMscfd to the selected flow units.
-            Mx_Flow = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Mx_Flow, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
-            Sm_Flow = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Sm_Flow, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
-            Sm2_Flow = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Sm2_Flow, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
-            Mx_Flow2 = ApplicationHost.Dialogs.AppResources.ucFlow.Convert(Mx_Flow2, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
+            Mx_Flow = MainForm.ucFlow.Convert(Mx_Flow, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
+            Sm_Flow = MainForm.ucFlow.Convert(Sm_Flow, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
+            Sm2_Flow = MainForm.ucFlow.Convert(Sm2_Flow, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
+            Mx_Flow2 = MainForm.ucFlow.Convert(Mx_Flow2, UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit)
 
 
             ' Put the information in the table.

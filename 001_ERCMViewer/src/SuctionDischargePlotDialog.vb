@@ -24,8 +24,8 @@ Public Class SuctionDischargePlotDialog
             Else
                 ' With no load step selected, this is skipped and the dialog closes with
                 ' ReportMode still 0 from Load, while FixedBhp keeps the desired load.
-                If GraphPanel.lstLoadSteps.SelectedIndex >= 0 Then
-                    If GraphPanel.lstLoadSteps.GetItemChecked(GraphPanel.lstLoadSteps.SelectedIndex) Then
+                If MainForm.lstLoadSteps.SelectedIndex >= 0 Then
+                    If MainForm.lstLoadSteps.GetItemChecked(MainForm.lstLoadSteps.SelectedIndex) Then
                         ' there is a load step selected and it is Accepted
                         PlotHelpers.ReportMode = 2
                     Else
@@ -65,7 +65,7 @@ Public Class SuctionDischargePlotDialog
         ucDesiredLoad.Focus()
     End Sub
 
-    Private Sub ucDesiredLoad_TextAltered(ByVal sText As String) _
+    Private Sub ucDesiredLoad_TextAltered(ByVal sText As Object) _
             Handles ucDesiredLoad.TextAltered
         ' Only a positive load selects radio1, matching the check in Continue.
         If ucDesiredLoad.ReturnValue > 0 Then

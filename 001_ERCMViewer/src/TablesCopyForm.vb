@@ -43,7 +43,7 @@ Public Class TablesCopyForm
             Next
             strCB = strCB & vbNewLine
         Next
-        Clipboard.SetText(strCB)
+        System.Windows.Forms.Clipboard.SetText(strCB)
 
         Dim objMsg2 As New ACIMsgBox
         Me.Close()
@@ -84,7 +84,7 @@ Public Class TablesCopyForm
             Next
             strCB = strCB & vbNewLine
         Next
-        Clipboard.SetText(strCB)
+        System.Windows.Forms.Clipboard.SetText(strCB)
 
         Dim objMsg2 As New ACIMsgBox
         Me.Close()
@@ -124,7 +124,7 @@ Public Class TablesCopyForm
                 strCB = strCB & strRtn & vbTab & strPD1 & vbTab & strPD2 & vbNewLine
             Next
         Next
-        Clipboard.SetText(strCB)
+        System.Windows.Forms.Clipboard.SetText(strCB)
 
         Dim objMsg2 As New ACIMsgBox
         Me.Close()
@@ -134,7 +134,7 @@ Public Class TablesCopyForm
 
     Private Sub cmdImg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImg.Click, pbImg.Click
         Dim objMsg As New ACIMsgBox()
-        Clipboard.SetImage(PlotHelpers.CaptureControl(ImageSource))
+        System.Windows.Forms.Clipboard.SetImage(PlotHelpers.CaptureControl(ImageSource))
         Me.Close()
     End Sub
 

@@ -16,8 +16,8 @@ Public Class YAxisLimitsDialog
     '
     Private Sub YAxisLimitsDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' note: tabs are zero based in .net
-        If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex = 0 Or _
-            AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex = 2 Then
+        If MainForm.tabCurves.SelectedIndex = 0 Or _
+            MainForm.tabCurves.SelectedIndex = 2 Then
             ' then it is power
             ucNewYAxisMax.DisplayUnitType = UnitConversion.UnitTypeEnum.TypePower
             ucNewYAxisMax.DisplayUnit = PlotHelpers.PowerUnit
@@ -81,31 +81,31 @@ Public Class YAxisLimitsDialog
         With PlotHelpers.Kernel
             ' if choosing power then use standard conditions before sending values to APEX
             ' note: tab's zero based not one based in .net
-            If AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex = 0 Or _
-                AppForms.ScreenHost.GraphPanel.tabCurves.SelectedIndex = 2 Then
+            If MainForm.tabCurves.SelectedIndex = 0 Or _
+                MainForm.tabCurves.SelectedIndex = 2 Then
                 ' The engine gets the limits in the fixed return units (HP here, MMscfd below), so
                 ' this call must come before the values are converted for the chart.
                 .ACI_SetFullMap(5, 0, newMax)    'Y3 Max
                 .ACI_SetFullMap(4, 0, newMin)    'Y3 Min
                 '
                 newMax = _
-                    CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(newMax, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    CSng(MainForm.ucFlow.Convert(newMax, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
                 '
                 newMin = _
-                    CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(newMin, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
+                    CSng(MainForm.ucFlow.Convert(newMin, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
             Else
                 .ACI_SetFullMap(7, 0, newMax)   'Y4 Max
                 .ACI_SetFullMap(6, 0, newMin)   'Y4 Min
                 '
                 newMax = _
-                    CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(newMax, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    CSng(MainForm.ucFlow.Convert(newMax, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
                 '
                 newMin = _
-                    CSng(AppForms.ScreenHost.GraphPanel.ucFlow.Convert(newMin, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
+                    CSng(MainForm.ucFlow.Convert(newMin, UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit))
             End If
             ' The chart receives the limits in the user's display unit, unlike the engine.
-            AppForms.ScreenHost.GraphPanel.YAxisMaximum = newMax
-            AppForms.ScreenHost.GraphPanel.YAxisMinimum = newMin
+            MainForm.sngYAxisMax = newMax
+            MainForm.sngYAxisMin = newMin
         End With
         PlotHelpers.ShowCurveLabels = True
         Me.Close()

@@ -1,0 +1,3 @@
+Public Class SplashForm
+
+End Class
