@@ -393,7 +393,7 @@ Partial Public Class ConversionForm
                                                             MainForm.ucOptCond0.ReturnValue = lnLoopPs
                                                             MainForm.ucOptCond1.ReturnValue = lnLoopPd
 
-                                                            Call MainForm.ApplyAutoItems(nLdStepNum)
+                                                            Call MainForm.ApplyLoadStep(nLdStepNum)
 
                                                         Else
                                                             'no error codes.

@@ -182,6 +182,8 @@ CopyRawData:
     ''' values.
     ''' </summary>
     Private Sub HandleCylinderScroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles scrollCylNum.ValueChanged
+        ' Mono raises ValueChanged when InitializeComponent sets Minimum; the form draws from Load.
+        If plotGraphics Is Nothing Then Exit Sub
         suppressUpdates = True
         RecalculateCylinder()
         suppressUpdates = False

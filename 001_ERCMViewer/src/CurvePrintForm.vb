@@ -3,8 +3,8 @@ Partial Public Class CurvePrintForm
 
     Private _graphics As Graphics
     Private _bitmap As Bitmap
-    Private _axisPen As Pen
-    Private _gridPen As Pen
+    Private _axisPen As New Pen(Brushes.Black, 2)
+    Private _gridPen As New Pen(Brushes.Gainsboro, -1)
     Private _isPrinting As Boolean
 
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

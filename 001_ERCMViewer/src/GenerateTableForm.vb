@@ -26,9 +26,9 @@ Partial Public Class GenerateTableForm
     Friend WithEvents cmdTextZDrop As System.Windows.Forms.Button
     Friend WithEvents SaveFileDialog2 As System.Windows.Forms.SaveFileDialog
 
-    Private _pressureGrid As Single(,,)
+    Private _pressureGrid(20, 20, 5) As Single
     Private _cancelRequested As Boolean
-    Private _flashCalculator As SFAStreamCalculator.SFAStreamCalculator
+    Private _flashCalculator As New SFAStreamCalculator.SFAStreamCalculator
     Private _outputFilePath As String
     Private _stageData As PlotHelpers.PerformanceData
 

@@ -17,7 +17,7 @@ Public Class InterstageInputsForm
         stageCount = PlotHelpers.Kernel.NumberOfStages
 
         For rowIndex = 1 To stageCount
-            Me.originalGasK(rowIndex) = PlotHelpers.Kernel.StageInfo(rowIndex, Constants.MW_StageInfo.iGas_k)
+            Me.originalGasK(rowIndex) = PlotHelpers.Kernel.StageInfo(rowIndex, MW_StageInfo.iGas_k)
         Next
 
         PlotHelpers.SetDoubleBuffered(Grid, True)

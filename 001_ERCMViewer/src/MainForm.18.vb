@@ -139,7 +139,7 @@ Partial Public Class MainForm
     ''' Does nothing until a file is open. Only visible operating-condition controls are marked with
     ''' "*" and recalculated.
     ''' </summary>
-    Private Sub MarkVisibleOperatingConditions()
+    Public Sub MarkVisibleOperatingConditions()
         If PlotHelpers.CurrentFileName <> "" Then
             Dim i As Integer
             Dim uc As UnitConvert

@@ -92,6 +92,16 @@ Partial Public Class MainForm
 
         PlotHelpers.CurrentFileName = filePath
         Me.Text = _defaultCaption & " - " & Path.GetFileName(filePath)
+        OffsetX = Kernel.RangeInfo(1, 1) : OffsetY = Kernel.RangeInfo(1, 2)
+        ScaleX = Kernel.RangeInfo(1, 3) : ScaleY = Kernel.RangeInfo(1, 4)
+        PaddingX = Kernel.RangeInfo(1, 5) : PaddingY = Kernel.RangeInfo(1, 6)
+        BasePressurePsia = Kernel.ACI_FrameBasePressAbsForFlow
+        BaseTemperatureR = Kernel.ACI_FrameBaseTempRForFlow
+        MinPlotValue = Kernel.StageInfo(1, 15)
+        MaxPlotValue = Kernel.StageInfo(1, 16)
+        GridStep = Kernel.StageInfo(1, 17)
+        _relativeHumidity = Val(Kernel.RelativeHumidity)
+        _wetCompoundAmounts = New Single() {}
 
         For i As Integer = 1 To Kernel.NumberOfLoadSteps
             StepNames(i) = Kernel.LoadStepName(i)
@@ -99,6 +109,7 @@ Partial Public Class MainForm
         Next
 
         RefreshPerformanceView()
+        temp_DriverMaxLoad = ucMaxDriverLoad.ReturnValue
         UpdateLimitDisplays()
         LoadPressureDropData()
         ShowFileInfo()

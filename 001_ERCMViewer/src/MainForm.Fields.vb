@@ -49,13 +49,4 @@ Partial Public Class MainForm
     Private rdoSens_RL_Changed As Boolean
     Private ShowingPeakVVP As Boolean
 
-    ''' <summary>
-    ''' Calculates the given load step at the conditions in the panel and refreshes the automation
-    ''' grid (PlotHelpers.Helpers.Grid1) for it.
-    ''' </summary>
-    Public Sub ApplyAutoItems(ByVal loadStep As Integer)
-        ApplyLoadStep(loadStep)
-        PlotHelpers.Helpers.RunLoadStepCalculation()
-    End Sub
-
 End Class

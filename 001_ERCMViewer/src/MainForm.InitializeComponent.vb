@@ -614,6 +614,7 @@ Partial Class MainForm
         '
         'mnuPrintLoadStepDef
         '
+        Me.mnuPrintLoadStepDef.Enabled = False
         Me.mnuPrintLoadStepDef.Name = "mnuPrintLoadStepDef"
         Me.mnuPrintLoadStepDef.Text = "Print Load Step Definitions"
         '
@@ -888,6 +889,7 @@ Partial Class MainForm
         '
         'mnuFindBestFlow
         '
+        Me.mnuFindBestFlow.Enabled = False
         Me.mnuFindBestFlow.Name = "mnuFindBestFlow"
         Me.mnuFindBestFlow.Text = "Find Best Flow"
         '
@@ -1446,7 +1448,7 @@ Partial Class MainForm
         Me.lblOptPs.Location = New System.Drawing.Point(4, 6)
         Me.lblOptPs.Name = "lblOptPs"
         Me.lblOptPs.Size = New System.Drawing.Size(104, 20)
-        Me.lblOptPs.Text = "Suction Pressure"
+        Me.lblOptPs.Text = "Suction Press."
         '
         'ucOptCond0
         '
@@ -1463,7 +1465,7 @@ Partial Class MainForm
         Me.lblOptPd.Location = New System.Drawing.Point(4, 46)
         Me.lblOptPd.Name = "lblOptPd"
         Me.lblOptPd.Size = New System.Drawing.Size(104, 20)
-        Me.lblOptPd.Text = "Discharge Pressure"
+        Me.lblOptPd.Text = "Discharge Press."
         '
         'ucOptCond1
         '
@@ -1690,7 +1692,7 @@ Partial Class MainForm
         Me.lblDriverDerateInUse.Location = New System.Drawing.Point(4, 348)
         Me.lblDriverDerateInUse.Name = "lblDriverDerateInUse"
         Me.lblDriverDerateInUse.Size = New System.Drawing.Size(290, 18)
-        Me.lblDriverDerateInUse.Text = "Driver Derate in Use"
+        Me.lblDriverDerateInUse.Text = ""
         '
         'Label85
         '
@@ -1740,7 +1742,7 @@ Partial Class MainForm
         Me.Panel3.Controls.Add(Me.AutomaticUpdater1)
         Me.Panel3.Location = New System.Drawing.Point(4, 646)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(300, 150)
+        Me.Panel3.Size = New System.Drawing.Size(300, 170)
         '
         'NorletecPictureBox
         '
@@ -1769,6 +1771,7 @@ Partial Class MainForm
         Me.lblVerifiedCurves.Name = "lblVerifiedCurves"
         Me.lblVerifiedCurves.Size = New System.Drawing.Size(296, 18)
         Me.lblVerifiedCurves.Text = "Verified Curves"
+        Me.lblVerifiedCurves.Visible = False
         '
         'lblCurveWarning
         '
@@ -1782,7 +1785,7 @@ Partial Class MainForm
         Me.lblNotForSale.Location = New System.Drawing.Point(2, 106)
         Me.lblNotForSale.Name = "lblNotForSale"
         Me.lblNotForSale.Size = New System.Drawing.Size(296, 18)
-        Me.lblNotForSale.Text = "Not for Sale"
+        Me.lblNotForSale.Text = ""
         '
         'lblOffline
         '
@@ -1910,6 +1913,7 @@ Partial Class MainForm
         Me.pbVVPOptions.Location = New System.Drawing.Point(262, 3)
         Me.pbVVPOptions.Name = "pbVVPOptions"
         Me.pbVVPOptions.Size = New System.Drawing.Size(24, 24)
+        Me.ToolTip1.SetToolTip(Me.pbVVPOptions, "VVP Options")
         '
         'Label43
         '
@@ -2247,7 +2251,7 @@ Partial Class MainForm
         Me.txtErrorsFound.Name = "txtErrorsFound"
         Me.txtErrorsFound.ReadOnly = True
         Me.txtErrorsFound.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtErrorsFound.Size = New System.Drawing.Size(300, 244)
+        Me.txtErrorsFound.Size = New System.Drawing.Size(300, 264)
         '
         'tabPointPerf
         '
@@ -2268,9 +2272,10 @@ Partial Class MainForm
         '
         Me.gridPerfErrors.AllowUserToAddRows = False
         Me.gridPerfErrors.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn21, Me.DataGridViewTextBoxColumn22})
+        Me.gridPerfErrors.ColumnHeadersVisible = False
         Me.gridPerfErrors.Location = New System.Drawing.Point(612, 592)
         Me.gridPerfErrors.Name = "gridPerfErrors"
-        Me.gridPerfErrors.Size = New System.Drawing.Size(676, 204)
+        Me.gridPerfErrors.Size = New System.Drawing.Size(676, 224)
         Me.gridPerfErrors.RowHeadersVisible = False
         '
         'TabPage1
@@ -3564,10 +3569,10 @@ Partial Class MainForm
         '
         'Label32
         '
-        Me.Label32.Location = New System.Drawing.Point(4, 304)
+        Me.Label32.Location = New System.Drawing.Point(4, 280)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(320, 18)
-        Me.Label32.Text = "Limits"
+        Me.Label32.Size = New System.Drawing.Size(170, 18)
+        Me.Label32.Text = "Delta Pressure Units"
         '
         'Label16
         '
@@ -3717,29 +3722,29 @@ Partial Class MainForm
         'Panel10
         '
         Me.Panel10.Controls.Add(Me.Label30)
-        Me.Panel10.Controls.Add(Me.pbStatus)
         Me.Panel10.Controls.Add(Me.Label20)
         Me.Panel10.Controls.Add(Me.lblStatusBar0)
-        Me.Panel10.Controls.Add(Me.ValueLabel0)
-        Me.Panel10.Controls.Add(Me.ValueLabel6)
         Me.Panel10.Controls.Add(Me.Label21)
         Me.Panel10.Controls.Add(Me.lblStatusBar1)
-        Me.Panel10.Controls.Add(Me.ValueLabel1)
-        Me.Panel10.Controls.Add(Me.ValueLabel7)
         Me.Panel10.Controls.Add(Me.Label22)
         Me.Panel10.Controls.Add(Me.lblStatusBar2)
-        Me.Panel10.Controls.Add(Me.ValueLabel2)
-        Me.Panel10.Controls.Add(Me.ValueLabel8)
         Me.Panel10.Controls.Add(Me.Label23)
         Me.Panel10.Controls.Add(Me.lblStatusBar3)
-        Me.Panel10.Controls.Add(Me.ValueLabel3)
-        Me.Panel10.Controls.Add(Me.ValueLabel9)
         Me.Panel10.Controls.Add(Me.Label24)
         Me.Panel10.Controls.Add(Me.lblStatusBar4)
-        Me.Panel10.Controls.Add(Me.ValueLabel4)
-        Me.Panel10.Controls.Add(Me.ValueLabel10)
         Me.Panel10.Controls.Add(Me.Label25)
         Me.Panel10.Controls.Add(Me.lblStatusBar5)
+        Me.Panel10.Controls.Add(Me.pbStatus)
+        Me.Panel10.Controls.Add(Me.ValueLabel0)
+        Me.Panel10.Controls.Add(Me.ValueLabel6)
+        Me.Panel10.Controls.Add(Me.ValueLabel1)
+        Me.Panel10.Controls.Add(Me.ValueLabel7)
+        Me.Panel10.Controls.Add(Me.ValueLabel2)
+        Me.Panel10.Controls.Add(Me.ValueLabel8)
+        Me.Panel10.Controls.Add(Me.ValueLabel3)
+        Me.Panel10.Controls.Add(Me.ValueLabel9)
+        Me.Panel10.Controls.Add(Me.ValueLabel4)
+        Me.Panel10.Controls.Add(Me.ValueLabel10)
         Me.Panel10.Controls.Add(Me.ValueLabel5)
         Me.Panel10.Controls.Add(Me.ValueLabel11)
         Me.Panel10.Controls.Add(Me.lblUnsafeOpPoint)
@@ -3755,16 +3760,9 @@ Partial Class MainForm
         Me.Label30.Size = New System.Drawing.Size(400, 18)
         Me.Label30.Text = "Operating Status"
         '
-        'pbStatus
-        '
-        Me.pbStatus.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.pbStatus.Location = New System.Drawing.Point(130, 24)
-        Me.pbStatus.Name = "pbStatus"
-        Me.pbStatus.Size = New System.Drawing.Size(400, 300)
-        '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(4, 34)
+        Me.Label20.Location = New System.Drawing.Point(4, 40)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(120, 20)
         Me.Label20.Text = "Torque"
@@ -3772,29 +3770,15 @@ Partial Class MainForm
         'lblStatusBar0
         '
         Me.lblStatusBar0.BackColor = System.Drawing.Color.Red
-        Me.lblStatusBar0.Location = New System.Drawing.Point(130, 54)
+        Me.lblStatusBar0.Location = New System.Drawing.Point(130, 40)
         Me.lblStatusBar0.Name = "lblStatusBar0"
         Me.lblStatusBar0.Size = New System.Drawing.Size(16, 16)
         Me.lblStatusBar0.Text = "v"
         Me.lblStatusBar0.Visible = False
         '
-        'ValueLabel0
-        '
-        Me.ValueLabel0.Location = New System.Drawing.Point(534, 28)
-        Me.ValueLabel0.Name = "ValueLabel0"
-        Me.ValueLabel0.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel0.Text = "0%"
-        '
-        'ValueLabel6
-        '
-        Me.ValueLabel6.Location = New System.Drawing.Point(578, 28)
-        Me.ValueLabel6.Name = "ValueLabel6"
-        Me.ValueLabel6.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel6.Text = "100%"
-        '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(4, 84)
+        Me.Label21.Location = New System.Drawing.Point(4, 90)
         Me.Label21.Name = "Label21"
         Me.Label21.Size = New System.Drawing.Size(120, 20)
         Me.Label21.Text = "Load"
@@ -3802,29 +3786,15 @@ Partial Class MainForm
         'lblStatusBar1
         '
         Me.lblStatusBar1.BackColor = System.Drawing.Color.Red
-        Me.lblStatusBar1.Location = New System.Drawing.Point(130, 104)
+        Me.lblStatusBar1.Location = New System.Drawing.Point(130, 90)
         Me.lblStatusBar1.Name = "lblStatusBar1"
         Me.lblStatusBar1.Size = New System.Drawing.Size(16, 16)
         Me.lblStatusBar1.Text = "v"
         Me.lblStatusBar1.Visible = False
         '
-        'ValueLabel1
-        '
-        Me.ValueLabel1.Location = New System.Drawing.Point(534, 78)
-        Me.ValueLabel1.Name = "ValueLabel1"
-        Me.ValueLabel1.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel1.Text = "0%"
-        '
-        'ValueLabel7
-        '
-        Me.ValueLabel7.Location = New System.Drawing.Point(578, 78)
-        Me.ValueLabel7.Name = "ValueLabel7"
-        Me.ValueLabel7.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel7.Text = "100%"
-        '
         'Label22
         '
-        Me.Label22.Location = New System.Drawing.Point(4, 134)
+        Me.Label22.Location = New System.Drawing.Point(4, 140)
         Me.Label22.Name = "Label22"
         Me.Label22.Size = New System.Drawing.Size(120, 20)
         Me.Label22.Text = "Speed"
@@ -3832,29 +3802,15 @@ Partial Class MainForm
         'lblStatusBar2
         '
         Me.lblStatusBar2.BackColor = System.Drawing.Color.Red
-        Me.lblStatusBar2.Location = New System.Drawing.Point(130, 154)
+        Me.lblStatusBar2.Location = New System.Drawing.Point(130, 140)
         Me.lblStatusBar2.Name = "lblStatusBar2"
         Me.lblStatusBar2.Size = New System.Drawing.Size(16, 16)
         Me.lblStatusBar2.Text = "v"
         Me.lblStatusBar2.Visible = False
         '
-        'ValueLabel2
-        '
-        Me.ValueLabel2.Location = New System.Drawing.Point(534, 128)
-        Me.ValueLabel2.Name = "ValueLabel2"
-        Me.ValueLabel2.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel2.Text = "0%"
-        '
-        'ValueLabel8
-        '
-        Me.ValueLabel8.Location = New System.Drawing.Point(578, 128)
-        Me.ValueLabel8.Name = "ValueLabel8"
-        Me.ValueLabel8.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel8.Text = "100%"
-        '
         'Label23
         '
-        Me.Label23.Location = New System.Drawing.Point(4, 184)
+        Me.Label23.Location = New System.Drawing.Point(4, 190)
         Me.Label23.Name = "Label23"
         Me.Label23.Size = New System.Drawing.Size(120, 20)
         Me.Label23.Text = "Isentropic Eff."
@@ -3862,29 +3818,15 @@ Partial Class MainForm
         'lblStatusBar3
         '
         Me.lblStatusBar3.BackColor = System.Drawing.Color.Red
-        Me.lblStatusBar3.Location = New System.Drawing.Point(130, 204)
+        Me.lblStatusBar3.Location = New System.Drawing.Point(130, 190)
         Me.lblStatusBar3.Name = "lblStatusBar3"
         Me.lblStatusBar3.Size = New System.Drawing.Size(16, 16)
         Me.lblStatusBar3.Text = "v"
         Me.lblStatusBar3.Visible = False
         '
-        'ValueLabel3
-        '
-        Me.ValueLabel3.Location = New System.Drawing.Point(534, 178)
-        Me.ValueLabel3.Name = "ValueLabel3"
-        Me.ValueLabel3.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel3.Text = "0%"
-        '
-        'ValueLabel9
-        '
-        Me.ValueLabel9.Location = New System.Drawing.Point(578, 178)
-        Me.ValueLabel9.Name = "ValueLabel9"
-        Me.ValueLabel9.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel9.Text = "100%"
-        '
         'Label24
         '
-        Me.Label24.Location = New System.Drawing.Point(4, 234)
+        Me.Label24.Location = New System.Drawing.Point(4, 240)
         Me.Label24.Name = "Label24"
         Me.Label24.Size = New System.Drawing.Size(120, 20)
         Me.Label24.Text = "Power"
@@ -3892,29 +3834,15 @@ Partial Class MainForm
         'lblStatusBar4
         '
         Me.lblStatusBar4.BackColor = System.Drawing.Color.Red
-        Me.lblStatusBar4.Location = New System.Drawing.Point(130, 254)
+        Me.lblStatusBar4.Location = New System.Drawing.Point(130, 240)
         Me.lblStatusBar4.Name = "lblStatusBar4"
         Me.lblStatusBar4.Size = New System.Drawing.Size(16, 16)
         Me.lblStatusBar4.Text = "v"
         Me.lblStatusBar4.Visible = False
         '
-        'ValueLabel4
-        '
-        Me.ValueLabel4.Location = New System.Drawing.Point(534, 228)
-        Me.ValueLabel4.Name = "ValueLabel4"
-        Me.ValueLabel4.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel4.Text = "0%"
-        '
-        'ValueLabel10
-        '
-        Me.ValueLabel10.Location = New System.Drawing.Point(578, 228)
-        Me.ValueLabel10.Name = "ValueLabel10"
-        Me.ValueLabel10.Size = New System.Drawing.Size(40, 16)
-        Me.ValueLabel10.Text = "100%"
-        '
         'Label25
         '
-        Me.Label25.Location = New System.Drawing.Point(4, 284)
+        Me.Label25.Location = New System.Drawing.Point(4, 290)
         Me.Label25.Name = "Label25"
         Me.Label25.Size = New System.Drawing.Size(120, 20)
         Me.Label25.Text = "Flow"
@@ -3922,22 +3850,99 @@ Partial Class MainForm
         'lblStatusBar5
         '
         Me.lblStatusBar5.BackColor = System.Drawing.Color.Red
-        Me.lblStatusBar5.Location = New System.Drawing.Point(130, 304)
+        Me.lblStatusBar5.Location = New System.Drawing.Point(130, 290)
         Me.lblStatusBar5.Name = "lblStatusBar5"
         Me.lblStatusBar5.Size = New System.Drawing.Size(16, 16)
         Me.lblStatusBar5.Text = "v"
         Me.lblStatusBar5.Visible = False
         '
+        'pbStatus
+        '
+        Me.pbStatus.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pbStatus.Location = New System.Drawing.Point(130, 24)
+        Me.pbStatus.Name = "pbStatus"
+        Me.pbStatus.Size = New System.Drawing.Size(400, 300)
+        '
+        'ValueLabel0
+        '
+        Me.ValueLabel0.Location = New System.Drawing.Point(548, 40)
+        Me.ValueLabel0.Name = "ValueLabel0"
+        Me.ValueLabel0.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel0.Text = "0%"
+        '
+        'ValueLabel6
+        '
+        Me.ValueLabel6.Location = New System.Drawing.Point(592, 40)
+        Me.ValueLabel6.Name = "ValueLabel6"
+        Me.ValueLabel6.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel6.Text = "100%"
+        '
+        'ValueLabel1
+        '
+        Me.ValueLabel1.Location = New System.Drawing.Point(548, 90)
+        Me.ValueLabel1.Name = "ValueLabel1"
+        Me.ValueLabel1.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel1.Text = "0%"
+        '
+        'ValueLabel7
+        '
+        Me.ValueLabel7.Location = New System.Drawing.Point(592, 90)
+        Me.ValueLabel7.Name = "ValueLabel7"
+        Me.ValueLabel7.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel7.Text = "100%"
+        '
+        'ValueLabel2
+        '
+        Me.ValueLabel2.Location = New System.Drawing.Point(548, 140)
+        Me.ValueLabel2.Name = "ValueLabel2"
+        Me.ValueLabel2.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel2.Text = "0%"
+        '
+        'ValueLabel8
+        '
+        Me.ValueLabel8.Location = New System.Drawing.Point(592, 140)
+        Me.ValueLabel8.Name = "ValueLabel8"
+        Me.ValueLabel8.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel8.Text = "100%"
+        '
+        'ValueLabel3
+        '
+        Me.ValueLabel3.Location = New System.Drawing.Point(548, 190)
+        Me.ValueLabel3.Name = "ValueLabel3"
+        Me.ValueLabel3.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel3.Text = "0%"
+        '
+        'ValueLabel9
+        '
+        Me.ValueLabel9.Location = New System.Drawing.Point(592, 190)
+        Me.ValueLabel9.Name = "ValueLabel9"
+        Me.ValueLabel9.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel9.Text = "100%"
+        '
+        'ValueLabel4
+        '
+        Me.ValueLabel4.Location = New System.Drawing.Point(548, 240)
+        Me.ValueLabel4.Name = "ValueLabel4"
+        Me.ValueLabel4.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel4.Text = "0%"
+        '
+        'ValueLabel10
+        '
+        Me.ValueLabel10.Location = New System.Drawing.Point(592, 240)
+        Me.ValueLabel10.Name = "ValueLabel10"
+        Me.ValueLabel10.Size = New System.Drawing.Size(40, 16)
+        Me.ValueLabel10.Text = "100%"
+        '
         'ValueLabel5
         '
-        Me.ValueLabel5.Location = New System.Drawing.Point(534, 278)
+        Me.ValueLabel5.Location = New System.Drawing.Point(548, 290)
         Me.ValueLabel5.Name = "ValueLabel5"
         Me.ValueLabel5.Size = New System.Drawing.Size(40, 16)
         Me.ValueLabel5.Text = "0%"
         '
         'ValueLabel11
         '
-        Me.ValueLabel11.Location = New System.Drawing.Point(578, 278)
+        Me.ValueLabel11.Location = New System.Drawing.Point(592, 290)
         Me.ValueLabel11.Name = "ValueLabel11"
         Me.ValueLabel11.Size = New System.Drawing.Size(40, 16)
         Me.ValueLabel11.Text = "100%"
@@ -4261,7 +4266,7 @@ Partial Class MainForm
         '
         'MainForm
         '
-        Me.ClientSize = New System.Drawing.Size(1292, 800)
+        Me.ClientSize = New System.Drawing.Size(1292, 820)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Controls.Add(Me.Panel11)
         Me.Controls.Add(Me.Panel8)

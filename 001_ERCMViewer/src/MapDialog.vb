@@ -35,7 +35,7 @@ Public Class MapDialog
     Protected WithEvents ucUnits As New UnitConversion.UnitConvert
     Protected WithEvents cmdGenerate As New Button, cmdCopy As New Button, cmdClose As New Button
     Protected lblLimit As New Label, lblReadout As New Label
-    Protected bottom As New FlowLayoutPanel
+    Protected pnlBottom As New FlowLayoutPanel
     Protected progress As New ProgressBar
 
     Public values(,) As Single, steps(,) As Integer, speeds(,) As Single, flags(,) As Boolean
@@ -58,7 +58,7 @@ Public Class MapDialog
         grid.AllowUserToResizeRows = False
         grid.ReadOnly = True
         grid.RowHeadersVisible = False
-        grid.ColumnHeadersVisible = False
+        grid.ColumnHeadersHeight = 20
         grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         grid.RowTemplate.Height = 18
         grid.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -70,23 +70,24 @@ Public Class MapDialog
         cmbResolution.SelectedIndex = 1
         lblLimit.AutoSize = True
         top.Controls.AddRange(New Control() {cmbMap, New Label With {.Text = "Resolution (Ps x Pd):", .AutoSize = True}, cmbResolution, lblLimit, ucUnits})
-        bottom.Dock = DockStyle.Bottom
-        bottom.Height = 72
+        pnlBottom.Dock = DockStyle.Bottom
+        pnlBottom.Height = 90
         AddLegend(okColor, "Within limit")
         AddLegend(flagColor, "Within limit, kernel limit flags set")
         AddLegend(badColor, "Beyond limit / unsafe")
         AddLegend(Color.White, "N/A: no solution")
-        bottom.SetFlowBreak(bottom.Controls(bottom.Controls.Count - 1), True)
-        lblReadout.Width = 420
+        pnlBottom.SetFlowBreak(pnlBottom.Controls(pnlBottom.Controls.Count - 1), True)
+        lblReadout.Width = 960
         progress.Maximum = 1000
         cmdGenerate.Text = "Generate"
         cmdCopy.Text = "Copy"
         cmdCopy.Enabled = False
         cmdClose.Text = "Close"
-        bottom.Controls.AddRange(New Control() {lblReadout, progress, cmdGenerate, cmdCopy, cmdClose})
+        pnlBottom.Controls.AddRange(New Control() {lblReadout, progress, cmdGenerate, cmdCopy, cmdClose})
+        pnlBottom.SetFlowBreak(lblReadout, True)
         Controls.Add(grid)
         Controls.Add(top)
-        Controls.Add(bottom)
+        Controls.Add(pnlBottom)
         ucUnits.BasePressurePSIA = BasePressurePsia
         ucUnits.BaseTemperatureR = BaseTemperatureR
         ucUnits.BaseZ = MinPlotValue
@@ -102,8 +103,8 @@ Public Class MapDialog
     End Sub
 
     Private Sub AddLegend(back As Color, text As String)
-        bottom.Controls.Add(New Label With {.BackColor = back, .BorderStyle = BorderStyle.FixedSingle, .Width = 24, .Height = 16})
-        bottom.Controls.Add(New Label With {.Text = text, .AutoSize = True})
+        pnlBottom.Controls.Add(New Label With {.BackColor = back, .BorderStyle = BorderStyle.FixedSingle, .Width = 24, .Height = 16})
+        pnlBottom.Controls.Add(New Label With {.Text = text, .AutoSize = True})
     End Sub
 
     Protected Shared ReadOnly Power As UnitConversion.UnitTypeEnum = UnitConversion.UnitTypeEnum.TypePower
@@ -126,7 +127,7 @@ Public Class MapDialog
     Protected Function AddButton(text As String, handler As EventHandler) As Button
         Dim b As New Button With {.Text = text, .AutoSize = True}
         AddHandler b.Click, handler
-        bottom.Controls.Add(b)
+        pnlBottom.Controls.Add(b)
         Return b
     End Function
 
@@ -172,12 +173,12 @@ Public Class MapDialog
         End Get
     End Property
 
-    Protected Function Shown(v As Single) As Single
+    Protected Function Display(v As Single) As Single
         If Metric.UnitType = UnitConversion.UnitTypeEnum.TypePercent Then Return v
         Return ucUnits.Convert(v, Metric.UnitType, Metric.BaseUnit, UnitOf(Metric.UnitType))
     End Function
 
-    Protected Function ShownP(p As Single) As Single
+    Protected Function DisplayP(p As Single) As Single
         Return ucUnits.Convert(p, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit)
     End Function
 
@@ -247,7 +248,7 @@ Public Class MapDialog
         If Single.IsNaN(limitValue) Then
             lblLimit.Text = "Limit: kernel limit flags only"
         Else
-            lblLimit.Text = "Limit: " & Format(Shown(limitValue), m.Fmt) & " " & UnitText() & If(m.LowIsBad, " (minimum)", " (maximum)")
+            lblLimit.Text = "Limit: " & Format(Display(limitValue), m.Fmt) & " " & UnitText() & If(m.LowIsBad, " (minimum)", " (maximum)")
         End If
     End Sub
 
@@ -444,6 +445,7 @@ Public Class MapDialog
             Next
         Next
         ShowAll()
+        grid.ClearSelection()
         stopGenerate = False
         For r As Integer = 0 To nRows - 1
             rowStep = If(m.StepRows, r + 1, 0)
@@ -470,7 +472,7 @@ Public Class MapDialog
         If values Is Nothing OrElse grid.RowCount <> nRows + 1 Then Return
         grid(0, nRows).Value = "Pd \ Ps"
         For c As Integer = 0 To Cols - 1
-            grid(c + 1, nRows).Value = Format(ShownP(PsAt(c)), "#####0.0")
+            grid(c + 1, nRows).Value = Format(DisplayP(PsAt(c)), "#####0.0")
         Next
         For r As Integer = 0 To nRows - 1
             ShowRow(r)
@@ -479,7 +481,7 @@ Public Class MapDialog
 
     Private Sub ShowRow(r As Integer)
         Dim m As MapMetric = Metric
-        grid(0, r).Value = If(m.StepRows, CStr(r + 1), Format(ShownP(PdAt(r)), "#####0.0"))
+        grid(0, r).Value = If(m.StepRows, CStr(r + 1), Format(DisplayP(PdAt(r)), "#####0.0"))
         For c As Integer = 0 To Cols - 1
             Dim v As Single = values(c, r), cell As DataGridViewCell = grid(c + 1, r)
             If v = MissingValue Then
@@ -489,7 +491,7 @@ Public Class MapDialog
                 cell.Value = "UNSAFE"
                 cell.Style.BackColor = badColor
             Else
-                cell.Value = Format(Shown(v), m.Fmt)
+                cell.Value = Format(Display(v), m.Fmt)
                 cell.Style.BackColor = If(Beyond(v), badColor, If(flags(c, r), flagColor, okColor))
             End If
         Next
@@ -516,7 +518,7 @@ Public Class MapDialog
     End Sub
 
     Protected Sub ReadOut(c As Integer, r As Integer)
-        lblReadout.Text = "Ps=" & Format(ShownP(PsAt(c)), "####0.0") & FlowUnit & ", Pd=" & Format(ShownP(PdAt(r)), "####0.0") & FlowUnit &
+        lblReadout.Text = "Ps=" & Format(DisplayP(PsAt(c)), "####0.0") & " " & FlowUnit & ", Pd=" & Format(DisplayP(PdAt(r)), "####0.0") & " " & FlowUnit &
             ", " & Metric.Title & "=" & grid(c + 1, r).Value & " " & If(Metric.IsStep, "", UnitText()) &
             If(steps(c, r) > 0, ", LS " & StepNames(steps(c, r)), "") & ", " & Format(speeds(c, r), "####0") & " rpm"
     End Sub

@@ -1,4 +1,5 @@
 ' The Maps/Tables dialogs: each is the plain MapDialog with the metric its menu item names.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("ViewerTests")>
 
 Public Class OperatingConditionsDialog
     Inherits MapDialog
@@ -300,7 +301,7 @@ Public Class BearingDialog
         RestoreState()
         Dim f As New CellDetailsForm With {._cellData = String.Join(vbTab, data), ._columnCount = n, ._rowCount = 5, ._rowStart = 0, ._rowEnd = 4,
             ._startValue = t0, ._stepFactor = 5, ._tsModeText = "Stage 1 suction temperature from " & Format(t0, "##0") & " deg F in 5 deg F steps",
-            ._psText = "Ps = " & Format(ShownP(ps), "####0.0") & " " & FlowUnit, ._pdText = "Pd = " & Format(ShownP(pd), "####0.0") & " " & FlowUnit}
+            ._psText = "Ps = " & Format(DisplayP(ps), "####0.0") & " " & FlowUnit, ._pdText = "Pd = " & Format(DisplayP(pd), "####0.0") & " " & FlowUnit}
         f.ShowDialog(Me)
     End Sub
 End Class

@@ -117,7 +117,7 @@ next_pt:                iLine += 1
                         For iStage = .NumberOfStages + 3 + 1 To IN_Line.Length - 1
                             sw.Write(IN_Line(iStage) & ";")
                         Next iStage
-                        MainForm.RefreshTaggedConditions()
+                        MainForm.MarkVisibleOperatingConditions()
 
                         ' These -1 placeholders keep each row aligned with the header: one each
                         ' for load, flow and step, plus one per stage.

@@ -129,7 +129,7 @@ Public Class MultipointLoadStepForm
                         Next
                         ' Calculation reads the panel controls, so every input above must be set
                         ' before this call.
-                        MainForm.RefreshTaggedConditions()
+                        MainForm.MarkVisibleOperatingConditions()
 
                         ' Without a valid result, -1 placeholders keep the columns aligned with
                         ' the header.
@@ -176,7 +176,7 @@ Public Class MultipointLoadStepForm
                                     ' selection and results, so every value for this row must
                                     ' already be written.
                                     MainForm.lstLoadSteps.SelectedIndex = iOptLS - 1
-                                    MainForm.RefreshTaggedConditions()
+                                    MainForm.MarkVisibleOperatingConditions()
                                     rOptPwr = MainForm.ucTorque.ReturnValue
                                     sw.Write(Format(rOptPwr * 0.01, "#0.000") & ";")
                                     ' Utilization is actual over ideal torque. For example, 8000 /

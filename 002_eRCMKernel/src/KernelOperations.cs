@@ -125,7 +125,7 @@ namespace eRCM_Kernel
         }
 
         // ---------------------------------------------------------------- crank-angle data
-        int cylToGraph = -1, nrlRes = 5;
+        int cylToGraph = -1, nrlRes = 5, pinRevDeg = 5;
         double crankOffset;
 
         public void ACI_SetCylinderToGraph(int cyl) { cylToGraph = cyl; }
@@ -136,6 +136,9 @@ namespace eRCM_Kernel
 
         public void ACI_SetNRL_Resolution(int deg) { nrlRes = Math.Max(1, deg); }
         public int ACI_NRL_Resolution => nrlRes;
+        /// <summary>The user's crank-angle step for rod-load and pin-reversal data, restored as the NRL resolution after 1-degree plots.</summary>
+        public void ACI_SetPinRevUserDegree(int deg) { pinRevDeg = Math.Max(1, deg); }
+        public int ACI_PinRevUserDegree => pinRevDeg;
         public void ACI_SetCrankAngleOffset(double deg) { crankOffset = deg; }
         public double ACI_CrankAngleOffset => crankOffset;
 
@@ -208,6 +211,16 @@ namespace eRCM_Kernel
             if (stage < 1 || stage > NumberOfStages || wetH2O <= 0) return 0;
             double ySat = WaterPsat(StageInfo(stage, 3)) / Math.Max(0.1, StageInfo(stage, 1) + atmPress);
             return wetH2O > ySat && ySat < 1 ? 100 * (wetH2O - ySat) / (1 - ySat) : 0;
+        }
+
+        /// <summary>Water dew point (°F) of the wet gas at the stage's suction pressure: the lowest suction temperature without liquid; 0 for dry gas.</summary>
+        public double StgMinTsLiquids_degF(int stage)
+        {
+            if (stage < 1 || stage > NumberOfStages || wetH2O <= 0) return 0;
+            double log = Math.Log10(wetH2O * (StageInfo(stage, 1) + atmPress) / 0.0193368);
+            double c = 1730.63 / (8.07131 - log) - 233.426;
+            if (c > 100) c = 1810.94 / (8.14019 - log) - 244.485;
+            return c * 1.8 + 32;
         }
 
         /// <summary>Vapour pressure of water, psia (Antoine, two ranges split at 100 °C).</summary>

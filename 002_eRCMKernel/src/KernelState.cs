@@ -178,7 +178,7 @@ namespace eRCM_Kernel
         {
             var lines = new List<string>();
             foreach (var e in ErrorTexts) if ((errorBits & e.bit) != 0) lines.Add(e.full);
-            foreach (var e in ErrorTexts) if ((warningBits & e.bit) != 0) lines.Add("Warning: " + e.full);
+            foreach (var e in ErrorTexts) if ((warningBits & e.bit) != 0) lines.Add("Warning, within 5 % of: " + e.full);
             ulong known = 0;
             foreach (var e in ErrorTexts) known |= e.bit;
             if ((errorBits & ~known) != 0) lines.Add("Other limit errors (code " + (errorBits & ~known) + ")");

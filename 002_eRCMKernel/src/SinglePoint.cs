@@ -141,7 +141,7 @@ namespace eRCM_Kernel
                     if (a[c, 18] <= 0 || a[c, 10] < 0) continue;
                     double q = EndCalc(c, e, a, s, p1, p2, ts, k, zs1, store);
                     flow += q; tdSum += q * a[c, 137];
-                    hp += (a[c, 130] + a[c, 132]) * hpAdj / MechEff(c) + a[c, 131];
+                    hp += (a[c, 130] + a[c, 132]) * hpAdj + a[c, 131];
                 }
             }
             if (store)
@@ -165,7 +165,7 @@ namespace eRCM_Kernel
 
         double MechEff(int c) => mechEffCyl[c] > 0 && mechEffCyl[c] != 1 ? mechEffCyl[c] : (mechEff > 0 ? mechEff : 1);
 
-        /// <summary>One cylinder end between flange pressures p1/p2 (psia) at ts (R): fills its columns and returns its MMscfd.</summary>
+        /// <summary>One cylinder end between flange pressures p1/p2 (psia) at ts (R): fills its columns (power at the shaft, i.e. over the mechanical efficiency) and returns its MMscfd.</summary>
         double EndCalc(int c, int e, double[,] a, int s, double p1, double p2, double ts, double k, double zs1, bool store)
         {
             double area = Math.PI / 4 * (a[c, 18] * a[c, 18] - a[c, 19] * a[c, 19]);
@@ -196,11 +196,12 @@ namespace eRCM_Kernel
                 double zf = (zs + zd) / (2 * zs), rf = Math.Max(1, p2 / p1), inducted = vesG * pd * scale;
                 double qf = inducted * p1v / p1;
                 hpGas = 144 * p1 * qf / 33000 / ex * (Math.Pow(rf, ex) - 1) * zf;
-                hpValve = Math.Max(0, 144 * p1v * inducted / 33000 / ex * (Math.Pow(r, ex) - 1) * zf - hpGas);
+                hpValve = Math.Max(0, 144 * p1v * inducted / 33000 / ex * (Math.Pow(r, ex) - 1) * zf - hpGas) / MechEff(c);
+                hpGas /= MechEff(c);
                 if (store)
                 {
-                    if (a[c, 24] > 0 && p2 - atmPress > a[c, 24]) errors |= 1;
-                    if (a[c, 33] > 0 && td - 459.67 > a[c, 33]) errors |= 2;
+                    if (a[c, 24] > 0 && p2 - atmPress > a[c, 24]) errors |= 1; else if (a[c, 24] > 0 && p2 - atmPress > 0.95 * a[c, 24]) warnings |= 1;
+                    if (a[c, 33] > 0 && td - 459.67 > a[c, 33]) errors |= 2; else if (a[c, 33] > 0 && td - 459.67 > 0.95 * a[c, 33]) warnings |= 2;
                     if (ves < minVE || ved < minVEd) errors |= 16;
                 }
             }
@@ -231,11 +232,14 @@ namespace eRCM_Kernel
             double flow1 = 0, bhp = 0;
             for (int s = 1; s <= nStages; s++) { double q = StageCalc(s, true); if (s == 1) flow1 = q; }
             for (int c = 1; c <= MaxCyl; c++)
-                bhpCyl[c] = c > nCyls ? 0 : ((he[c, 130] + he[c, 132] + ce[c, 130] + ce[c, 132]) * hpAdj / MechEff(c) + he[c, 131] + ce[c, 131]);
+                bhpCyl[c] = c > nCyls ? 0 : (he[c, 130] + he[c, 132] + ce[c, 130] + ce[c, 132]) * hpAdj + he[c, 131] + ce[c, 131];
             for (int c = 1; c <= nCyls; c++) if (!cylOmitted[c] && cylStage[c] >= 1 && cylStage[c] <= nStages) bhp += bhpCyl[c];
             for (int t = 1; t <= nThrows; t++) ThrowCalc(t);
             bhp += fixedAux + friction * (ratedRPM > 0 ? Math.Pow(rpm / ratedRPM, auxExp) : 1);
-            unitBHP = bhp; unitFlow = flow1;
+            bool invalid = flow1 <= 0;
+            for (int s = 1; s <= nStages; s++) invalid |= stg[s, 22] <= stg[s, 26] || stg[s, 5] <= 0;
+            if (invalid) errors |= ErrBadPoint;
+            unitBHP = invalid ? Missing : bhp; unitFlow = flow1;
             fuelRate = fuelA0 == 0 && fuelA1 == 0 && fuelA2 == 0 ? 0 : fuelA0 + fuelA1 * bhp + fuelA2 * bhp * bhp;
             errors &= userFilter;
         }
@@ -255,13 +259,14 @@ namespace eRCM_Kernel
             thr[t, 27] = (k.pd - atmPress) * k.area - (h.ps - atmPress) * h.area;
             if (thr[t, 22] > 0.01) { thr[t, 29] = thr[t, 24]; thr[t, 30] = thr[t, 27]; }
             if ((thr[t, 11] > 0 && thr[t, 24] > thr[t, 11]) || (thr[t, 12] > 0 && thr[t, 27] > thr[t, 12])) errors |= 4;
+            else if ((thr[t, 11] > 0 && thr[t, 24] > 0.95 * thr[t, 11]) || (thr[t, 12] > 0 && thr[t, 27] > 0.95 * thr[t, 12])) warnings |= 4;
             thr[t, 141] = bhpCyl[ch] + (cc != ch ? bhpCyl[cc] : 0);
             thr[t, 145] = Math.Max(he[ch, 145], ce[cc, 145]);
             if (bhpPerThrow > 0 && bhpPerThrow < NoData && thr[t, 141] > bhpPerThrow) errors |= 2097152;
             if (stroke <= 0 || conRod <= 0) return;
             double R = conRod / stroke, lam = stroke / 2 / conRod, w = rpm * Math.PI / 30;
             double inert = thr[t, 23] / G * (stroke / 24) * w * w;
-            double maxC = 0, maxT = 0; int degC = 0, degT = 0, step = Math.Max(1, Math.Min(10, nrlRes));
+            double maxC = 0, maxT = 0; int degC = 0, degT = 0, step = Math.Max(1, Math.Min(10, pinRevDeg));
             if (kinR != R) { kinR = R; for (int d = 0; d < 360; d++) { double th = d * Math.PI / 180, sn = Math.Sin(th); kinX[d] = 0.5 + R - 0.5 * Math.Cos(th) - Math.Sqrt(R * R - 0.25 * sn * sn); kinA[d] = Math.Cos(th) + lam * Math.Cos(2 * th); } }
             for (int deg = 0; deg < 360; deg += step)
             {

@@ -81,6 +81,7 @@ namespace eRCM_Kernel
         public eRCM_KernelControl()
         {
             gasAnalysis[0] = new double[33];
+            for (int l = 0; l <= MaxLS; l++) lsBound[l, 1] = Missing;
         }
 
         /// <summary>Keeps the licence payload; nothing is decoded or checked here.</summary>
@@ -88,15 +89,17 @@ namespace eRCM_Kernel
 
         public void ACI_Only(double key) { aciOnly = key == 17.58177; }
         public void ACI_IseRCMHost(bool host) { isHost = host; }
-        public string KernelVersion => "eRCM Kernel " + typeof(eRCM_KernelControl).Assembly.GetName().Version;
+        public string KernelVersion => "eRCM Kernel 1.0";
         public string RemoveDoubleQoutes(string s) => (s ?? "").Replace("\"", "");
 
         public string ACI_InternetCleanup(string path)
         {
             if (string.IsNullOrEmpty(path)) return "";
             if (path.StartsWith("file:", StringComparison.OrdinalIgnoreCase))
+            {
                 path = path.Substring(5).TrimStart('/');
-            if (path.Length > 1 && path[1] != ':' && Path.DirectorySeparatorChar == '/') path = "/" + path;
+                if (path.Length > 1 && path[1] != ':' && Path.DirectorySeparatorChar == '/') path = "/" + path;
+            }
             return Uri.UnescapeDataString(path);
         }
 
@@ -116,8 +119,8 @@ namespace eRCM_Kernel
         static T Get<T>(T[] a, int i) => i >= 0 && i < a.Length ? a[i] : default(T);
 
         // ---- tables
-        public float HECylinderInfo(int cyl, int col) => (float)(col == 143 ? 100 * Get(dropIn, cyl, 0) : Get(he, cyl, col));
-        public float CECylinderInfo(int cyl, int col) => (float)(col == 143 ? 100 * Get(dropOut, cyl, 1) : Get(ce, cyl, col));
+        public float HECylinderInfo(int cyl, int col) => (float)(col == 143 ? Get(dropIn, cyl, 0) : Get(he, cyl, col));
+        public float CECylinderInfo(int cyl, int col) => (float)(col == 143 ? Get(dropOut, cyl, 1) : Get(ce, cyl, col));
         public float StageInfo(int stage, int col) => (float)(Get(stg, stage, col));
         public float ThrowInfo(int thrw, int col) => (float)(Get(thr, thrw, col));
         public float RangeInfo(int row, int col) => (float)(Get(rng, row, col));

@@ -101,5 +101,17 @@ namespace KernelTests
             k.ACI_CalcSinglePoint(1, true, true);
             Assert.NotEqual(250, k.StageInfo(1, 2), 1);
         }
+        [Fact]
+        public void HumidityAddsWaterWhoseDewPointIsTheSuctionTemperatureAtSaturation()
+        {
+            var k = MapsTests.LoadExample();
+            var dry = new float[32];
+            dry[0] = 90; dry[1] = 10;
+            k.ProSim_SetWetCompoundAmounts(0, dry);
+            k.ProSim_ACI_SetRelativeHumidity(0, 80, k.StageInfo(1, 1), 100);
+            Assert.Equal(80, k.StgMinTsLiquids_degF(1), 0.5);
+            Assert.Equal(0, k.ProSim_FB_LiquidDropout(1));
+            Assert.True(k.ProSim_GlobalMolecularWeight(0) > 0);
+        }
     }
 }
