@@ -258,7 +258,7 @@ namespace eRCM_Kernel
             thr[t, 24] = (h.pd - atmPress) * h.area - (k.ps - atmPress) * k.area;
             thr[t, 27] = (k.pd - atmPress) * k.area - (h.ps - atmPress) * h.area;
             if (thr[t, 22] > 0.01) { thr[t, 29] = thr[t, 24]; thr[t, 30] = thr[t, 27]; }
-            if ((thr[t, 11] > 0 && thr[t, 24] > thr[t, 11]) || (thr[t, 12] > 0 && thr[t, 27] > thr[t, 12])) errors |= 4;
+            if ((thr[t, 11] > 0 && thr[t, 24] > thr[t, 11]) || (thr[t, 12] > 0 && thr[t, 27] > thr[t, 12])) { errors |= 4; throwPassed[t] = 'M'; }
             else if ((thr[t, 11] > 0 && thr[t, 24] > 0.95 * thr[t, 11]) || (thr[t, 12] > 0 && thr[t, 27] > 0.95 * thr[t, 12])) warnings |= 4;
             thr[t, 141] = bhpCyl[ch] + (cc != ch ? bhpCyl[cc] : 0);
             thr[t, 145] = Math.Max(he[ch, 145], ce[cc, 145]);
@@ -274,7 +274,7 @@ namespace eRCM_Kernel
                 if (f >= 0) { degC += step; maxC = Math.Max(maxC, f); } else { degT += step; maxT = Math.Max(maxT, -f); }
             }
             thr[t, 25] = maxC; thr[t, 26] = maxT;
-            if ((nrlComp[t] > 0 && maxC > nrlComp[t]) || (nrlTens[t] > 0 && maxT > nrlTens[t])) errors |= 8;
+            if ((nrlComp[t] > 0 && maxC > nrlComp[t]) || (nrlTens[t] > 0 && maxT > nrlTens[t])) { errors |= 8; throwPassed[t] = 'M'; }
             if (thr[t, 23] <= 0.01) return;
             thr[t, 108] = degC; thr[t, 109] = degT;
             double big = Math.Max(maxC, maxT);
