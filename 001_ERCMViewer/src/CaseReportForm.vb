@@ -207,7 +207,7 @@ Public Class CaseReportForm
                         PlotHelpers.PdfDocument.Pages.Delete(PlotHelpers.PdfDocument.Pages(0))
                         PlotHelpers.PdfDocument.Save()
                         ' Opens the merged report with the program registered for .pdf files.
-                        System.Diagnostics.Process.Start(Me.SaveFileDialog1.FileName)
+                        ShellOpen(Me.SaveFileDialog1.FileName)
                     End If
 
                     For i = 1 To MainForm.PageCount

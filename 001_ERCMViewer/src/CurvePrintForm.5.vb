@@ -317,7 +317,7 @@ Partial Public Class CurvePrintForm
             ' The file is opened only if it exists. Process.Start opens it with the program
             ' associated with .pdf.
             If System.IO.File.Exists(_convertOptions) Then
-                System.Diagnostics.Process.Start(_convertOptions)
+                ShellOpen(_convertOptions)
             End If
         End If
 

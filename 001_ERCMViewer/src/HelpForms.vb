@@ -5,7 +5,7 @@ Public Class HelpTextForm
     Inherits Form
 
     Public Sub New(title As String, helpText As String)
-        Dim txt As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Fill, .BackColor = Color.White, .Text = helpText}
+        Dim txt As New TextBox With {.Multiline = True, .ReadOnly = True, .TabStop = False, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Fill, .BackColor = Color.White, .Text = helpText}
         Dim cmdClose As New Button With {.Text = "Close", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
         AddHandler cmdClose.Click, Sub() Close()
         Controls.Add(txt)

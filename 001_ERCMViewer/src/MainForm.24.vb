@@ -217,7 +217,7 @@ Partial Public Class MainForm
 			System.Threading.Thread.Sleep(100)
 			' The PDF is opened only if it was actually written. A blank template or a failed
 			' conversion leaves no file, so nothing is opened.
-			If System.IO.File.Exists(OutputFilePath) Then Process.Start(OutputFilePath)
+			If System.IO.File.Exists(OutputFilePath) Then ShellOpen(OutputFilePath)
 		End If
 	End Sub
 
@@ -276,7 +276,7 @@ Partial Public Class MainForm
 			GenerateReport(False)
 			System.Windows.Forms.Application.DoEvents()
 			System.Threading.Thread.Sleep(100)
-			If System.IO.File.Exists(OutputFilePath) Then Process.Start(OutputFilePath)
+			If System.IO.File.Exists(OutputFilePath) Then ShellOpen(OutputFilePath)
 		End If
 	End Sub
 End Class

@@ -357,7 +357,7 @@ Partial Public Class MainForm
             Thread.Sleep(100)
             ' The report is opened only if GenerateReport actually produced the file.
             If File.Exists(OutputFilePath) Then
-                Process.Start(OutputFilePath)
+                ShellOpen(OutputFilePath)
 
             End If
 

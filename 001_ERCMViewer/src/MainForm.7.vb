@@ -102,6 +102,9 @@ Partial Public Class MainForm
         GridStep = Kernel.StageInfo(1, 17)
         _relativeHumidity = Val(Kernel.RelativeHumidity)
         _wetCompoundAmounts = New Single() {}
+        If Kernel.GetGasInfo(0) = 7 Then
+            _wetCompoundAmounts = Kernel.ACI_GasDataGasAnalysis(1).Skip(1).Select(Function(x) CSng(x)).ToArray()
+        End If
 
         For i As Integer = 1 To Kernel.NumberOfLoadSteps
             StepNames(i) = Kernel.LoadStepName(i)

@@ -13,6 +13,8 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OpenPrintPreview(sender As Object, e As EventArgs) Handles mnuPrintGraph.Click
+        ' The preview copies the curve tab's graph and axis labels, which exist once that tab is drawn.
+        tabPointPerf.SelectedIndex = 1
         Dim frm As New CurvePrintForm()
         frm.ShowDialog(Me)
     End Sub
@@ -43,6 +45,8 @@ Partial Public Class MainForm
 
     Private Sub ShowAutomationPanel(sender As Object, e As EventArgs) Handles mnuAutomation.Click
         If PlotHelpers.Helpers.IsDisposed Then PlotHelpers.Helpers = New AutomationControlForm()
+        ' Label3 is the designer's note that the panel is also on the main screen.
+        PlotHelpers.Helpers.Label3.Visible = False
         PlotHelpers.IsMetric = True
         PlotHelpers.Helpers.Show(Me)
         PlotHelpers.Helpers.Activate()

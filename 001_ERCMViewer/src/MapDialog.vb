@@ -124,12 +124,11 @@ Public Class MapDialog
         If cmbMap.SelectedIndex < 0 Then cmbMap.SelectedIndex = 0
     End Sub
 
-    Protected Function AddButton(text As String, handler As EventHandler) As Button
+    Protected Sub AddButton(text As String, handler As EventHandler)
         Dim b As New Button With {.Text = text, .AutoSize = True}
         AddHandler b.Click, handler
         pnlBottom.Controls.Add(b)
-        Return b
-    End Function
+    End Sub
 
     Protected ReadOnly Property Metric As MapMetric
         Get
@@ -470,7 +469,7 @@ Public Class MapDialog
 
     Private Sub ShowAll()
         If values Is Nothing OrElse grid.RowCount <> nRows + 1 Then Return
-        grid(0, nRows).Value = "Pd \ Ps"
+        grid(0, nRows).Value = If(Metric.StepRows, "LS \ Ps", "Pd \ Ps")
         For c As Integer = 0 To Cols - 1
             grid(c + 1, nRows).Value = Format(DisplayP(PsAt(c)), "#####0.0")
         Next
@@ -519,7 +518,7 @@ Public Class MapDialog
 
     Protected Sub ReadOut(c As Integer, r As Integer)
         lblReadout.Text = "Ps=" & Format(DisplayP(PsAt(c)), "####0.0") & " " & FlowUnit & ", Pd=" & Format(DisplayP(PdAt(r)), "####0.0") & " " & FlowUnit &
-            ", " & Metric.Title & "=" & grid(c + 1, r).Value & " " & If(Metric.IsStep, "", UnitText()) &
+            ", " & Metric.Title & "=" & grid(c + 1, r).Value & If(Metric.IsStep, "", " " & UnitText()) &
             If(steps(c, r) > 0, ", LS " & StepNames(steps(c, r)), "") & ", " & Format(speeds(c, r), "####0") & " rpm"
     End Sub
 

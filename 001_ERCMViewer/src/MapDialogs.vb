@@ -124,17 +124,27 @@ Public Class SettingsDialog
     Inherits MapDialog
     Public Sub New()
         AddMap("Discharge Temperature (hottest cylinder end)", Std(Function() Ends(Function(c, e) Info(c, e, 137) - 459.67, False)), AddressOf TdLimit, Temperature, "deg F")
-        AddMap("Potential Cylinder-End Deactivation Changes (ends deactivated)", Std(AddressOf DeactivatedEnds), Nothing, NoUnit, "ends", "0")
+        AddMap("Potential Cylinder-End Deactivation Changes (ends changed by the best-load step)", AddressOf DeactivationChanges, Nothing, NoUnit, "ends", "0")
     End Sub
 
-    Private Function DeactivatedEnds() As Single
-        Dim n As Integer
-        For c As Integer = 1 To Kernel.NumberOfCylinders
-            For e As Integer = 0 To 1
-                If Info(c, e, 18) > 0 AndAlso Info(c, e, 20) = 0 Then n += 1
-            Next
+    Private Function DeactivationChanges(ps As Single, pd As Single) As Single
+        Dim best As Integer = PickStep(ps, pd, 1), n As Integer
+        If best < 1 OrElse Not Calc(ps, pd) Then Return MissingValue
+        Dim cur As String = EndStates()
+        Kernel.ACI_ImplementLoadStepClrs(best)
+        Dim other As String = EndStates()
+        For i As Integer = 0 To cur.Length - 1
+            If cur(i) <> other(i) Then n += 1
         Next
         Return n
+    End Function
+
+    Private Function EndStates() As String
+        Dim s As String = ""
+        For c As Integer = 1 To Kernel.NumberOfCylinders
+            s &= If(Info(c, 0, 20) <> 0, "1", "0") & If(Info(c, 1, 20) <> 0, "1", "0")
+        Next
+        Return s
     End Function
 End Class
 
@@ -300,7 +310,7 @@ Public Class BearingDialog
         ts(1) = ts1
         RestoreState()
         Dim f As New CellDetailsForm With {._cellData = String.Join(vbTab, data), ._columnCount = n, ._rowCount = 5, ._rowStart = 0, ._rowEnd = 4,
-            ._startValue = t0, ._stepFactor = 5, ._tsModeText = "Stage 1 suction temperature from " & Format(t0, "##0") & " deg F in 5 deg F steps",
+            ._startValue = t0, ._stepFactor = 5, ._tsModeText = "Columns: stage 1 Ts (deg F)",
             ._psText = "Ps = " & Format(DisplayP(ps), "####0.0") & " " & FlowUnit, ._pdText = "Pd = " & Format(DisplayP(pd), "####0.0") & " " & FlowUnit}
         f.ShowDialog(Me)
     End Sub

@@ -607,7 +607,7 @@ Public Class PrintPreviewOptionsForm
                 Threading.Thread.Sleep(100)
 
                 If System.IO.File.Exists(SaveFileDialog1.FileName) = True Then 'opens in default reader
-                    Process.Start(SaveFileDialog1.FileName)
+                    ShellOpen(SaveFileDialog1.FileName)
                 End If
             End If
         End If

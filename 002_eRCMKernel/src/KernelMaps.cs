@@ -22,8 +22,8 @@ namespace eRCM_Kernel
         readonly ulong[] vErr = new ulong[MaxLS + 1];
 
         int autoBasis = 1, curLS, bestLS, nsu = -1, nsd = -1, safeNeighborhood, lsRpmMode, lsRpmSuggestion, sdOption, sdSuggestion, nCopac;
-        double autoIncr, autoMaxChg = 1, nsuPct, nsdPct, rpmBlock, fieldPs;
-        bool nsStale = true;
+        double autoIncr, autoMaxChg = 1, autoPs, autoPd, autoRpm, autoAtPs, autoAtPd, autoAtRpm, nsuPct, nsdPct, rpmBlock, fieldPs;
+        bool autoSet, nsStale = true;
         double minSpeedLS = Missing, maxSpeedLS = Missing, minPsLS = Missing, maxPsLS = Missing, minPdLS = Missing, maxPdLS = Missing;
         string sdValue = "";
         readonly int[] copacList = new int[MaxCyl + 1];
@@ -59,6 +59,21 @@ namespace eRCM_Kernel
             for (int s = 1; s < NumberOfStages; s++) ACI_ChangeDischPressG(savInter[s], s, false);
             ACI_SetErrorsFound(savErr);
             ACI_SetWarningsFound(savWarn);
+        }
+
+        /// <summary>
+        /// SaveState, then the point that the load-step logic judges: the automation point while the kernel's conditions are still those
+        /// it was given at, else the kernel's current point. The speed is set to it; returns that speed.
+        /// </summary>
+        double EnterPoint(out double ps, out double pd)
+        {
+            SaveState();
+            bool auto = autoSet && savPs == autoAtPs && savPd == autoAtPd && savRpm == autoAtRpm;
+            ps = auto ? autoPs : savPs;
+            pd = auto ? autoPd : savPd;
+            double r = auto && autoRpm > 0 ? autoRpm : savRpm;
+            if (r != savRpm) ACI_ChangeSpeed(r);
+            return r;
         }
 
         /// <summary>One single point in the canonical order (kernel-calc §0.1), at the saved temperatures.</summary>
@@ -200,13 +215,13 @@ namespace eRCM_Kernel
         public ulong ErrorArray64(int ls) => InLS(ls) ? vErr[ls] : 0;
 
         // ---------------------------------------------------------------- load-step selection
-        /// <summary>Mode 1 best (highest) load, 2 best flow, 3 lowest load per flow, among the runnable steps at the current point; -1 when none.</summary>
+        /// <summary>Mode 1 best (highest) load, 2 best flow, 3 lowest load per flow, among the runnable steps at the judged point (EnterPoint); -1 when none.</summary>
         public int FindOptimalLoadStep(int mode, double reserved1, int reserved2)
         {
-            SaveState();
-            EvalAllSteps(savPs, savPd);
+            double r = EnterPoint(out double ps, out double pd);
+            EvalAllSteps(ps, pd);
             RestoreState();
-            double maxB = ACI_FrameMaxAllowedBHP, bestV = 0;
+            double maxB = r == savRpm ? ACI_FrameMaxAllowedBHP : ACI_FindMaxAllowedBHP(r), bestV = 0;
             int best = -1;
             for (int ls = 1; ls <= NumberOfLoadSteps; ls++)
             {
@@ -239,10 +254,11 @@ namespace eRCM_Kernel
         /// <summary>Setting the current step makes the next steps up/down stale; they are recomputed when read.</summary>
         public int CurrentLoadStep { get => curLS; set { curLS = value; nsStale = true; } }
 
-        /// <summary>The callers pass the conditions they have just set on the kernel, so the steps are judged at the kernel's current point.</summary>
         public void ACI_SetAutomationVariables(int basis, double incrFrac, double maxChgFrac, double psG, double pdG, double rpmA)
         {
             autoBasis = basis; autoIncr = incrFrac; autoMaxChg = maxChgFrac;
+            autoPs = psG; autoPd = pdG; autoRpm = rpmA; autoSet = true;
+            autoAtPs = StageInfo(1, 1); autoAtPd = StageInfo(NumberOfStages, 2); autoAtRpm = ACI_CurrentRPM;
         }
 
         public void SetEnableNextStepSafeNeighborhood(int level) { safeNeighborhood = level; }
@@ -273,15 +289,14 @@ namespace eRCM_Kernel
         }
 
         /// <summary>
-        /// Next step up (more load/flow) and down from step ls at the current point: sequence bases (3, 13, 21) take the nearest
+        /// Next step up (more load/flow) and down from step ls at the judged point (EnterPoint): sequence bases (3, 13, 21) take the nearest
         /// runnable index; the others the smallest runnable change between the increment and the maximum change.
         /// </summary>
         public void NSUandNSD(int ls)
         {
             nsStale = false;
             nsu = nsd = -1; nsuPct = nsdPct = 0;
-            SaveState();
-            double ps = savPs, pd = savPd, r = savRpm;
+            double r = EnterPoint(out double ps, out double pd);
             EvalAllSteps(ps, pd);
             if (ls >= 1 && ls <= NumberOfLoadSteps)
             {
@@ -321,8 +336,7 @@ namespace eRCM_Kernel
         {
             lo = hi = Missing;
             int ls = Math.Max(1, curLS);
-            SaveState();
-            double ps = savPs, pd = savPd, r = savRpm;
+            double r = EnterPoint(out double ps, out double pd);
             double a = RangeInfo(1, 1 + 2 * ((which + 2) % 3)), b = RangeInfo(1, 2 + 2 * ((which + 2) % 3));
             double maxB = ACI_FindMaxAllowedBHP(r);
             for (int k = 0; k <= RangeSteps; k++)
@@ -364,12 +378,11 @@ namespace eRCM_Kernel
             int step = up ? nsu : nsd;
             if (step > 0) { best = Math.Abs(X[step] - xc); lsRpmSuggestion = up ? 1 : 2; }
             if (!(rpmBlock > 0)) return;
-            SaveState();
-            double r = savRpm + (up ? rpmBlock : -rpmBlock);
+            double r = EnterPoint(out double ps, out double pd) + (up ? rpmBlock : -rpmBlock);
             if (r >= RangeInfo(1, 5) && r <= RangeInfo(1, 6))
             {
                 ACI_ChangeSpeed(r);
-                CalcPoint(curLS, savPs, savPd);
+                CalcPoint(curLS, ps, pd);
                 double xv = power ? ptBhp : ptFlow;
                 if (PointRunnable(ACI_FindMaxAllowedBHP(r)) && (up ? xv > xc : xv < xc) && Math.Abs(xv - xc) < best) lsRpmSuggestion = up ? 3 : 4;
             }
@@ -390,8 +403,7 @@ namespace eRCM_Kernel
         {
             sdSuggestion = 0; sdValue = "";
             int ls = Math.Max(1, curLS);
-            SaveState();
-            double ps = savPs, pd = savPd, r = savRpm;
+            double r = EnterPoint(out double ps, out double pd);
             double maxB = ACI_FindMaxAllowedBHP(r);
             CalcPoint(ls, ps, pd);
             if (PointRunnable(maxB)) { RestoreState(); return; }

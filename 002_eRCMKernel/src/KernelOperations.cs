@@ -12,24 +12,24 @@ namespace eRCM_Kernel
         public void SetAllowOfflineSafetyCalcs(int allow) { allowOffline = allow != 0; }
 
         /// <summary>
-        /// Two rectangles around the current point (current step and speed) in which every grid point is runnable:
+        /// Two rectangles around the judged point (EnterPoint; current step) in which every grid point is runnable:
         /// area 1 grows Ps at the current Pd and then Pd across that Ps span; area 2 grows Pd first.
         /// </summary>
         public void FindOfflineSafePressureLimits()
         {
             Array.Clear(offSafe, 0, 8);
             if (!allowOffline || NumberOfStages < 1) return;
-            SaveState();
+            double r = EnterPoint(out double ps, out double pd);
             int ls = Math.Max(1, curLS);
-            double maxB = ACI_FrameMaxAllowedBHP;
+            double maxB = r == savRpm ? ACI_FrameMaxAllowedBHP : ACI_FindMaxAllowedBHP(r);
             double psLo = RangeInfo(1, 1), psHi = RangeInfo(1, 2), pdLo = RangeInfo(1, 3), pdHi = RangeInfo(1, 4);
             double dps = (psHi - psLo) / RangeSteps, dpd = (pdHi - pdLo) / RangeSteps;
-            if (Cross(ls, true, savPs, savPd, savPd, dpd, maxB))
+            if (Cross(ls, true, ps, pd, pd, dpd, maxB))
             {
-                Grow(ls, true, savPs, dps, psLo, psHi, savPd, savPd, dpd, maxB, out offSafe[0], out offSafe[1]);
-                Grow(ls, false, savPd, dpd, pdLo, pdHi, offSafe[0], offSafe[1], dps, maxB, out offSafe[2], out offSafe[3]);
-                Grow(ls, false, savPd, dpd, pdLo, pdHi, savPs, savPs, dps, maxB, out offSafe[6], out offSafe[7]);
-                Grow(ls, true, savPs, dps, psLo, psHi, offSafe[6], offSafe[7], dpd, maxB, out offSafe[4], out offSafe[5]);
+                Grow(ls, true, ps, dps, psLo, psHi, pd, pd, dpd, maxB, out offSafe[0], out offSafe[1]);
+                Grow(ls, false, pd, dpd, pdLo, pdHi, offSafe[0], offSafe[1], dps, maxB, out offSafe[2], out offSafe[3]);
+                Grow(ls, false, pd, dpd, pdLo, pdHi, ps, ps, dps, maxB, out offSafe[6], out offSafe[7]);
+                Grow(ls, true, ps, dps, psLo, psHi, offSafe[6], offSafe[7], dpd, maxB, out offSafe[4], out offSafe[5]);
             }
             RestoreState();
         }

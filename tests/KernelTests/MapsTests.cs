@@ -102,5 +102,20 @@ namespace KernelTests
             k.NSUandNSD(1);
             Assert.Equal(2, k.NextLoadStepDown);
         }
+        [Fact]
+        public void ExpressJudgesTheAutomationPointUntilTheConditionsChange()
+        {
+            var k = LoadExample();
+            k.ACI_CalcAllLoadSteps();
+            double at60 = k.ACI_OneVLineYBHP(1);
+            k.ACI_ChangeOperatingConditionsTs1Ps1PdN(80, 40, 600);
+            k.ACI_SetAutomationVariables(11, 0.01, 1.0, 60, 600, 1200);
+            k.NSUandNSD(1);
+            Assert.Equal(at60, k.LoadArray(1), 6);
+            k.ACI_ChangeOperatingConditionsTs1Ps1PdN(80, 45, 600);
+            k.NSUandNSD(1);
+            Assert.True(k.LoadArray(1) < at60 - 10);
+            Assert.Equal(45, k.StageInfo(1, 1));
+        }
     }
 }

@@ -15,14 +15,13 @@ Public Class ReportsTests
     Public Sub PointReportStageTagsTakeTheStageGridAndBlankMissingStages()
         Assert.Equal("", ERCMViewer.PlotHelpers.Kernel.LoadViewerFile(ExampleUnit()))
         Assert.Equal(2, ERCMViewer.PlotHelpers.Kernel.NumberOfStages)
-        Const flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
         Using f As New ERCMViewer.MainForm()
-            Dim grid As DataGridView = CType(GetType(ERCMViewer.MainForm).GetProperty("gridStages", flags).GetValue(f), DataGridView)
+            Dim grid As DataGridView = f.gridStages
             grid.Rows.Add(14)
             grid(2, 0).Value = "205.23"
             grid(2, 3).Value = "250.3"
             grid(2, 3).Style.ForeColor = Color.Magenta
-            Dim fill As MethodInfo = GetType(ERCMViewer.MainForm).GetMethod("FillStagePlaceholders", flags)
+            Dim fill As MethodInfo = GetType(ERCMViewer.MainForm).GetMethod("FillStagePlaceholders", BindingFlags.Instance Or BindingFlags.NonPublic)
 
             Dim args As Object() = {2, 3, "[S2PS] [SS2] [S2PS] [S2TD] [S2ZS]", 2}
             fill.Invoke(f, args)

@@ -1,0 +1,13 @@
+''' <summary>
+''' Opens a document with the program the desktop associates with it. Mono cannot shell-execute
+''' a document on Linux (mono/mono#19836), so there xdg-open is started with it.
+''' </summary>
+Friend Module ShellDocument
+    Friend Sub ShellOpen(ByVal path As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & path & """")
+        Else
+            Process.Start(path)
+        End If
+    End Sub
+End Module
