@@ -2,14 +2,6 @@ Imports System.IO
 
 Public Class MapDialogTests
 
-    Private Shared Function ExampleUnit() As String
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(dir, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf"))
-            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Return Path.Combine(dir, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf")
-    End Function
-
     <Fact>
     Public Sub CompressorLoadMapCellEqualsSinglePoint()
         Dim k As eRCM_KernelControl = ERCMViewer.PlotHelpers.Kernel

@@ -1,24 +1,12 @@
-Imports System.IO
-Imports System.Reflection
 Imports Microsoft.Win32
 
 Public Class OpenFileTests
 
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-
-    Private Shared Sub Open(form As ERCMViewer.MainForm, fileName As String)
-        ERCMViewer.PlotHelpers.CurrentFileName = fileName
-        GetType(ERCMViewer.MainForm).GetMethod("OpenViewerFile", Flags).Invoke(form, Nothing)
-    End Sub
-
     <Fact>
     Public Sub OpeningTheExampleShowsItsLoadStepsAndPerformance()
         Using form As New ERCMViewer.MainForm()
-            GetType(ERCMViewer.MainForm).GetMethod("InitializeDataArrays", Flags).Invoke(form, Nothing)
-            GetType(ERCMViewer.MainForm).GetMethod("InitializeGrids", Flags).Invoke(form, Nothing)
-            form.gridPerfErrors.Rows.Add(8)
-            Open(form, TestFiles.ExampleUnit())
-            Assert.Equal(TestFiles.ExampleUnit(), ERCMViewer.PlotHelpers.CurrentFileName)
+            OpenInMainForm(form, ExampleUnit())
+            Assert.Equal(ExampleUnit(), ERCMViewer.PlotHelpers.CurrentFileName)
             Assert.Equal(3, form.lstLoadSteps.Items.Count)
             Assert.Equal(0, form.lstLoadSteps.SelectedIndex)
             Assert.Equal(ERCMViewer.PlotHelpers.Kernel.LoadStepName(2), ERCMViewer.PlotHelpers.StepNames(2))

@@ -3,14 +3,6 @@ Imports System.Reflection
 
 Public Class ReportsTests
 
-    Private Shared Function ExampleUnit() As String
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(dir, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf"))
-            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Return Path.Combine(dir, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf")
-    End Function
-
     <Fact>
     Public Sub PointReportStageTagsTakeTheStageGridAndBlankMissingStages()
         Assert.Equal("", ERCMViewer.PlotHelpers.Kernel.LoadViewerFile(ExampleUnit()))
@@ -31,6 +23,23 @@ Public Class ReportsTests
             fill.Invoke(f, args)
             Assert.Equal("x   ", args(2))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PointReportIsWrittenAsPdfThroughTheRtfConverter()
+        Dim pdf As String = Path.Combine(Path.GetTempPath(), "PointReportTest.pdf")
+        File.Delete(pdf)
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            ERCMViewer.PlotHelpers.TemperatureUnit = AppDomain.CurrentDomain.BaseDirectory & Path.DirectorySeparatorChar
+            ERCMViewer.PlotHelpers.RpnEngine = New SubSystems.RP.Rpn()
+            GetType(ERCMViewer.MainForm).GetMethod("LoadReportLogo", Flags).Invoke(form, Nothing)
+            GetType(ERCMViewer.MainForm).GetMethod("LoadReportTemplates", Flags).Invoke(form, Nothing)
+            form.OutputFilePath = pdf
+            form.GenerateReport(True)
+        End Using
+        Assert.True(File.Exists(pdf))
+        Assert.Equal("%PDF", File.ReadAllText(pdf).Substring(0, 4))
     End Sub
 
 End Class
