@@ -33,4 +33,31 @@ Public Class FormsTests
         File.Delete(tagFile)
     End Sub
 
+    <Fact>
+    Public Sub RodLoadPlotAddsInertiaToGasLoadAndMarksEachReversal()
+        Using form As New ERCMViewer.MainForm(), plot As New ERCMViewer.RawDataSettings()
+            OpenInMainForm(form, ExampleUnit())
+            plot.StepNum = 1
+            plot.CurrentCurvePoint = 1
+            Dim plotType As Type = GetType(ERCMViewer.RawDataSettings)
+            plotType.GetMethod("HandleFormLoad", Flags).Invoke(plot, {plot, EventArgs.Empty})
+            Dim rodLoad = Function(curve As Integer, angle As Integer) CDbl(plotType.GetMethod("RodLoad", Flags).Invoke(plot, {curve, angle}))
+
+            With ERCMViewer.PlotHelpers.Kernel
+                Dim crankRadius As Double = .ACI_FrameStroke / 2
+                Dim inertiaAtTopCentre As Double = -.ThrowInfo(1, 23) / 32.174 * crankRadius / 12 * (.ACI_CurrentRPM * Math.PI / 30) ^ 2 * (1 + crankRadius / .ACI_FrameConnRodLength)
+                Assert.InRange(rodLoad(2, 0), inertiaAtTopCentre * 1.001, inertiaAtTopCentre * 0.999)
+            End With
+            For n As Integer = 0 To 360
+                Assert.Equal(rodLoad(1, n) + rodLoad(2, n), rodLoad(0, n), 1)
+            Next
+            Dim reversals As List(Of Single) = plotType.GetMethod("PinReversals", Flags).Invoke(plot, Nothing)
+            Assert.NotEmpty(reversals)
+            For Each angle As Single In reversals
+                Dim n As Integer = CInt(Math.Floor(angle))
+                Assert.True(rodLoad(0, n) * rodLoad(0, n + 1) <= 0)
+            Next
+        End Using
+    End Sub
+
 End Class
