@@ -187,22 +187,22 @@ Public Class RawDataSettings
             If(reversals.Count = 0, "No pin reversal", "Pin reversal at:" & vbCrLf & String.Join(", ", reversals.Select(Function(a) Format(a, "0.0") & "°")))
     End Sub
 
+    ''' <summary>Copy, Print and Raw Data share the file's print permission; a refusal is told to the user.</summary>
+    Private Function PrintAllowed() As Boolean
+        If PlotHelpers.Kernel.ACI_AllowPrint() Then Return True
+        Call New ACIMsgBox().Display("This eRCM Viewer file prohibits printing of performance items.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
+        Return False
+    End Function
+
     Private Sub HandleCopyClick(sender As Object, e As EventArgs)
         Dim objAnswer As New ACIMsgBox
-        If Not PlotHelpers.Kernel.ACI_AllowPrint() Then
-            objAnswer.Display("This eRCM Viewer file prohibits printing of performance items.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
-            Exit Sub
-        End If
+        If Not PrintAllowed() Then Exit Sub
         System.Windows.Forms.Clipboard.SetImage(PlotHelpers.CaptureControl(Me))
         objAnswer.Display(PlotHelpers.LocalizedText.GetString("sPlotImgInClip"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
     End Sub
 
     Private Sub HandlePrintClick(sender As Object, e As EventArgs)
-        If Not PlotHelpers.Kernel.ACI_AllowPrint() Then
-            Dim objAnswer As New ACIMsgBox
-            objAnswer.Display("This eRCM Viewer file prohibits printing of performance items.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
-            Exit Sub
-        End If
+        If Not PrintAllowed() Then Exit Sub
         Using dlg As New PrintDialog With {.Document = PrintDocument1}
             If dlg.ShowDialog() = DialogResult.OK Then
                 printImage = PlotHelpers.CaptureControl(Me)
@@ -218,11 +218,7 @@ Public Class RawDataSettings
     End Sub
 
     Private Sub HandleRawDataClick(sender As Object, e As EventArgs)
-        Dim msgBox As New ACIMsgBox
-        If Not PlotHelpers.Kernel.ACI_AllowPrint() Then
-            msgBox.Display("This eRCM Viewer file prohibits printing of performance items.", MsgBoxStyle.OkOnly, "eRCM Viewer", "", "Ok", "", Nothing, Nothing)
-            Exit Sub
-        End If
+        If Not PrintAllowed() Then Exit Sub
         Accepted = False
         Dim optionsForm As New RawDataOptionsForm2 With {.Options = Me}
         optionsForm.ShowDialog(Me)
@@ -244,6 +240,6 @@ Public Class RawDataSettings
             rawData.AppendLine(n & String.Concat(curves.Select(Function(c) vbTab & Format(RodLoad(c, angle), "####0.00"))))
         Next
         System.Windows.Forms.Clipboard.SetText(rawData.ToString())
-        msgBox.Display(PlotHelpers.LocalizedText.GetString("sDataInClip"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+        Call New ACIMsgBox().Display(PlotHelpers.LocalizedText.GetString("sDataInClip"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
     End Sub
 End Class
