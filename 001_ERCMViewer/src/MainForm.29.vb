@@ -139,7 +139,7 @@ Partial Public Class MainForm
             ' Load steps are 1-based. Only active steps are listed, with their "[i]" tag removed.
             For i As Integer = 1 To PlotHelpers.Kernel.NumberOfLoadSteps
                 If PlotHelpers.Kernel.ACI_LoadStepActive(i) Then
-                    tempLSName = PlotHelpers.Kernel.LoadStepName(i)
+                    tempLSName = lstLoadSteps.Items(i - 1).ToString
                     If tempLSName.Contains("[" & i & "]") Then
                         tempLSName = tempLSName.Replace("[" & i & "]", "")
                         tempLSName.Trim()

@@ -108,7 +108,7 @@ Partial Public Class MainForm
 
         For i As Integer = 1 To Kernel.NumberOfLoadSteps
             StepNames(i) = Kernel.LoadStepName(i)
-            lstLoadSteps.Items.Add(StepNames(i), Kernel.ACI_LoadStepActive(i))
+            lstLoadSteps.Items.Add(i & ": " & StepNames(i), Kernel.ACI_LoadStepActive(i))
         Next
 
         RefreshPerformanceView()
