@@ -122,6 +122,9 @@ Partial Public Class MainForm
         mnuPrintGraph.Enabled = True
         mnuPrintPointReport.Enabled = True
         mnuAutomationRpt.Enabled = True
+        mnuMapsTables.Enabled = Not Kernel.FileLocked
+        strLoadCurveVerified = Kernel.VerifierNote
+        lblVerifiedCurves.Visible = strLoadCurveVerified <> ""
 
         _isLoading = False
         lstLoadSteps.SelectedIndex = 0

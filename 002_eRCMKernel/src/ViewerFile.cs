@@ -43,6 +43,7 @@ namespace eRCM_Kernel
 
             created = Str(sec, "File", "Created"); createdBy = Str(sec, "File", "CreatedBy"); createdWith = Str(sec, "File", "CreatedWith");
             notes = Str(sec, "File", "Notes"); allowPrint = Val(sec, "File", "AllowPrint", 1) != 0; usersLimits = (int)Val(sec, "File", "UsersLimits");
+            fileLocked = Val(sec, "File", "Locked") != 0; verifierNote = Str(sec, "File", "VerifierNote");
             unitName = Str(sec, "Unit", "Name"); frameName = Str(sec, "Unit", "Frame"); oemId = (int)Val(sec, "Unit", "OEMID"); oemName = Str(sec, "Unit", "OEMName");
             special2StageMode = (int)Val(sec, "Unit", "Special2StageMode"); viewerLSApproach = (int)Val(sec, "Unit", "ViewerLSApproach");
             lsSelectionOnFlow = (int)Val(sec, "Unit", "LSSelectionOnFlow"); ignoreInternalGRL = (int)Val(sec, "Unit", "IgnoreInternalGasRodLoadErrors");

@@ -67,6 +67,7 @@ namespace eRCM_Kernel
         internal string unitName = "", frameName = "", oemName = "", created = "", createdBy = "", createdWith = "", notes = "";
         internal int oemId, special2StageMode, viewerLSApproach, lsSelectionOnFlow, usersLimits, ignoreInternalGRL;
         internal bool allowPrint = true, engineInUse;
+        internal bool fileLocked; internal string verifierNote = "";
         internal double atmPress = 14.696, elevation, ambientF = 60, relHumidity, basePsia = 14.65, baseR = 519.67;
         internal double ratedRPM, ratedHP, stroke, conRod, mechEff = 0.95, fixedAux, friction, auxExp = 1, hpAdj = 1, flowAdj = 1;
         internal double minVE = 0.2, minVEd = 0.3, maxVE = 1, minRevDeg = 15, minOppForce = 3, bhpPerThrow = NoData, absMinRatio = 1.0, absMaxRatio = 10, absMinLoad;
@@ -177,6 +178,8 @@ namespace eRCM_Kernel
         public string GetUnitNotes => notes;
         public bool ACI_AllowPrint => allowPrint;
         public int UsersLimits => usersLimits;
+        public bool FileLocked => fileLocked;
+        public string VerifierNote => verifierNote;
         public int ViewerLSApproach => viewerLSApproach;
         public int LSSelectionOnFlow => lsSelectionOnFlow;
         public int Special2StageMode => special2StageMode;

@@ -20,4 +20,18 @@ Public Class UnitFileStateTests
         IO.File.Delete(tagFile)
     End Sub
 
+    <Fact>
+    Public Sub LockedCopyWithVerifierNoteOpensWithMapsOffAndTheNote()
+        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath(), "LockedUnit.rvf")
+        IO.File.WriteAllText(copy, IO.File.ReadAllText(ExampleUnit()).Replace("Locked=0", "Locked=1" & vbLf & "VerifierNote=Checked by R. Roe"))
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, copy)
+            Assert.False(form.mnuMapsTables.Enabled)
+            Assert.Equal("Checked by R. Roe", GetType(ERCMViewer.MainForm).GetField("strLoadCurveVerified", Flags).GetValue(form))
+            OpenInMainForm(form, ExampleUnit())
+            Assert.True(form.mnuMapsTables.Enabled)
+        End Using
+        IO.File.Delete(copy)
+    End Sub
+
 End Class
