@@ -34,4 +34,17 @@ Public Class UnitFileStateTests
         IO.File.Delete(copy)
     End Sub
 
+    <Fact>
+    Public Sub StartSetsTheUICultureFromTheStoredLanguage()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentUICulture
+        Threading.Thread.CurrentThread.CurrentUICulture = Globalization.CultureInfo.InvariantCulture
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ACI's eRCM Viewer\")
+            key.SetValue("Language", "en")
+            GetType(ERCMViewer.My.MyApplication).GetMethod("MyApplication_Startup", Flags).Invoke(New ERCMViewer.My.MyApplication(), {Nothing, Nothing})
+            key.DeleteValue("Language")
+        End Using
+        Assert.Equal("en", Threading.Thread.CurrentThread.CurrentUICulture.Name)
+        Threading.Thread.CurrentThread.CurrentUICulture = culture
+    End Sub
+
 End Class
