@@ -25,27 +25,9 @@ Public Class AutomationControlForm
     End Sub
 
     ''' <summary>
-    ''' Fills column 1 of the grid's eight rows. RPM, stage-1 suction pressure and the load step are
-    ''' captured first, and the kernel is set back to them before each calculation and once more at
-    ''' the end.
+    ''' Fills this form's grid from its own choices.
     ''' </summary>
     Public Sub RunLoadStepCalculation()
-        Dim tempMinSpeed As Single
-        Dim tempMaxSpeed As Single
-        Dim tempLoadStep As Integer
-        Dim UnitConvert As UnitConversion.UnitConvert
-        Dim kernelControl As eRCM_Kernel.eRCM_KernelControl
-
-        UnitConvert = New UnitConversion.UnitConvert
-        UnitConvert.AtmPressure = PlotHelpers.Kernel.AtmPress
-
-        kernelControl = PlotHelpers.Kernel
-
-        tempLoadStep = PlotHelpers.RowIndex
-
-        ' Read before any kernel call, so every reset block restores the same speed and pressure.
-        Dim tempRPM As Single = kernelControl.ACI_CurrentRPM
-        Dim tempPs1 As Single = kernelControl.StageInfo(1, CompressorStages.Ps_)
         ' Takes only the first character, e.g. "2% *" gives "2". This works only while every
         ' increment item is a single digit.
         Dim incrementPercent As Single = PlotHelpers.ParseFloatOrZero(Strings.Left(cmbIncrements.Text, 1))
@@ -62,22 +44,50 @@ Public Class AutomationControlForm
             maxLoadChng = PlotHelpers.ParseFloatOrZero(Strings.Left(cmbMaxLoadChng.Text, 3))
         End If
 
-        ' Checked passes CInt(Not True) = 0. Unchecked passes CInt(True) = -1. Percentages become
-        ' fractions, e.g. 20 gives 0.2.
-        kernelControl.ACI_SetAutomationVariables(CInt(Not chkControlFlow.Checked), incrementPercent / 100, maxLoadChng / 100, MainForm.ucOptCond0.ReturnValue, MainForm.ucOptCond1.ReturnValue, MainForm.ucOptCond2.ReturnValue)
+        ' Checked passes CInt(Not True) = 0. Unchecked passes CInt(True) = -1.
+        FillLoadStepGrid(MainForm, Grid1, CInt(Not chkControlFlow.Checked), incrementPercent, maxLoadChng, 7)
+    End Sub
+
+    ''' <summary>
+    ''' Fills column 1 of rows 0 to 6 of grid, and of idealRow with the ideal load step, for the
+    ''' next-step basis, increment and maximum load change (percent) at host's operating point.
+    ''' The main window's Automation tab fills its own grid with it. RPM, stage-1 suction
+    ''' pressure and the load step are captured first, and the kernel is set back to them before
+    ''' each calculation and once more at the end.
+    ''' </summary>
+    Public Shared Sub FillLoadStepGrid(host As MainForm, grid As DataGridView, basis As Integer, incrementPercent As Single, maxLoadChng As Single, idealRow As Integer)
+        Dim tempMinSpeed As Single
+        Dim tempMaxSpeed As Single
+        Dim tempLoadStep As Integer
+        Dim UnitConvert As UnitConversion.UnitConvert
+        Dim kernelControl As eRCM_Kernel.eRCM_KernelControl
+
+        UnitConvert = New UnitConversion.UnitConvert
+        UnitConvert.AtmPressure = PlotHelpers.Kernel.AtmPress
+
+        kernelControl = PlotHelpers.Kernel
+
+        tempLoadStep = PlotHelpers.RowIndex
+
+        ' Read before any kernel call, so every reset block restores the same speed and pressure.
+        Dim tempRPM As Single = kernelControl.ACI_CurrentRPM
+        Dim tempPs1 As Single = kernelControl.StageInfo(1, CompressorStages.Ps_)
+
+        ' Percentages become fractions, e.g. 20 gives 0.2.
+        kernelControl.ACI_SetAutomationVariables(basis, incrementPercent / 100, maxLoadChng / 100, host.ucOptCond0.ReturnValue, host.ucOptCond1.ReturnValue, host.ucOptCond2.ReturnValue)
 
         ' Must be set before NextLoadStepUp and NextLoadStepDown are read.
         kernelControl.CurrentLoadStep = tempLoadStep
 
         Dim nextLoadStep As Integer
         nextLoadStep = kernelControl.NextLoadStepUp
-        Grid1.Item(1, 0).Value = MainForm.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
+        grid.Item(1, 0).Value = host.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
         nextLoadStep = tempLoadStep
-        Grid1.Item(1, 1).Value = MainForm.GetStepName(nextLoadStep) & " [" & tempLoadStep & "]"
+        grid.Item(1, 1).Value = host.GetStepName(nextLoadStep) & " [" & tempLoadStep & "]"
 
         nextLoadStep = kernelControl.NextLoadStepDown
-        Grid1.Item(1, 2).Value = MainForm.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
+        grid.Item(1, 2).Value = host.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
         ' The same reset sequence appears four times. Keep the copies identical in content and
         ' order. Stage 1 suction temperature is set by ACI_ChangeOperatingConditionsTs1Ps1PdN, so
@@ -110,8 +120,8 @@ Public Class AutomationControlForm
         kernelControl.ACI_FindSpeedRange()
 
         ' "####0" rounds to a whole number and shows at least one digit.
-        Grid1.Item(1, 3).Value = Format(tempMinSpeed, "####0")
-        Grid1.Item(1, 4).Value = Format(tempMaxSpeed, "####0")
+        grid.Item(1, 3).Value = Format(tempMinSpeed, "####0")
+        grid.Item(1, 4).Value = Format(tempMaxSpeed, "####0")
 
         kernelControl.ACI_FindPsRange()
 
@@ -122,8 +132,8 @@ Public Class AutomationControlForm
         tempMaxSpeed = kernelControl.MaxSuctPressureCurrentLS
         tempMaxSpeed = UnitConvert.Convert(tempMaxSpeed, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
 
-        Grid1.Item(1, 5).Value = Format(tempMinSpeed, "####0")
-        Grid1.Item(1, 6).Value = Format(tempMaxSpeed, "####0")
+        grid.Item(1, 5).Value = Format(tempMinSpeed, "####0")
+        grid.Item(1, 6).Value = Format(tempMaxSpeed, "####0")
 
         kernelControl.ACI_SetErrorsFound(0)
         kernelControl.ACI_ChangeSpeed(tempRPM)
@@ -137,7 +147,7 @@ Public Class AutomationControlForm
         kernelControl.ACI_CalcSinglePoint(tempLoadStep, True, True)
 
         nextLoadStep = kernelControl.FindOptimalLoadStep(1, 0, -1)
-        Grid1.Item(1, 7).Value = MainForm.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
+        grid.Item(1, idealRow).Value = host.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
         ' Pending window messages, including grid repaints, are handled here before the final
         ' recalculation.

@@ -232,6 +232,68 @@ Partial Public Class LoadStepForm
         RecalculateLoadSteps()
     End Sub
 
+    ''' <summary>
+    ''' The kernel's next-step basis code for an entry of the "Next LS Based On" list, which the
+    ''' main window's Automation tab shares. An index outside 0 to 10, such as -1 when nothing is
+    ''' selected, gives 0, and that 0 is what gets passed to the kernel.
+    ''' </summary>
+    Public Shared Function NextLSBasisCode(index As Integer) As Integer
+        Select Case index
+            Case Is = 0
+                NextLSBasisCode = 1
+            Case Is = 1
+                NextLSBasisCode = 2
+            Case Is = 2
+                NextLSBasisCode = 3
+            Case Is = 3
+                NextLSBasisCode = 11
+            Case Is = 4
+                NextLSBasisCode = 12
+            Case Is = 5
+                NextLSBasisCode = 13
+            Case Is = 6
+                NextLSBasisCode = 21
+            Case Is = 7
+                NextLSBasisCode = 31
+            Case Is = 8
+                NextLSBasisCode = 41
+            Case Is = 9
+                NextLSBasisCode = 45
+            Case Is = 10
+                NextLSBasisCode = 46
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' The numeric code is always shown. Codes 2 and 6 give the same text, and a code not
+    ''' listed here shows only the number. The main window's Automation tab shares it.
+    ''' </summary>
+    Public Shared Function ShutDownActionText(code As Integer) As String
+        ShutDownActionText = code & ": "
+        Select Case code
+            Case 0
+                ShutDownActionText &= "No action, all is good."
+            Case 1
+                ShutDownActionText &= "Reduce Speed."
+            Case 2
+                ShutDownActionText &= "Change Suction Pressure."
+            Case 3
+                ShutDownActionText &= "Go to next Load Step."
+            Case 4
+                ShutDownActionText &= "Change Speed."
+            Case 5
+                ShutDownActionText &= "Go to transitory Load Step."
+            Case 6
+                ShutDownActionText &= "Change Suction Pressure."
+            Case 7
+                ShutDownActionText &= "Engage recycle."
+            Case 100
+                ShutDownActionText &= "Overloaded."
+            Case 1000
+                ShutDownActionText &= "Shutdown."
+        End Select
+    End Function
+
     Public Sub RecalculateLoadSteps()
         'this subroutine will change performance envelope parameters
 
@@ -275,32 +337,7 @@ Partial Public Class LoadStepForm
             lblMinLoadFlowInc.Visible = (cmbNxtLSBasedOn.SelectedIndex <> 2 And cmbNxtLSBasedOn.SelectedIndex <> 5 And cmbNxtLSBasedOn.SelectedIndex <> 6)
             cmbIncrements.Visible = (cmbNxtLSBasedOn.SelectedIndex <> 2 And cmbNxtLSBasedOn.SelectedIndex <> 5 And cmbNxtLSBasedOn.SelectedIndex <> 6)
             Label11.Visible = (cmbNxtLSBasedOn.SelectedIndex <> 2 And cmbNxtLSBasedOn.SelectedIndex <> 5 And cmbNxtLSBasedOn.SelectedIndex <> 6)
-            ' An index outside 0 to 10, such as -1 when nothing is selected, leaves the code at 0,
-            ' and that 0 is what gets passed to the kernel.
-            Select Case cmbNxtLSBasedOn.SelectedIndex
-                Case Is = 0
-                    mNextLSBasedOn = 1
-                Case Is = 1
-                    mNextLSBasedOn = 2
-                Case Is = 2
-                    mNextLSBasedOn = 3
-                Case Is = 3
-                    mNextLSBasedOn = 11
-                Case Is = 4
-                    mNextLSBasedOn = 12
-                Case Is = 5
-                    mNextLSBasedOn = 13
-                Case Is = 6
-                    mNextLSBasedOn = 21
-                Case Is = 7
-                    mNextLSBasedOn = 31
-                Case Is = 8
-                    mNextLSBasedOn = 41
-                Case Is = 9
-                    mNextLSBasedOn = 45
-                Case Is = 10
-                    mNextLSBasedOn = 46
-            End Select
+            mNextLSBasedOn = NextLSBasisCode(cmbNxtLSBasedOn.SelectedIndex)
             ' Percent entries are passed as fractions, so entering 5 passes 0.05.
             .ACI_SetAutomationVariables(mNextLSBasedOn, CDbl(mfltIncrements / 100),
                                         CDbl(mfltMaxLoadChng / 100),
@@ -321,31 +358,7 @@ Partial Public Class LoadStepForm
             'Perform shutdown checks / suggestions
             .ShutDownAvoidanceOptions(Val(cmbShutDownAvoidOpt.Text))
             .ShutDownAvoidanceCalcs()
-            ' The numeric code is always shown. Codes 2 and 6 give the same text, and a code not
-            ' listed here shows only the number.
-            lblShutdownAvoidAction.Text = CInt(.ShutDownActionSuggestion) & ": "
-            Select Case .ShutDownActionSuggestion
-                Case 0
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "No action, all is good."
-                Case 1
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Reduce Speed."
-                Case 2
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Change Suction Pressure."
-                Case 3
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Go to next Load Step."
-                Case 4
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Change Speed."
-                Case 5
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Go to transitory Load Step."
-                Case 6
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Change Suction Pressure."
-                Case 7
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Engage recycle."
-                Case 100
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Overloaded."
-                Case 1000
-                    lblShutdownAvoidAction.Text = lblShutdownAvoidAction.Text & "Shutdown."
-            End Select
+            lblShutdownAvoidAction.Text = ShutDownActionText(.ShutDownActionSuggestion)
             lblShutDownAvoidValue.Text = .ShutDownActionValue
 
             'this tests if parameters has errors/warnings with the following:

@@ -505,6 +505,31 @@ Partial Public Class MainForm
             Me._plotForm.RecalculateLoadSteps()
 
         End If
+        If PlotHelpers.CurrentFileName = "" Then Exit Sub
+
+        ' GenerateReport prints these tooltips on the automation report.
+        ToolTip1.SetToolTip(lblNextLSBasis, cmbNxtLSBasedOn.Text)
+        ToolTip1.SetToolTip(lblMinLoadFlowInc, cmbIncrements.Text & "%")
+        ToolTip1.SetToolTip(lblMaxLoadChng, cmbMaxLoadChng.Text & "%")
+        With PlotHelpers.Kernel
+            .SetApplyeRCMExpressStartupErrorMask(chkDisableStartUpErrors.Checked)
+            AutomationControlForm.FillLoadStepGrid(Me, Grid1, LoadStepForm.NextLSBasisCode(cmbNxtLSBasedOn.SelectedIndex), CSng(Val(cmbIncrements.Text)), CSng(Val(cmbMaxLoadChng.Text)), 9)
+            Grid1(1, 7).Value = Format(.NextLSUpPercentChange, "####0.0")
+            Grid1(1, 8).Value = Format(.NextLSDownPercentChange, "####0.0")
+            ' The sequences (Express mode only) follow the next step up or down from the current
+            ' step as far as it goes.
+            Dim ls As Integer = PlotHelpers.RowIndex
+            Grid1(1, 10).Value = If(IsExpressMode, NextStepSequence(ls, True).TrimEnd(","c, " "c), "")
+            ls = PlotHelpers.RowIndex
+            Grid1(1, 11).Value = If(IsExpressMode, NextStepSequence(ls, False).TrimEnd(","c, " "c), "")
+            ' Marks the next steps of the current step to be found again.
+            .CurrentLoadStep = PlotHelpers.RowIndex
+            .FieldPs_psiG(ucFieldPs.ReturnValue)
+            .ShutDownAvoidanceOptions(Val(cmbShutDownAvoidOpt.Text))
+            .ShutDownAvoidanceCalcs()
+            Grid1(1, 14).Value = LoadStepForm.ShutDownActionText(.ShutDownActionSuggestion)
+            Grid1(1, 15).Value = .ShutDownActionValue
+        End With
     End Sub
 
 

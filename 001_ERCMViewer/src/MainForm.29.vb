@@ -225,7 +225,6 @@ Partial Public Class MainForm
             Dim lsu_msg, lsd_msg As String
             Dim tq As Single
             Dim npc As Integer
-            Dim np As String
 
             Dim ts1, ts2, ts3, ts4, ts5, ts6 As Single
 
@@ -282,26 +281,11 @@ Partial Public Class MainForm
                         .TorqueLimit = tq
                         .CurrentLoadStep = npc
                         .ChangeOpCondition(sdp, sdd, spc, ts1, ts2, ts3, ts4, ts5, ts6)
-                        lsu_msg = "NSUSeq = " & npc & ", "
-                        ' The up chain starts at the highest step number and follows
-                        ' NextLoadStepUp until it returns -1.
-                        Do
-                            .NSUandNSD(npc) ' 2.26
-                            np = CStr(.NextLoadStepUp)
-                            If np = "-1" Then Exit Do
-                            lsu_msg &= np & ", "
-                            npc = .NextLoadStepUp ' 3.01
-                        Loop
+                        ' The up chain starts at the highest step number.
+                        lsu_msg = "NSUSeq = " & npc & ", " & NextStepSequence(npc, True)
                         ' The down chain starts where the up chain stopped, not at the highest
                         ' step.
-                        lsd_msg = "NSDSeq = " & npc & ", "
-                        Do
-                            .NSUandNSD(npc) ' 2.26
-                            np = CStr(.NextLoadStepDown)
-                            If np = "-1" Then Exit Do
-                            lsd_msg &= np & ", "
-                            npc = .NextLoadStepDown ' 3.01
-                        Loop
+                        lsd_msg = "NSDSeq = " & npc & ", " & NextStepSequence(npc, False)
                         sw.WriteLine("Point " & i)
                         sw.WriteLine("Ps = " & sdp & ", Pd = " & sdd & ", Speed = " & spc & ", Torq = " & tq & ", Ts1 = " & ts1 & ", Ts2 = " & ts2 & ", Ts3 = " & ts3 & ", Ts4 = " & ts4 & ", Ts5 = " & ts5 & ", Ts6 = " & ts6)     '2.22
                         sw.WriteLine(lsu_msg)     '2.22
@@ -314,6 +298,21 @@ Partial Public Class MainForm
             MsgBox("Done with points. Check: " & file_path)      '2.22
         End If
     End Sub
+
+    ''' <summary>
+    ''' Follows NextLoadStepUp (or NextLoadStepDown) from step ls until it returns -1, e.g.
+    ''' "2, 1, ", and leaves ls at the last step reached.
+    ''' </summary>
+    Private Function NextStepSequence(ByRef ls As Integer, up As Boolean) As String
+        NextStepSequence = ""
+        Do
+            PlotHelpers.Kernel.NSUandNSD(ls) ' 2.26
+            Dim np As Integer = If(up, PlotHelpers.Kernel.NextLoadStepUp, PlotHelpers.Kernel.NextLoadStepDown)
+            If np = -1 Then Exit Do
+            NextStepSequence &= np & ", "
+            ls = np ' 3.01
+        Loop
+    End Function
 
     Private Sub ShowAboutDialog2(sender As Object, e As System.EventArgs) Handles mnuVersionNotes.Click   ' 3.20
         Dim VerForm As New PatchNotesForm

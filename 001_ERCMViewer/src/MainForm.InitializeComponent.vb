@@ -4248,6 +4248,7 @@ Partial Class MainForm
         'DataGridViewTextBoxColumn20
         '
         Me.DataGridViewTextBoxColumn20.HeaderText = "Value"
+        Me.DataGridViewTextBoxColumn20.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
         Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
         '
         'DataGridViewTextBoxColumn21

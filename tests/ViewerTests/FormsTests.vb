@@ -49,7 +49,7 @@ Public Class FormsTests
                 Assert.InRange(rodLoad(2, 0), inertiaAtTopCentre * 1.001, inertiaAtTopCentre * 0.999)
             End With
             For n As Integer = 0 To 360
-                Assert.Equal(rodLoad(1, n) + rodLoad(2, n), rodLoad(0, n), 1)
+                Assert.Equal(rodLoad(1, n) + rodLoad(2, n), rodLoad(0, n), 0.01)
             Next
             Dim reversals As List(Of Single) = plotType.GetMethod("PinReversals", Flags).Invoke(plot, Nothing)
             Assert.NotEmpty(reversals)

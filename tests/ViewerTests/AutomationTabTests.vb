@@ -1,0 +1,20 @@
+Public Class AutomationTabTests
+
+    <Fact>
+    Public Sub AutomationTabFollowsItsChoicesAndGivesTheReportItsLines()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            Assert.Equal("Stg1 HE pocket open [2]", form.Grid1(1, 2).Value)
+            Assert.Equal("-15.6", form.Grid1(1, 8).Value)
+            GetType(ERCMViewer.MainForm).GetField("_isReportEnabled", Flags).SetValue(form, True)
+            form.cmbMaxLoadChng.SelectedIndex = 0
+            Assert.Equal("-1 [-1]", form.Grid1(1, 2).Value)
+            Assert.Equal("5%", form.ToolTip1.GetToolTip(form.lblMaxLoadChng))
+            form.cmbMaxLoadChng.SelectedIndex = 3
+            form.IsExpressMode = True
+            form.mnuShowNextStepUpDownSequence.PerformClick()
+            Assert.Equal("2", form.Grid1(1, 11).Value)
+        End Using
+    End Sub
+
+End Class
