@@ -155,10 +155,28 @@ Public Partial Class MainForm
             End If
         End If
 
+        ' Double-clicking a heading copies its tooltip, the limits shown under it.
+        ToolTip1.SetToolTip(Label11, LimitsText(Label36, ucMinSuctVE, Label37, ucMinDischVE, Label34, ucMaxTd, Label35, ucMinDegPinRev, Label38, ucMinAllowOppForce,
+                                                Label40, ucMaxStgDeltaPress, Label41, ucMinCompRatio, Label42, ucMaxCompRatio, Label48, ucMaxLoadPerThrow))
+        ToolTip1.SetToolTip(Label16, LimitsText(Label49, lblLSRestrictions, Label51, ucMaxStgFlow12, Label52, ucMaxStgFlow23, Label53, ucMaxStgFlow34,
+                                                Label54, ucMaxStgFlow45, Label55, ucMaxStgFlow56, Label56, ucMaxFlowAC, Label57, lblLubedServiceEst))
+
         ' This clears only the local reference; PlotHelpers.Kernel still holds the kernel.
         ModConst = Nothing
 
     End Sub
+
+    ''' <summary>
+    ''' One line per caption and the value beside it, e.g. "Min Suction VE: 15.00 %". A value box
+    ''' adds its unit unless it hides it.
+    ''' </summary>
+    Private Function LimitsText(ParamArray captionsAndValues() As Control) As String
+        LimitsText = ""
+        For i As Integer = 0 To captionsAndValues.Length - 1 Step 2
+            Dim box = TryCast(captionsAndValues(i + 1), UnitConversion.UnitConvert)
+            LimitsText &= captionsAndValues(i).Text & ": " & If(box Is Nothing, captionsAndValues(i + 1).Text, box.ActualText & If(box.HideRightSide Or Not IsNumeric(box.ActualText), "", " " & box.DisplayUnit)) & vbCrLf
+        Next
+    End Function
 
 #End Region
 

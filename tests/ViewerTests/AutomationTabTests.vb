@@ -17,4 +17,13 @@ Public Class AutomationTabTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LimitHeadingsCarryTheLimitsShownUnderThem()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            Assert.Contains("Max Load per Throw: 350.00 HP", form.ToolTip1.GetToolTip(form.Label11))
+            Assert.Contains("Max Flow (AC): 8.00 MMscfd", form.ToolTip1.GetToolTip(form.Label16))
+        End Using
+    End Sub
+
 End Class
