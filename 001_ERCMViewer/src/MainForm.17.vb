@@ -563,6 +563,7 @@ Partial Public Class MainForm
 
         _isSyncingSelection = False
         If tabPointPerf.SelectedIndex = 8 Then Call UpdateStatusBarLabels()
+        LoadUnitDiagram()
     End Sub
 
 #End Region

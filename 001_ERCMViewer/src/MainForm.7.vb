@@ -116,6 +116,9 @@ Partial Public Class MainForm
         UpdateLimitDisplays()
         LoadPressureDropData()
         ShowFileInfo()
+        txtUnitNotes.Text = Kernel.GetUnitNotes
+        ' The unit's picture sits beside its file under the same name; LoadUnitDiagram derives each step's from it.
+        _diagramPath = Path.ChangeExtension(filePath, ".png")
         AddRecentFile(filePath)
         AddRecentPlace(Path.GetDirectoryName(filePath))
 
