@@ -130,6 +130,11 @@ Partial Public Class MainForm
         lstLoadSteps.SelectedIndex = 0
         RefreshLoadStepList(Me, EventArgs.Empty)
 
+        pnl2StgSpecialMode.Visible = (Kernel.Special2StageMode = 1)
+        uc2StgSpecialMode.ReturnValue = Kernel.StageInfo(1, 139)
+        ' The toggle turns the fixed interstage pressure on when the file gives one, as the kernel uses it, and off at 0.
+        lbl2StgSpecialMode.Tag = If(uc2StgSpecialMode.ReturnValue = 0, "*", Nothing) : ToggleSpecialMode()
+
     End Sub
 
     ''' <summary>
