@@ -11,6 +11,8 @@ Partial Public Class MainForm
     ''' </summary>
     Public MinimumTorque As Single
     Private _startsOnStatusTab As Boolean
+    ' The start-up view, written by ToggleStartupTab and read when a file is opened.
+    Private ReadOnly _startupViewFile As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\UnitOrStatus.dat"
     Public IsExpressMode As Boolean
 
     Private Sub CalculateCurves()
@@ -350,12 +352,12 @@ Partial Public Class MainForm
 		Dim myMsgBox = New ACIMsgBox
 		_startsOnStatusTab = False
 		' Setup file for UnitOrStatus setting: T (True) = Status Tab; F (False) = Unit Tab.
-		tmpFile = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\UnitOrStatus.dat"
+		tmpFile = _startupViewFile
 
 		Try
 			If File.Exists(tmpFile) = False Then
 				Using sw As StreamWriter = New StreamWriter(File.Open(tmpFile, FileMode.Create, FileAccess.Write))
-					sw.WriteLine("T")
+					sw.WriteLine("F")
 				End Using
 			Else
 				Using sr As StreamReader = New StreamReader(File.Open(tmpFile, FileMode.Open, FileAccess.Read, FileShare.Read))

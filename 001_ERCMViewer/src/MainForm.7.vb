@@ -106,6 +106,7 @@ Partial Public Class MainForm
             _wetCompoundAmounts = Kernel.ACI_GasDataGasAnalysis(1).Skip(1).Select(Function(x) CSng(x)).ToArray()
         End If
 
+        RestoreLoadStepStates(filePath)
         For i As Integer = 1 To Kernel.NumberOfLoadSteps
             StepNames(i) = Kernel.LoadStepName(i)
             lstLoadSteps.Items.Add(StepNames(i), Kernel.ACI_LoadStepActive(i))
@@ -127,6 +128,7 @@ Partial Public Class MainForm
         mnuAutomationRpt.Enabled = True
 
         _isLoading = False
+        If File.Exists(_startupViewFile) Then tabPointPerf.SelectedIndex = If(File.ReadLines(_startupViewFile).FirstOrDefault() = "T", 8, 6)
         lstLoadSteps.SelectedIndex = 0
         RefreshLoadStepList(Me, EventArgs.Empty)
 
@@ -135,6 +137,26 @@ Partial Public Class MainForm
         ' The toggle turns the fixed interstage pressure on when the file gives one, as the kernel uses it, and off at 0.
         lbl2StgSpecialMode.Tag = If(uc2StgSpecialMode.ReturnValue = 0, "*", Nothing) : ToggleSpecialMode()
 
+    End Sub
+
+    ''' <summary>
+    ''' Points PlotHelpers.YAxisTitle at the unit's LSSettings file in the application data folder, where
+    ''' ResetForm keeps each load step's check state, and gives the kernel the states kept there. ResetForm
+    ''' writes only into an existing file, so an absent one is created empty.
+    ''' </summary>
+    Private Sub RestoreLoadStepStates(ByVal filePath As String)
+        PlotHelpers.YAxisTitle = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & Path.GetFileName(filePath) & ".lss"
+        Try
+            If Not File.Exists(PlotHelpers.YAxisTitle) Then File.Create(PlotHelpers.YAxisTitle).Dispose()
+            Using reader As New BinaryReader(File.OpenRead(PlotHelpers.YAxisTitle))
+                For i As Integer = 1 To Math.Min(Kernel.NumberOfLoadSteps, reader.BaseStream.Length)
+                    Kernel.ACI_SetLoadStepActive(i, reader.ReadBoolean())
+                Next
+            End Using
+        Catch ex As Exception
+            ' Where the folder can't be written, no states are kept.
+            PlotHelpers.YAxisTitle = ""
+        End Try
     End Sub
 
     ''' <summary>
