@@ -152,6 +152,7 @@ Partial Public Class MainForm
             End If
 
             _isTagUpdating = False
+            _isSyncingSelection = True
             ' Counts down from ColumnPadding; controls 0 to 2 sit in Panel11, higher ones in
             ' Panel8. The body runs at least once.
             i = ColumnPadding
@@ -167,6 +168,7 @@ Partial Public Class MainForm
                 End If
                 i -= 1
             Loop While i >= 0
+            _isSyncingSelection = False
 
             If PlotHelpers.Kernel.GetGasInfo(0) = 7 Then
                 tabPointPerf.SelectedIndex = selectedTab
