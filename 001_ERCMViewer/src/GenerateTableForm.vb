@@ -48,6 +48,10 @@ Partial Public Class GenerateTableForm
         ' extension.
         _outputFilePath = IO.Path.GetDirectoryName(PlotHelpers.CurrentFileName) & "\" & IO.Path.GetFileNameWithoutExtension(PlotHelpers.CurrentFileName) & ".vft"
 
+        ' The fields show the grid that Generate Tables writes.
+        CalculatePressureGrid()
+        UpdateEstimatedFileSize()
+
     End Sub
 
     Private Sub CalculatePressureGrid()
@@ -324,12 +328,6 @@ Partial Public Class GenerateTableForm
         lblStatus.Visible = True
         ProgressBar1.Visible = True
         Cursor = Cursors.WaitCursor
-
-        Application.DoEvents()
-
-        Call CalculatePressureGrid()
-
-        UpdateEstimatedFileSize()
 
         Application.DoEvents()
 

@@ -60,4 +60,17 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ProSimTableFormShowsTheGridOfTheExampleOnOpening()
+        Dim rvf As String = Path.Combine(Path.GetTempPath(), "ProSim18.rvf")
+        File.WriteAllText(rvf, File.ReadAllText(ExampleUnit()).Replace("Method=2", "Method=7"))
+        Assert.Equal("", ERCMViewer.PlotHelpers.Kernel.LoadViewerFile(rvf))
+        ERCMViewer.PlotHelpers.CurrentFileName = rvf
+        Using f As New ERCMViewer.GenerateTableForm()
+            f.Show()
+            Assert.Equal({24.0F, 2.0F, 137.0F, 40.0F, 5.0F, 63.0F}, {f.ucStg1PsMin.ReturnValue, f.ucStg1DeltaP.ReturnValue, f.ucStg1Rows.ReturnValue, f.ucStg1TsMin.ReturnValue, f.ucStg1DeltaT.ReturnValue, f.ucStg1Cols.ReturnValue})
+            Assert.Equal(885.0F, f.ucStg2PdMax.ReturnValue)
+        End Using
+    End Sub
+
 End Class
