@@ -137,8 +137,16 @@ Public Class CaseReportForm
 
                         MainForm.ucOptCond9.ReturnValue = MainForm.Weights(i)
 
-                        ' Applies every condition as the screen does, so rated torque and the
-                        ' maximum allowed load follow the case's speed.
+                        With PlotHelpers.Kernel
+                            ' Scaled by 0.01, so a column value of 95 is passed as 0.95.
+                            .ACI_SetFrameRatedTorque(MainForm.Weights(i) * 0.01)
+                            ' The maximum allowed BHP is looked up for this case's speed.
+                            .ACI_SetFrameMaxAllowedBHP(.ACI_FindMaxAllowedBHP(MainForm.Counts(i)))
+                            .ACI_ChangeSpeed(MainForm.Counts(i))
+                        End With
+
+                        ' Applies every condition as the screen does, so the maximum allowed load
+                        ' shown and reported follows the case's speed.
                         MainForm.MarkVisibleOperatingConditions()
 
                         ' GetTempFileName creates an empty .tmp file. Only its base name is reused
