@@ -71,8 +71,9 @@ Partial Public Class MainForm
             ' FindBestLoadStep may also return below 1, which ends at the Else branch. That branch
             ' selects the first list entry and returns without refreshing.
             If iLS >= 1 Then
-                'set the current load step
+                'set the current load step, with its clearances when a search above found it
                 RowIndex = iLS
+                .ACI_ImplementLoadStepClrs(iLS)
 
                 'rebalance flows
                 If .NumberOfStages > 1 Then

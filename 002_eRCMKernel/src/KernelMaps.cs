@@ -232,17 +232,17 @@ namespace eRCM_Kernel
             return best;
         }
 
-        /// <summary>At (Ps, Pd): the runnable step with the lowest BHP (even curve tab) or flow (odd tab); -1 when none.</summary>
+        /// <summary>At (Ps, Pd): the step with the lowest BHP (even curve tab) or flow (odd tab) among those that give a usable point, runnable or not (the viewer's fallback when no step is optimal); -1 when none.</summary>
         public int ACI_FindSafestLoadStep(int curveTab, double ps, double pd)
         {
             SaveState();
             EvalAllSteps(ps, pd);
             RestoreState();
-            double maxB = ACI_FrameMaxAllowedBHP, bestV = 0;
+            double bestV = 0;
             int best = -1;
             for (int ls = 1; ls <= NumberOfLoadSteps; ls++)
             {
-                if (!StepRunnable(ls, maxB)) continue;
+                if (!ACI_LoadStepActive(ls) || !(vBhp[ls] > 0)) continue;
                 double v = curveTab % 2 == 0 ? ldArr[ls] : flArr[ls];
                 if (best < 0 || v < bestV) { best = ls; bestV = v; }
             }

@@ -1,0 +1,20 @@
+Public Class MainWindowFiguresTests
+
+    <Fact>
+    Public Sub BestLoadShowsTheLeastLoadedStepWhereNoStepRuns()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            GetType(ERCMViewer.MainForm).GetField("_isReportEnabled", Flags).SetValue(form, True)
+            form.mnuLSSelectionBestLoad.Checked = True
+            Dim leave = GetType(ERCMViewer.MainForm).GetMethod("OnUnitConvertChanged2", Flags)
+            form.ucOptCond0.ReturnValue = 40
+            leave.Invoke(form, {form.ucOptCond0, EventArgs.Empty})
+            form.ucOptCond1.ReturnValue = 800
+            leave.Invoke(form, {form.ucOptCond1, EventArgs.Empty})
+            Assert.Equal("800.00", form.gridStages(2, 1).Value)
+            Assert.Equal(2, form.lstLoadSteps.SelectedIndex)
+            Assert.Equal(ERCMViewer.PlotHelpers.Kernel.ACI_OneVLineYBHP(3), form.ucLoad.ReturnValue, 2)
+        End Using
+    End Sub
+
+End Class
