@@ -126,7 +126,7 @@ namespace eRCM_Kernel
         public void ACI_SetFullMapYBHP(int x, int ls, double v) { if (InMap(x, ls)) mapBhp[x, ls] = v; }
         public void ACI_SetFullMapYFlow(int x, int ls, double v) { if (InMap(x, ls)) mapFlow[x, ls] = v; }
 
-        /// <summary>BHP and flow of every active step across the Ps (true) or Pd range; a failed point is -2e9, a point with limit errors has its flow negated.</summary>
+        /// <summary>BHP and flow of every active step across the Ps (true) or Pd range; a failed point is -2e9 (unless unrunnable points are allowed and it has a BHP), a point with limit errors has its flow negated.</summary>
         public void ACI_CalcWholeMap(bool sweepSuction)
         {
             SaveState();
@@ -138,7 +138,7 @@ namespace eRCM_Kernel
                     if (!ACI_LoadStepActive(ls)) { mapBhp[x, ls] = mapFlow[x, ls] = Missing; continue; }
                     double p = lo + x * (hi - lo) / maxRes;
                     CalcPoint(ls, sweepSuction ? p : savPs, sweepSuction ? savPd : p);
-                    if (PointFailed) { mapBhp[x, ls] = mapFlow[x, ls] = Missing; continue; }
+                    if (PointFailed && !(allowUnrunables && ptBhp > -1e9 && !double.IsNaN(ptFlow))) { mapBhp[x, ls] = mapFlow[x, ls] = Missing; continue; }
                     mapBhp[x, ls] = ptBhp;
                     mapFlow[x, ls] = (ptErr & ~HarmlessBits) != 0 ? -Math.Abs(ptFlow) : ptFlow;
                     if (cut <= 0 || ptBhp <= cut) { maxB = Math.Max(maxB, ptBhp); maxF = Math.Max(maxF, Math.Abs(ptFlow)); }

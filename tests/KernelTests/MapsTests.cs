@@ -33,6 +33,19 @@ namespace KernelTests
         }
 
         [Fact]
+        public void WholeMapKeepsFailedPointsOnlyWhileUnrunablesAreAllowed()
+        {
+            var k = LoadExample();
+            k.ACI_SetRangesSuctPressG(2, 400);
+            k.ACI_SetMaxResolution(10);
+            k.ACI_CalcWholeMap(true);
+            Assert.Equal(-2000000000, k.ACI_FullMapYBHP(10, 1));
+            k.ACI_SetAllowUnrunables(true);
+            k.ACI_CalcWholeMap(true);
+            Assert.True(k.ACI_FullMapYBHP(10, 1) > 0 && k.ACI_FullMapYFlow(10, 1) < 0);
+        }
+
+        [Fact]
         public void AxisLimitHoldsUntilReleased()
         {
             var k = LoadExample();
