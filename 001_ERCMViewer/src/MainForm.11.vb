@@ -10,7 +10,6 @@ Partial Public Class MainForm
 
 
         'populats the cylinder, performance, stage, and throw tabs with the proforma information
-        Dim unitGasHp As Single
         Dim factor As Single
         Dim i As Integer
         Dim cyl As Integer
@@ -153,14 +152,6 @@ Partial Public Class MainForm
                         Else
                             cylHp = (PlotHelpers.Kernel.HECylinderInfo(cyl, 130) + PlotHelpers.Kernel.CECylinderInfo(cyl, 130)) * PlotHelpers.Kernel.StageInfo(PlotHelpers.Kernel.ACI_CylinderStage(cyl), 119)
                             value = value + cylHp
-                            ' A per-cylinder mechanical efficiency of exactly 1 means
-                            ' ACI_FrameMechEff is used instead. The cylinder loop below
-                            ' applies the same rule per end.
-                            If PlotHelpers.Kernel.ACI_CylinderMechEffCyl(cyl) = 1 Then
-                                stageGasHp = stageGasHp + cylHp * PlotHelpers.Kernel.ACI_FrameMechEff
-                            Else
-                                stageGasHp = stageGasHp + cylHp * PlotHelpers.Kernel.ACI_CylinderMechEffCyl(cyl)
-                            End If
                             value2 = value2 + (PlotHelpers.Kernel.HECylinderInfo(cyl, 132) + PlotHelpers.Kernel.CECylinderInfo(cyl, 132)) * PlotHelpers.Kernel.StageInfo(PlotHelpers.Kernel.ACI_CylinderStage(cyl), 125)
                             value3 = value3 + (PlotHelpers.Kernel.HECylinderInfo(cyl, 131) + PlotHelpers.Kernel.CECylinderInfo(cyl, 131)) * PlotHelpers.Kernel.StageInfo(PlotHelpers.Kernel.ACI_CylinderStage(cyl), 124)
                         End If
@@ -171,11 +162,7 @@ Partial Public Class MainForm
                 ' unscaled. For example, value 100, value2 10, value3 5 and adjustment 1.02
                 ' give 1.02 × 110 + 5 = 117.2 HP.
                 stageHp = PlotHelpers.Kernel.ACI_FrameHPAdjustment * (value + value2) + value3
-                stageGasHp = stageGasHp * PlotHelpers.Kernel.ACI_FrameHPAdjustment
-
-                ' unitGasHp is a local that starts at 0 on each call. It sums the adjusted gas
-                ' hp of every stage for the unit efficiency below.
-                unitGasHp = unitGasHp + stageGasHp
+                If PlotHelpers.Kernel.OEMID() = 26 Or PlotHelpers.Kernel.OEMID() = 7 Then stageGasHp = stageGasHp * PlotHelpers.Kernel.ACI_FrameHPAdjustment Else stageGasHp = StageIsentropicHp(i)
                 gridStages(col, ColumnPadding).Value = Format(ucOptCond0.Convert(stageHp, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit), "####0.00")
 
                 'stage efficiencies
@@ -273,7 +260,7 @@ Partial Public Class MainForm
             If PlotHelpers.Kernel.ACI_SinglePointUnitBHP() > 0 And (PlotHelpers.Kernel.OEMID <> 26) And (PlotHelpers.Kernel.OEMID <> 7) Then
                 'compute unit isentropic efficiency ... this is the total gas hp over the total brake hp to the unit
                 'should be same at every stage
-                ucIsenEff.ReturnValue = unitGasHp / PlotHelpers.Kernel.ACI_SinglePointUnitBHP() * 100
+                ucIsenEff.ReturnValue = UnitIsentropicEfficiency()
             Else
                 ucIsenEff.ReturnValue = 0
             End If
@@ -964,5 +951,27 @@ Partial Public Class MainForm
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Gas hp of stage s at the kernel's last point as the isentropic efficiencies count it: each
+    ''' cylinder's gas hp times its mechanical efficiency (exactly 1 means ACI_FrameMechEff, the rule
+    ''' the cylinder grid applies per end), times the frame HP adjustment.
+    ''' </summary>
+    Public Shared Function StageIsentropicHp(s As Integer) As Single
+        With PlotHelpers.Kernel
+            For cyl As Integer = 1 To .NumberOfCylinders
+                If .ACI_CylinderStage(cyl) = s Then StageIsentropicHp += (.HECylinderInfo(cyl, 130) + .CECylinderInfo(cyl, 130)) * .StageInfo(s, 119) * If(.ACI_CylinderMechEffCyl(cyl) = 1, .ACI_FrameMechEff, .ACI_CylinderMechEffCyl(cyl))
+            Next
+            Return StageIsentropicHp * .ACI_FrameHPAdjustment
+        End With
+    End Function
+
+    ''' <summary>The unit's isentropic efficiency, %: the stages' isentropic gas hp over the unit BHP (the Isentropic Eff. field and its map).</summary>
+    Public Shared Function UnitIsentropicEfficiency() As Single
+        For s As Integer = 1 To PlotHelpers.Kernel.NumberOfStages
+            UnitIsentropicEfficiency += StageIsentropicHp(s)
+        Next
+        Return UnitIsentropicEfficiency / PlotHelpers.Kernel.ACI_SinglePointUnitBHP * 100
+    End Function
 
 End Class

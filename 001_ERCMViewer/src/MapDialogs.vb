@@ -167,7 +167,7 @@ End Class
 Public Class LoadStepDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Isentropic Efficiency", Std(Function() If(BHP() > 0, CylSum(130, 119) * Kernel.ACI_FrameHPAdjustment / BHP() * 100, MissingValue)))
+        AddMap("Isentropic Efficiency", Std(Function() If(BHP() > 0, MainForm.UnitIsentropicEfficiency(), MissingValue)))
     End Sub
 End Class
 
