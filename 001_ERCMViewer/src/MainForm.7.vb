@@ -112,6 +112,11 @@ Partial Public Class MainForm
         Next
 
         RefreshPerformanceView()
+        ' The stages' base suction temperatures follow the defaults shown, as they do on each edit
+        ' (OnUnitConvertChanged2); the automation panel restores the point from them.
+        For i As Integer = 1 To Kernel.NumberOfStages
+            Kernel.ACI_SetStageDataBaseTs(i, CType(FindControlByName(Panel8, "ucOptCond" & i + 2), UnitConvert).ReturnValue)
+        Next
         temp_DriverMaxLoad = ucMaxDriverLoad.ReturnValue
         UpdateLimitDisplays()
         LoadPressureDropData()
