@@ -19,13 +19,10 @@ Partial Public Class MainForm
 		Dim Speed As Single
 		Dim Temps(6) As Single
 		Dim MsgBox As New ACI_Message_Box.ACIMsgBox
-		Dim StageIndex, i As Integer
-		Dim ArgStep, StartingPressure, Pd, NewValue As Single
+		Dim StageIndex As Integer
+		Dim ArgStep, StartingPressure, Pd As Single
 		Dim SResult As String
 		Dim SafeLoadStep As Integer
-		Dim OriginalPd As Single
-		Dim StartLoadStep As Integer
-		Dim MaxBHP As Single
 		Dim InputBox As New ACI_Message_Box.ACIInputBox
 		Dim OptCond As UnitConversion.UnitConvert
 
@@ -60,6 +57,55 @@ Partial Public Class MainForm
 				Temps(StageIndex) = OptCond.ReturnValue
 			Next
 
+			SafeLoadStep = SafeStartupStep(Speed, StartingPressure, Pd, Temps)
+
+			'display result
+			If SafeLoadStep = -1 Then
+				S = "NO SAFE LOAD STEP FOUND!" & vbCrLf
+				S = S & "Starting unit with Ps = " & CStr(ucOptCond0.DisplayValue) & " " & ucOptCond0.DisplayUnit & " at RPM = " & CStr(Speed) & ", as Pd increases from " & CStr(ucOptCond0.DisplayValue) & " " & ucOptCond0.DisplayUnit & " to "
+				S = S & CStr(ucOptCond1.DisplayValue) & " " & ucOptCond1.DisplayUnit & ", this unit experiences unsafe conditions at ALL load steps."
+			Else
+				S = StepNames(SafeLoadStep)
+				If SafeLoadStep < .NumberOfLoadSteps Then
+					S = S & ", Which is NOT the fully unloaded load step!"
+				Else
+					S = S & ", Which is the normal full unload load step."
+				End If
+			End If
+			StartingPressure = CSng(ucFlow.Convert(StartingPressure, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit))
+			Pd = CSng(ucFlow.Convert(Pd, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit))
+			' ArgStep now holds the converted stage 1 suction temperature for the message.
+			ArgStep = CSng(ucFlow.Convert(CSng(.StageInfo(1, 21)), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", TemperatureLabel))
+
+			'Message Box
+			SResult = "To prevent safety concerns during Startup, unit needs to be started in Load Step # " & S & vbCrLf & vbCrLf
+			SResult = SResult & "Inlet Ps(" & FlowUnit & "): " & Format(StartingPressure, "####0.0") & vbCrLf
+			SResult = SResult & "Inlet Ts(" & TemperatureLabel & "): " & Format(ArgStep, "##0.0") & vbCrLf
+			SResult = SResult & "Header Pd(" & FlowUnit & "): " & Format(Pd, "####0.0") & vbCrLf
+			SResult = SResult & "Idle Speed(rpm): " & Format(Speed, "####0") & vbCrLf & vbCrLf
+			SResult = SResult & "eRCM Express returned Load Step Index: " & Format(SafeLoadStep, "####0")
+			Dim ResultBox As New ACI_Message_Box.ACIMsgBox
+			ResultBox.Display(SResult, vbOKOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+
+			MarkVisibleOperatingConditions()
+		End With
+	End Sub
+
+	''' <summary>
+	''' The load step to start the unit in at Speed: from the last step down, the first that runs
+	''' while Pd is ramped up from Ps to the header Pd (errors outside the start-up mask end the
+	''' ramp) and then at the header Pd under the allowed load; -1 when none. Pressures are psiG,
+	''' Temps(1..6) the stages' suction temperatures. The Safe Start-Up table calls it per cell.
+	''' </summary>
+	Public Function SafeStartupStep(ByVal Speed As Single, ByVal StartingPressure As Single, ByVal Pd As Single, ByVal Temps() As Single) As Integer
+		Dim StageIndex, i As Integer
+		Dim ArgStep, NewValue As Single
+		Dim SafeLoadStep As Integer
+		Dim OriginalPd As Single
+		Dim StartLoadStep As Integer
+		Dim MaxBHP As Single
+
+		With Kernel
 			'Need to find a LS able to be run at max Pd (find the safe LS)
 			StartLoadStep = 4587570
 			Call .ACI_ChangeSpeed(Speed)
@@ -162,38 +208,9 @@ Partial Public Class MainForm
 			Next
 			' Restored on every path, found or not.
 			.ACI_SetRangesDischPressG(1, OriginalPd)
-
-			'display result
-			If SafeLoadStep = -1 Then
-				S = "NO SAFE LOAD STEP FOUND!" & vbCrLf
-				S = S & "Starting unit with Ps = " & CStr(ucOptCond0.DisplayValue) & " " & ucOptCond0.DisplayUnit & " at RPM = " & CStr(Speed) & ", as Pd increases from " & CStr(ucOptCond0.DisplayValue) & " " & ucOptCond0.DisplayUnit & " to "
-				S = S & CStr(ucOptCond1.DisplayValue) & " " & ucOptCond1.DisplayUnit & ", this unit experiences unsafe conditions at ALL load steps."
-			Else
-				S = StepNames(SafeLoadStep)
-				If SafeLoadStep < .NumberOfLoadSteps Then
-					S = S & ", Which is NOT the fully unloaded load step!"
-				Else
-					S = S & ", Which is the normal full unload load step."
-				End If
-			End If
-			StartingPressure = CSng(ucFlow.Convert(StartingPressure, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-			Pd = CSng(ucFlow.Convert(Pd, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-			' ArgStep now holds the converted stage 1 suction temperature for the message.
-			ArgStep = CSng(ucFlow.Convert(CSng(.StageInfo(1, 21)), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", TemperatureLabel))
-
-			'Message Box
-			SResult = "To prevent safety concerns during Startup, unit needs to be started in Load Step # " & S & vbCrLf & vbCrLf
-			SResult = SResult & "Inlet Ps(" & FlowUnit & "): " & Format(StartingPressure, "####0.0") & vbCrLf
-			SResult = SResult & "Inlet Ts(" & TemperatureLabel & "): " & Format(ArgStep, "##0.0") & vbCrLf
-			SResult = SResult & "Header Pd(" & FlowUnit & "): " & Format(Pd, "####0.0") & vbCrLf
-			SResult = SResult & "Idle Speed(rpm): " & Format(Speed, "####0") & vbCrLf & vbCrLf
-			SResult = SResult & "eRCM Express returned Load Step Index: " & Format(SafeLoadStep, "####0")
-			Dim ResultBox As New ACI_Message_Box.ACIMsgBox
-			ResultBox.Display(SResult, vbOKOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
-
-			MarkVisibleOperatingConditions()
 		End With
-	End Sub
+		Return SafeLoadStep
+	End Function
 
 
 	Private Sub SaveLoadStepDefinitions(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPrintLoadStepDef.Click

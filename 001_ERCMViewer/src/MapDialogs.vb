@@ -262,16 +262,13 @@ End Class
 Public Class UnitsDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Safe Start-Up Load Step (least load at minimum speed)", AddressOf SafeStartup, fmt:="0", isStep:=True)
+        AddMap("Safe Start-Up Load Step (Pd ramped up from Ps at minimum speed)", AddressOf SafeStartup, fmt:="0", isStep:=True)
     End Sub
 
+    ''' <summary>The step that the Safe Start-Up Load Step finder gives at the cell, at the minimum speed.</summary>
     Private Function SafeStartup(ps As Single, pd As Single) As Single
-        Dim maxBhp As Single = VLine(ps, pd, SampleSpeed(0)), best As Integer
-        For ls As Integer = 1 To Kernel.NumberOfLoadSteps
-            ' 4587570: the viewer's non-critical error bits for a start-up (MainForm.24).
-            If Runs(ls, maxBhp, 4587570) AndAlso (best = 0 OrElse Kernel.ACI_OneVLineYBHP(ls) < Kernel.ACI_OneVLineYBHP(best)) Then best = ls
-        Next
-        Return StepOf(best)
+        curRpm = SampleSpeed(0)
+        Return StepOf(Host.SafeStartupStep(curRpm, ps, pd, ts))
     End Function
 End Class
 

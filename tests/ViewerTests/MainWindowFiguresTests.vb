@@ -17,4 +17,17 @@ Public Class MainWindowFiguresTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MapsAfterOpeningGiveTheMainWindowsEfficiencyAndTheFindersStartUpStep()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            Dim efficiency As New ERCMViewer.LoadStepDialog(), startUp As New ERCMViewer.UnitsDialog With {.Owner = form}
+            efficiency.Generate()
+            startUp.Generate()
+            ' Cell (10, 10) is Ps 60 / Pd 600 psiG; there the finder's ramp from Ps fails step 3 and passes step 2.
+            Assert.Equal(form.ucIsenEff.ReturnValue, efficiency.values(10, 10), 2)
+            Assert.Equal(2.0F, startUp.values(10, 10))
+        End Using
+    End Sub
+
 End Class
