@@ -18,7 +18,7 @@ Partial Public Class AdDetailsForm
     Private Sub pbAds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbAds.Click
         ' The shell opens the string with its default handler, usually the browser. If it is null
         ' or empty, the call throws.
-        System.Diagnostics.Process.Start(_adUrl)
+        ShellOpen(_adUrl)
     End Sub
 
     Private Sub AdDetailsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

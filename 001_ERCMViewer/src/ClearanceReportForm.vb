@@ -3,9 +3,9 @@ Imports UI = System.Windows.Forms
 Public Class ClearanceReportForm
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As UI.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        ' The caption is the target, so LinkLabel1.Text must stay a full URL. Process.Start hands
+        ' The caption is the target, so LinkLabel1.Text must stay a full URL. ShellOpen hands
         ' it to the shell's default handler.
-        System.Diagnostics.Process.Start("" & LinkLabel1.Text)
+        ShellOpen("" & LinkLabel1.Text)
     End Sub
 
     Private Sub frmStoner_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load

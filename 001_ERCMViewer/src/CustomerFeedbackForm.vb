@@ -2,7 +2,7 @@ Imports ACI_Message_Box
 Public Class CustomerFeedbackForm
 
   Private Sub pbACI_Click(sender As Object, e As EventArgs) Handles pbACI.Click
-    Process.Start("https://www.compressorvendor.example/")
+    ShellOpen("https://www.compressorvendor.example/")
   End Sub
 
   Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
@@ -57,7 +57,7 @@ Public Class CustomerFeedbackForm
       msg = msg & "Please feel free to attach any relevant pictures/files to this email."
 
       'Open mail client: Sends email to current user's mail client-- opened for user to add additional information before sending.
-      System.Diagnostics.Process.Start(msg)
+      ShellOpen(msg)
 
       'Close window
       Me.Close()

@@ -392,7 +392,7 @@ Partial Public Class MainForm
 
     Private Sub ShowWebsite(sender As Object, e As EventArgs) Handles NorletecPictureBox.Click
         ' Starting a URL opens it in the user's default browser.
-        System.Diagnostics.Process.Start("http://www.vendor.example/")
+        ShellOpen("http://www.vendor.example/")
     End Sub
 
     Private Sub OpenSettingsDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOPCServerScan.Click

@@ -109,7 +109,7 @@ Partial Public Class MainForm
     Private Sub OpenDocument(sender As Object, e As EventArgs) Handles pbUnitDiagram.DoubleClick
         ' If the diagram file is missing, the double-click does nothing.
         If File.Exists(_diagramPath) Then
-            Process.Start(_diagramPath)
+            ShellOpen(_diagramPath)
         End If
     End Sub
 
@@ -124,14 +124,14 @@ Partial Public Class MainForm
                 ' prefix, e.g. "tmpAB12" becomes "ecuAB12".
                 strFileName = strFileName.Replace(Strings.Left(strFileName, 3), "ecu")
                 System.IO.File.Delete(strFile)
-                ' The ".txt" extension makes Process.Start open the notes in the default text
+                ' The ".txt" extension makes ShellOpen open the notes in the default text
                 ' editor. The file stays in the temp folder after it opens.
                 strFile = System.IO.Path.GetTempPath + strFileName + ".txt"
 
                 Using objWriter As New System.IO.StreamWriter(System.IO.File.Open(strFile, FileMode.Create, FileAccess.Write))
                     objWriter.Write(txtUnitNotes.Text)
                 End Using
-                Process.Start(strFile)
+                ShellOpen(strFile)
 
             Catch ex As Exception
                 Dim tmpMSg As New ACIMsgBox

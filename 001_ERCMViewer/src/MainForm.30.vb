@@ -43,7 +43,7 @@ Partial Public Class MainForm
 
         Try
             'open the help file
-            System.Diagnostics.Process.Start(PlotHelpers.TemperatureUnit & "eRCM Viewer Manual.pdf")
+            ShellOpen(PlotHelpers.TemperatureUnit & "eRCM Viewer Manual.pdf")
 
         Catch ex As Exception
             MsgBox("Missing eRCM Viewer Manual.")

@@ -281,7 +281,7 @@ all_done:               sw.WriteLine("")
         ' finished.
         If IO.File.Exists(FnameOut) Then
             Try
-                Process.Start(FnameOut)
+                ShellOpen(FnameOut)
             Catch ex As Exception
 
             End Try

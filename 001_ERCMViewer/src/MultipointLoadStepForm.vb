@@ -328,7 +328,7 @@ Public Class MultipointLoadStepForm
             Try
                 ' Opens the report with the program associated with its extension. Failures are
                 ' ignored.
-                System.Diagnostics.Process.Start(psOutputFileName)
+                ShellOpen(psOutputFileName)
             Catch ex As Exception
                 'This exception is thrown if there's a file association problem, or other issue)
             End Try

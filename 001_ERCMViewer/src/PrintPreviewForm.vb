@@ -849,7 +849,7 @@ Public Class PrintPreviewForm
 			' The PDF is opened with its associated program only if the conversion produced a
 			' file.
 			If System.IO.File.Exists(strRpsFile) Then
-				System.Diagnostics.Process.Start(strRpsFile)
+				ShellOpen(strRpsFile)
 			End If
 
 		End If

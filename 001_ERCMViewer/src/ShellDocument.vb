@@ -5,6 +5,8 @@
 Friend Module ShellDocument
     Friend Sub ShellOpen(ByVal path As String)
         If Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' A file path the program built with "\" (read through MONO_IOMAP) is given to xdg-open with "/".
+            If IO.File.Exists(path) Then path = IO.Path.GetFullPath(path)
             Process.Start("xdg-open", """" & path & """")
         Else
             Process.Start(path)
