@@ -155,9 +155,9 @@ Partial Public Class MainForm
                     ' Slots with a zero bore are skipped, so no opening is written for them.
                     If PlotHelpers.Kernel.HECylinderInfo(i, HeInfo.Bore) = 0 Then Continue For
                     If (PlotHelpers.Kernel.HECylinderInfo(i, HeInfo.TB_Index) = TB_Index) Or mnuSyncAllVVPs.Checked Then
-                        Dim tuc As UnitConvert = CType(PlotHelpers.FindControlByName(Me.TabPage9, "ucPerfVarDevice" & i - 1), UnitConvert)
+                        Dim tuc As UnitConvert = CType(PlotHelpers.FindControlByName(Me.TabPage9, "ucPerfVarDevice" & i), UnitConvert)
 
-                        If CType(PlotHelpers.FindControlByName(Me.TabPage9, "chkLockPerfVarDevice" & i - 1), CheckBox).Checked = False Then
+                        If CType(PlotHelpers.FindControlByName(Me.TabPage9, "chkLockPerfVarDevice" & i), CheckBox).Checked = False Then
                             tuc.ReturnValue = .ReturnValue
                             With PlotHelpers.Kernel
                                 For loadstep As Integer = 1 To .NumberOfLoadSteps
