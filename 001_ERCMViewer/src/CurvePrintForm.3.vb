@@ -117,6 +117,7 @@ Partial Public Class CurvePrintForm
             End If
             ' Only active steps are drawn. The label positions of the others are left as they
             ' were.
+            ReDim Preserve _crossingXs(.NumberOfLoadSteps), _crossingYs(.NumberOfLoadSteps), _peakXs(.NumberOfLoadSteps), _peakYs(.NumberOfLoadSteps)
             For loadStep = 1 To .NumberOfLoadSteps
                 If .ACI_LoadStepActive(loadStep) = True Then
                     pointCount = 0

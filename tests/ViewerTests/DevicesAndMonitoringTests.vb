@@ -16,4 +16,20 @@ Public Class DevicesAndMonitoringTests
         File.Delete(gasBalance)
     End Sub
 
+    <Fact>
+    Public Sub LoadStepNumbersArePlacedWhereEachCurveEntersTheChart()
+        Dim main As ERCMViewer.MainForm = ERCMViewer.My.MyProject.Forms.MainForm
+        OpenInMainForm(main, ExampleUnit())
+        ERCMViewer.PlotHelpers.Kernel.ACI_CalcWholeMap(True) ' as the Load vs Ps tab computes its curves
+        With ERCMViewer.PlotHelpers.Options ' the start's defaults, then Settings ▸ «Show Load Step numbers on curves»
+            .SortOrder = 6 : .LineStyle = -999999 : .Threshold = -999999 : .IsVisible = True
+        End With
+        Using print As New ERCMViewer.CurvePrintForm()
+            GetType(ERCMViewer.CurvePrintForm).GetMethod("OnFormLoad", Flags).Invoke(print, {print, EventArgs.Empty})
+            Dim crossingXs As Single() = GetType(ERCMViewer.CurvePrintForm).GetField("_crossingXs", Flags).GetValue(print)
+            Assert.All(crossingXs.Skip(1), Sub(x) Assert.True(x >= 1))
+        End Using
+        ERCMViewer.PlotHelpers.Options.IsVisible = False
+    End Sub
+
 End Class
