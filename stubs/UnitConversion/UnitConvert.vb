@@ -66,7 +66,8 @@ Namespace UnitConversion
             sldValue.Minimum = 0
             sldValue.Maximum = 100
             Controls.AddRange({txtValue, cboUnits, sldValue})
-            AddHandler txtValue.TextChanged, Sub() If Not _updating Then RaiseEvent TextAltered(Me)
+            ShowValue() ' as the control, the box shows a number from the start (a TextAltered handler may read another's)
+            AddHandler txtValue.TextChanged, Sub() RaiseEvent TextAltered(Me)
             AddHandler txtValue.KeyDown, AddressOf txtValue_KeyDown
             AddHandler txtValue.Leave, Sub() CommitText()
             AddHandler cboUnits.SelectedIndexChanged, Sub()

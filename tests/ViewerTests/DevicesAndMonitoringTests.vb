@@ -32,4 +32,18 @@ Public Class DevicesAndMonitoringTests
         ERCMViewer.PlotHelpers.Options.IsVisible = False
     End Sub
 
+    <Fact>
+    Public Sub AMonitoredSuctionPressureSetByCodeIsRecalculated()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            form.mnuLSSelectionManual.Checked = True
+            Dim loadBefore As Single = form.ucLoad.ReturnValue
+            ' As the monitoring tick does: the value is set by code, then the field's mark is applied.
+            form.ucOptCond0.DisplayValue = form.ucOptCond0.DisplayValue + 20
+            GetType(ERCMViewer.MainForm).GetMethod("ApplyUnitTag", Flags).Invoke(form, {form.ucOptCond0})
+            Assert.NotEqual(loadBefore, form.ucLoad.ReturnValue)
+            Assert.Equal(CSng(ERCMViewer.PlotHelpers.Kernel.ACI_SinglePointUnitBHP), form.ucLoad.ReturnValue, 1)
+        End Using
+    End Sub
+
 End Class
