@@ -252,7 +252,7 @@ Partial Public Class MainForm
 
 #End Region
 
-    Private Sub ToggleOpcItemVisibility(sender As Object, e As EventArgs)
+    Private Sub ToggleOpcItemVisibility(sender As Object, e As EventArgs) Handles gbMonitoringData.DoubleClick
         ' The OPC value box can be toggled only while monitoring is active.
         If mnuActivateMonitoring.Checked Then
             txtOPCItemValue.Visible = Not txtOPCItemValue.Visible
