@@ -1,5 +1,3 @@
-<Assembly: System.Resources.NeutralResourcesLanguage("en")>
-
 Namespace My
 
     Partial Friend Class MyApplication
