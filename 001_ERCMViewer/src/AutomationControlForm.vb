@@ -149,10 +149,6 @@ Public Class AutomationControlForm
         nextLoadStep = kernelControl.FindOptimalLoadStep(1, 0, -1)
         grid.Item(1, idealRow).Value = host.GetStepName(nextLoadStep) & " [" & nextLoadStep & "]"
 
-        ' Pending window messages, including grid repaints, are handled here before the final
-        ' recalculation.
-        Application.DoEvents()
-
         kernelControl.ACI_SetErrorsFound(0)
         kernelControl.ACI_ChangeSpeed(tempRPM)
         kernelControl.ACI_SetFrameMaxAllowedBHP(kernelControl.ACI_FindMaxAllowedBHP(tempRPM))

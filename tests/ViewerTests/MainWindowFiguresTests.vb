@@ -30,4 +30,18 @@ Public Class MainWindowFiguresTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ATypedValuesRecalculationLeavesTheLoadStepClickInTheQueue()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            Dim handle As IntPtr = form.Handle
+            Dim clickDispatched As Boolean
+            ' The list's click waits in the queue while the typed field's Leave recalculates.
+            form.BeginInvoke(New MethodInvoker(Sub() clickDispatched = True))
+            form.ucOptCond0.Tag = "*"
+            GetType(ERCMViewer.MainForm).GetMethod("OnUnitConvertChanged2", Flags).Invoke(form, {form.ucOptCond0, EventArgs.Empty})
+            Assert.False(clickDispatched)
+        End Using
+    End Sub
+
 End Class
