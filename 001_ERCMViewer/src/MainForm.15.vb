@@ -117,8 +117,7 @@ Partial Public Class MainForm
 
         ' If no file exists for the step, the picture box keeps its previous image.
         If System.IO.File.Exists(sname) Then
-            pbUnitDiagram.ImageLocation = sname
-            pbUnitDiagram.Load()
+            pbUnitDiagram.Load(sname) ' at once, with no background load started as ImageLocation does under Mono
         End If
 
     End Sub
