@@ -31,6 +31,11 @@ Public Class MainWindowFiguresTests
     End Sub
 
     <Fact>
+    Public Sub AMissingDocumentFailsAsTheManualsMessageExpects()
+        Assert.Throws(Of IO.FileNotFoundException)(Sub() ERCMViewer.ShellOpen(AppDomain.CurrentDomain.BaseDirectory & "\eRCM Viewer Manual.pdf"))
+    End Sub
+
+    <Fact>
     Public Sub ATypedValuesRecalculationLeavesTheLoadStepClickInTheQueue()
         Using form As New ERCMViewer.MainForm()
             OpenInMainForm(form, ExampleUnit())
