@@ -2562,7 +2562,7 @@ Partial Class MainForm
         Me.gbMonitoringData.Controls.Add(Me.txtOPCItemValue)
         Me.gbMonitoringData.Location = New System.Drawing.Point(342, 130)
         Me.gbMonitoringData.Name = "gbMonitoringData"
-        Me.gbMonitoringData.Size = New System.Drawing.Size(320, 138)
+        Me.gbMonitoringData.Size = New System.Drawing.Size(320, 270)
         Me.gbMonitoringData.Text = "Monitoring Data"
         '
         'lblOPCDataLoad
@@ -2616,8 +2616,9 @@ Partial Class MainForm
         'txtOPCItemValue
         '
         Me.txtOPCItemValue.Location = New System.Drawing.Point(8, 100)
+        Me.txtOPCItemValue.Multiline = True
         Me.txtOPCItemValue.Name = "txtOPCItemValue"
-        Me.txtOPCItemValue.Size = New System.Drawing.Size(300, 20)
+        Me.txtOPCItemValue.Size = New System.Drawing.Size(300, 162)
         Me.txtOPCItemValue.Visible = False
         '
         'pnl2StgSpecialMode
