@@ -118,6 +118,7 @@ Partial Public Class MainForm
         ucOptCond10.DisplayUnit = PlotHelpers.TemperatureLabel
 
         ucMaxTd.DisplayUnit = PlotHelpers.TemperatureLabel
+        SetLimitHeadingTips()
 
         Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel)
 

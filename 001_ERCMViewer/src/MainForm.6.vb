@@ -155,15 +155,21 @@ Public Partial Class MainForm
             End If
         End If
 
-        ' Double-clicking a heading copies its tooltip, the limits shown under it.
-        ToolTip1.SetToolTip(Label11, LimitsText(Label36, ucMinSuctVE, Label37, ucMinDischVE, Label34, ucMaxTd, Label35, ucMinDegPinRev, Label38, ucMinAllowOppForce,
-                                                Label40, ucMaxStgDeltaPress, Label41, ucMinCompRatio, Label42, ucMaxCompRatio, Label48, ucMaxLoadPerThrow))
-        ToolTip1.SetToolTip(Label16, LimitsText(Label49, lblLSRestrictions, Label51, ucMaxStgFlow12, Label52, ucMaxStgFlow23, Label53, ucMaxStgFlow34,
-                                                Label54, ucMaxStgFlow45, Label55, ucMaxStgFlow56, Label56, ucMaxFlowAC, Label57, lblLubedServiceEst))
+        SetLimitHeadingTips()
 
         ' This clears only the local reference; PlotHelpers.Kernel still holds the kernel.
         ModConst = Nothing
 
+    End Sub
+
+    ''' <summary>
+    ''' Double-clicking a heading copies its tooltip, the limits shown under it in their units.
+    ''' </summary>
+    Private Sub SetLimitHeadingTips()
+        ToolTip1.SetToolTip(Label11, LimitsText(Label36, ucMinSuctVE, Label37, ucMinDischVE, Label34, ucMaxTd, Label35, ucMinDegPinRev, Label38, ucMinAllowOppForce,
+                                                Label40, ucMaxStgDeltaPress, Label41, ucMinCompRatio, Label42, ucMaxCompRatio, Label48, ucMaxLoadPerThrow))
+        ToolTip1.SetToolTip(Label16, LimitsText(Label49, lblLSRestrictions, Label51, ucMaxStgFlow12, Label52, ucMaxStgFlow23, Label53, ucMaxStgFlow34,
+                                                Label54, ucMaxStgFlow45, Label55, ucMaxStgFlow56, Label56, ucMaxFlowAC, Label57, lblLubedServiceEst))
     End Sub
 
     ''' <summary>

@@ -23,6 +23,13 @@ Public Class AutomationTabTests
             OpenInMainForm(form, ExampleUnit())
             Assert.Contains("Max Load per Throw: 350.00 HP", form.ToolTip1.GetToolTip(form.Label11))
             Assert.Contains("Max Flow (AC): 8.00 MMscfd", form.ToolTip1.GetToolTip(form.Label16))
+            ' Units of Measure applies other units: the headings follow the fields.
+            Dim applyUnits = GetType(ERCMViewer.MainForm).GetMethod("ApplyUnitSettings", Flags)
+            ERCMViewer.PlotHelpers.FlowRateUnit = "MMscmd"
+            applyUnits.Invoke(form, Nothing)
+            Assert.Contains("Max Flow (AC): 0.23 MMscmd", form.ToolTip1.GetToolTip(form.Label16))
+            ERCMViewer.PlotHelpers.FlowRateUnit = "MMscfd"
+            applyUnits.Invoke(form, Nothing)
         End Using
     End Sub
 
