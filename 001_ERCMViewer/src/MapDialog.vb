@@ -15,6 +15,8 @@ Public Class MapMetric
     Public IsStep As Boolean
     ''' <summary>Rows are the load steps (at the current Pd) instead of Pd values.</summary>
     Public StepRows As Boolean
+    ''' <summary>What Generate computes, where that is not the current speed and load step.</summary>
+    Public Readout As String
 End Class
 
 ''' <summary>
@@ -219,7 +221,7 @@ Public Class MapDialog
         grid.Rows.Clear()
         grid.Columns.Clear()
         cmdCopy.Enabled = False
-        lblReadout.Text = "Generate computes every cell at " & Format(rpm0, "#####0") & " rpm; load step: " & ModeText() & "."
+        lblReadout.Text = If(m.Readout, "Generate computes every cell at " & Format(rpm0, "#####0") & " rpm; load step: " & ModeText() & ".")
         ShowLimit()
     End Sub
 

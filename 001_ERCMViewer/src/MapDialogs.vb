@@ -262,7 +262,8 @@ End Class
 Public Class UnitsDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Safe Start-Up Load Step (Pd ramped up from Ps at minimum speed)", AddressOf SafeStartup, fmt:="0", isStep:=True)
+        AddMap(New MapMetric With {.Title = "Safe Start-Up Load Step (Pd ramped up from Ps at minimum speed)", .Value = AddressOf SafeStartup, .Fmt = "0", .IsStep = True,
+               .Readout = "Generate computes every cell at the minimum speed, " & Format(SampleSpeed(0), "#####0") & " rpm; load step: the start-up finder's, with Pd ramped up from Ps."})
     End Sub
 
     ''' <summary>The step that the Safe Start-Up Load Step finder gives at the cell, at the minimum speed.</summary>
