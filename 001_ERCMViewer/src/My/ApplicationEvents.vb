@@ -2,9 +2,11 @@ Namespace My
 
     Partial Friend Class MyApplication
 
-        ' The installer makes the viewer's registry key on Windows; a first start elsewhere makes it empty.
+        ' The installer makes the viewer's registry key on Windows; a first start elsewhere makes it empty,
+        ' and the application data folder (start-up view, load-step check states) where a new user lacks it.
         ' An empty Language (Options > Change Language) asks for a language; the stored one sets the UI culture.
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData))
             Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\ACI's eRCM Viewer\")
                 If Equals(key.GetValue("Language"), "") Then key.SetValue("Language", PickLanguage())
                 If key.GetValue("Language", "") <> "" Then Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(CStr(key.GetValue("Language")))
