@@ -26,10 +26,13 @@ Public Class AutomationTabTests
             ' Units of Measure applies other units: the headings follow the fields.
             Dim applyUnits = GetType(ERCMViewer.MainForm).GetMethod("ApplyUnitSettings", Flags)
             ERCMViewer.PlotHelpers.FlowRateUnit = "MMscmd"
-            applyUnits.Invoke(form, Nothing)
-            Assert.Contains("Max Flow (AC): 0.23 MMscmd", form.ToolTip1.GetToolTip(form.Label16))
-            ERCMViewer.PlotHelpers.FlowRateUnit = "MMscfd"
-            applyUnits.Invoke(form, Nothing)
+            Try
+                applyUnits.Invoke(form, Nothing)
+                Assert.Contains("Max Flow (AC): 0.23 MMscmd", form.ToolTip1.GetToolTip(form.Label16))
+            Finally ' the units are stored for the user
+                ERCMViewer.PlotHelpers.FlowRateUnit = "MMscfd"
+                applyUnits.Invoke(form, Nothing)
+            End Try
         End Using
     End Sub
 
