@@ -128,10 +128,11 @@ Namespace UnitConversion
             End Get
             Set(value As String)
                 value = If(value, "")
-                Dim changed = _displayUnit <> "" AndAlso Not String.Equals(_displayUnit, value, StringComparison.OrdinalIgnoreCase)
+                Dim same = String.Equals(_displayUnit, value, StringComparison.OrdinalIgnoreCase)
+                Dim changed = _displayUnit <> "" AndAlso Not same
                 _displayUnit = value
                 SelectUnit()
-                ShowValue()
+                If Not same Then ShowValue() ' the unit it has already leaves the text (such as an "N/A") alone
                 If changed Then RaiseEvent UnitsChanged(Me)
             End Set
         End Property

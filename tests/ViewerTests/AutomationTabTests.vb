@@ -29,6 +29,7 @@ Public Class AutomationTabTests
             Try
                 applyUnits.Invoke(form, Nothing)
                 Assert.Contains("Max Flow (AC): 0.23 MMscmd", form.ToolTip1.GetToolTip(form.Label16))
+                Assert.Contains("Max Flow Stg 2-3: N/A", form.ToolTip1.GetToolTip(form.Label16)) ' a limit of 0 is none
             Finally ' the units are stored for the user
                 ERCMViewer.PlotHelpers.FlowRateUnit = "MMscfd"
                 applyUnits.Invoke(form, Nothing)
