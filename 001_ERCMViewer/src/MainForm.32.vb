@@ -189,6 +189,7 @@ Partial Public Class MainForm
 
     Private Sub OnSettingsClick2(sender As Object, e As EventArgs) Handles mnuPotentialCylEndDeactChngs.Click
         Dim newForm As New SettingsDialog
+        newForm.cmbMap.SelectedIndex = 1 ' the dialog's second map is the one this item names
 
         newForm.ShowDialog(Me)
 

@@ -15,7 +15,7 @@ Public Class MapMetric
     Public IsStep As Boolean
     ''' <summary>Rows are the load steps (at the current Pd) instead of Pd values.</summary>
     Public StepRows As Boolean
-    ''' <summary>What Generate computes, where that is not the current speed and load step.</summary>
+    ''' <summary>What Generate computes, where that is not the current speed and load step ({0}: the selection mode's step).</summary>
     Public Readout As String
 End Class
 
@@ -32,7 +32,7 @@ Public Class MapDialog
     Protected Const Cols As Integer = 21
     Protected maps As New List(Of MapMetric)
     Protected WithEvents grid As New DataGridView
-    Protected WithEvents cmbMap As New ComboBox
+    Friend WithEvents cmbMap As New ComboBox
     Protected WithEvents cmbResolution As New ComboBox
     Protected WithEvents ucUnits As New UnitConversion.UnitConvert
     Protected WithEvents cmdGenerate As New Button, cmdCopy As New Button, cmdClose As New Button
@@ -116,8 +116,8 @@ Public Class MapDialog
 
     Protected Sub AddMap(title As String, value As Func(Of Single, Single, Single), Optional limit As Func(Of Single) = Nothing,
                          Optional unitType As UnitConversion.UnitTypeEnum = UnitConversion.UnitTypeEnum.TypePercent, Optional baseUnit As String = "%",
-                         Optional fmt As String = "#####0.0", Optional lowIsBad As Boolean = False, Optional isStep As Boolean = False)
-        AddMap(New MapMetric With {.Title = title, .Value = value, .Limit = limit, .UnitType = unitType, .BaseUnit = baseUnit, .Fmt = fmt, .LowIsBad = lowIsBad, .IsStep = isStep})
+                         Optional fmt As String = "#####0.0", Optional lowIsBad As Boolean = False, Optional isStep As Boolean = False, Optional readout As String = Nothing)
+        AddMap(New MapMetric With {.Title = title, .Value = value, .Limit = limit, .UnitType = unitType, .BaseUnit = baseUnit, .Fmt = fmt, .LowIsBad = lowIsBad, .IsStep = isStep, .Readout = readout})
     End Sub
 
     Protected Sub AddMap(m As MapMetric)
@@ -221,7 +221,7 @@ Public Class MapDialog
         grid.Rows.Clear()
         grid.Columns.Clear()
         cmdCopy.Enabled = False
-        lblReadout.Text = If(m.Readout, "Generate computes every cell at " & Format(rpm0, "#####0") & " rpm; load step: " & ModeText() & ".")
+        lblReadout.Text = If(m.Readout Is Nothing, AtCurrentSpeed() & "load step: " & ModeText() & ".", String.Format(m.Readout, ModeText()))
         ShowLimit()
     End Sub
 
@@ -261,6 +261,16 @@ Public Class MapDialog
     Public Function PdAt(r As Integer) As Single
         If Metric.StepRows Then Return pd0
         Return pdMax - r * (pdMax - pdMin) / (nRows - 1)
+    End Function
+
+    ''' <summary>The read-out's start for cells computed at the current speed.</summary>
+    Protected Function AtCurrentSpeed() As String
+        Return "Generate computes every cell at " & Format(rpm0, "#####0") & " rpm; "
+    End Function
+
+    ''' <summary>The read-out's start for cells computed at the five sample speeds.</summary>
+    Protected Shared Function AtSampleSpeeds() As String
+        Return "Generate computes every cell at five speeds from " & Format(SampleSpeed(0), "#####0") & " to " & Format(SampleSpeed(4), "#####0") & " rpm; "
     End Function
 
     ''' <summary>Speed sample i of 0..4 across the unit's speed range.</summary>

@@ -49,7 +49,8 @@ End Class
 Public Class ReportDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Maximum Potential Utilization (% of rated torque at rated speed)", AddressOf RatedUtilization, Function() Kernel.ACI_FrameRatedTorque * 100)
+        AddMap("Maximum Potential Utilization (% of rated torque at rated speed)", AddressOf RatedUtilization, Function() Kernel.ACI_FrameRatedTorque * 100,
+               readout:="Generate computes every cell at the rated speed, " & Format(Kernel.ACI_FrameRatedSpeed, "#####0") & " rpm; load step: best load.")
         AddButton("Plot Data Points...", AddressOf PlotPoints)
     End Sub
 
@@ -90,7 +91,7 @@ End Class
 Public Class CurveEditorDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Flow Rate (best-flow load step)", AddressOf BestFlowStep, Nothing, Flow, "MMscfd", "####0.000")
+        AddMap("Flow Rate (best-flow load step)", AddressOf BestFlowStep, Nothing, Flow, "MMscfd", "####0.000", readout:=AtCurrentSpeed() & "load step: best flow.")
     End Sub
 
     Private Function BestFlowStep(ps As Single, pd As Single) As Single
@@ -124,7 +125,8 @@ Public Class SettingsDialog
     Inherits MapDialog
     Public Sub New()
         AddMap("Discharge Temperature (hottest cylinder end)", Std(Function() Ends(Function(c, e) Info(c, e, 137) - 459.67, False)), AddressOf TdLimit, Temperature, "deg F")
-        AddMap("Potential Cylinder-End Deactivation Changes (ends changed by the best-load step)", AddressOf DeactivationChanges, Nothing, NoUnit, "ends", "0")
+        AddMap("Potential Cylinder-End Deactivation Changes (ends changed by the best-load step)", AddressOf DeactivationChanges, Nothing, NoUnit, "ends", "0",
+               readout:=AtCurrentSpeed() & "load step: {0}, compared with best load.")
     End Sub
 
     Private Function DeactivationChanges(ps As Single, pd As Single) As Single
@@ -228,7 +230,7 @@ End Class
 Public Class VariablePerformanceDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Size of Load-Step Changes (largest jump, % of allowed load)", AddressOf LargestJump)
+        AddMap("Size of Load-Step Changes (largest jump, % of allowed load)", AddressOf LargestJump, readout:=AtCurrentSpeed() & "load steps: every runnable one.")
     End Sub
 
     Private Function LargestJump(ps As Single, pd As Single) As Single
@@ -248,14 +250,14 @@ End Class
 Public Class TolerancesDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Ideal Load Step (best load)", Function(ps, pd) StepOf(PickStep(ps, pd, 1)), fmt:="0", isStep:=True)
+        AddMap("Ideal Load Step (best load)", Function(ps, pd) StepOf(PickStep(ps, pd, 1)), fmt:="0", isStep:=True, readout:=AtCurrentSpeed() & "load step: best load.")
     End Sub
 End Class
 
 Public Class ConversionDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Optimum Load Step (best load per flow)", Function(ps, pd) StepOf(PickStep(ps, pd, 3)), fmt:="0", isStep:=True)
+        AddMap("Optimum Load Step (best load per flow)", Function(ps, pd) StepOf(PickStep(ps, pd, 3)), fmt:="0", isStep:=True, readout:=AtCurrentSpeed() & "load step: best load per flow.")
     End Sub
 End Class
 
@@ -276,7 +278,8 @@ End Class
 Public Class BearingDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Load-Step Safety (most loaded step safe at every speed; double-click a cell for details)", AddressOf SafeStep, fmt:="0", isStep:=True)
+        AddMap("Load-Step Safety (most loaded step safe at every speed; double-click a cell for details)", AddressOf SafeStep, fmt:="0", isStep:=True,
+               readout:=AtSampleSpeeds() & "load step: the most loaded one that runs at all five.")
     End Sub
 
     Private Function SafeStep(ps As Single, pd As Single) As Single
@@ -317,7 +320,7 @@ End Class
 Public Class FlowDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Unit Runnability (runnable load steps)", AddressOf RunnableSteps, Function() 1, NoUnit, "steps", "0", True)
+        AddMap("Unit Runnability (runnable load steps)", AddressOf RunnableSteps, Function() 1, NoUnit, "steps", "0", True, readout:=AtCurrentSpeed() & "load steps: every one, counting those that run.")
     End Sub
 
     Private Function RunnableSteps(ps As Single, pd As Single) As Single
@@ -332,7 +335,7 @@ End Class
 Public Class PointDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Unit Operating Robustness (% of speed/load-step points runnable)", AddressOf Robustness)
+        AddMap("Unit Operating Robustness (% of speed/load-step points runnable)", AddressOf Robustness, readout:=AtSampleSpeeds() & "load steps: every active one, counting those that run.")
     End Sub
 
     Private Function Robustness(ps As Single, pd As Single) As Single
@@ -359,7 +362,9 @@ End Class
 Public Class PlotOptionsDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Maximum Load-Step-Number Change (minimum to maximum speed)", AddressOf StepChange, Nothing, NoUnit, "steps", "0")
+        AddMap("Maximum Load-Step-Number Change (minimum to maximum speed)", AddressOf StepChange, Nothing, NoUnit, "steps", "0",
+               readout:="Generate computes every cell at the minimum and maximum speeds, " & Format(SampleSpeed(0), "#####0") & " and " & Format(SampleSpeed(4), "#####0") &
+                        " rpm; load step: the most loaded runnable one at each.")
     End Sub
 
     Private Function StepChange(ps As Single, pd As Single) As Single
@@ -404,7 +409,8 @@ End Class
 Public Class ConditionPickerDialog
     Inherits MapDialog
     Public Sub New()
-        AddMap("Find Best Flow (highest runnable flow over the speed range; double-click a cell to use it)", AddressOf BestFlow, Nothing, Flow, "MMscfd", "####0.000")
+        AddMap("Find Best Flow (highest runnable flow over the speed range; double-click a cell to use it)", AddressOf BestFlow, Nothing, Flow, "MMscfd", "####0.000",
+               readout:=AtSampleSpeeds() & "load step: the runnable one with the highest flow.")
     End Sub
 
     Private Function BestFlow(ps As Single, pd As Single) As Single

@@ -27,4 +27,20 @@ Public Class MapDialogTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ReadOutsNameTheSpeedsAndStepsTheCellsUse()
+        Assert.Equal("", ERCMViewer.PlotHelpers.Kernel.LoadViewerFile(ExampleUnit()))
+        ERCMViewer.PlotHelpers.RowIndex = 1
+        Dim readOut = Function(dlg As ERCMViewer.MapDialog)
+                          GetType(ERCMViewer.MapDialog).GetMethod("ShowMetric", Flags).Invoke(dlg, Nothing)
+                          Return CType(GetType(ERCMViewer.MapDialog).GetField("lblReadout", Flags).GetValue(dlg), Label).Text
+                      End Function
+        Using safety As New ERCMViewer.BearingDialog(), changes As New ERCMViewer.SettingsDialog(), torque As New ERCMViewer.OperatingConditionsDialog()
+            Assert.StartsWith("Generate computes every cell at five speeds from ", readOut(safety))
+            changes.cmbMap.SelectedIndex = 1
+            Assert.EndsWith("; load step: current (1), compared with best load.", readOut(changes))
+            Assert.EndsWith(" rpm; load step: current (1).", readOut(torque))
+        End Using
+    End Sub
+
 End Class
