@@ -15,7 +15,7 @@ Public Class AboutForm
 
     Private Sub CloseForm(ByVal sender As Object, ByVal e As MouseEventArgs) _
             Handles PictureBox1.MouseClick, lblVersion.MouseClick, lblPublishDate.MouseClick,
-                    lblCopyright.MouseClick, Me.MouseClick, PictureBox2.MouseClick
+                    lblCopyright.MouseClick, Me.MouseClick, PictureBox2.MouseClick, lblACIKernelVers.MouseClick
         Me.Close()
     End Sub
 
