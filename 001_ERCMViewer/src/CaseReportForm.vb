@@ -220,6 +220,13 @@ Public Class CaseReportForm
                     Me.Close()
                 Catch ex As Exception
                     MsgBox("An error occurred creating report: " & ex.Message)
+                Finally
+                    For i = 1 To MainForm.PageCount
+                        Try
+                            If System.IO.File.Exists(strPDFFullNames(i)) Then System.IO.File.Delete(strPDFFullNames(i))
+                        Catch
+                        End Try
+                    Next
                 End Try
                 Me.ProgressBar1.Value = Me.ProgressBar1.Minimum
                 Me.ProgressBar1.Visible = False
