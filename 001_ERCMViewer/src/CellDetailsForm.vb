@@ -40,8 +40,8 @@ Public Class CellDetailsForm
             Me.gridTable.Columns.Add("Col" & nX2, CStr(nXtemp2))
             Me.gridTable.Columns(nX2).Width = CInt(Me.gridTable.Width * 0.08)
             Me.gridTable.Columns(nX2).SortMode = DataGridViewColumnSortMode.NotSortable
-            ' Headers climb by 5, e.g. 10, 15, 20 from 10.
-            nXtemp2 += 5
+            ' Headers climb by the step factor, e.g. 10, 15, 20 from 10 with a factor of 5.
+            nXtemp2 += Me._stepFactor
         Next nX2
 
         Me.gridTable.Rows.Add(Me._rowCount)
