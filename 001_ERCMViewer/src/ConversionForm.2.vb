@@ -208,10 +208,10 @@ Partial Public Class ConversionForm
                                             ' _successRate is reset for each case file.
                                             _successRate = 0
                                             PointBelowMAWP = 0
-                                            ' The speed sweep always steps by 5 rpm. The frame BHP
+                                            ' The speed sweep steps by SpeedInc. The frame BHP
                                             ' limit depends on speed, so it is reset for every
                                             ' speed.
-                                            For Speed = SpeedMin To SpeedMax Step 5
+                                            For Speed = SpeedMin To SpeedMax Step SpeedInc
                                                 .ACI_ChangeSpeed(Speed)
                                                 .ACI_SetFrameMaxAllowedBHP(.ACI_FindMaxAllowedBHP(Speed))
 
@@ -258,18 +258,19 @@ Partial Public Class ConversionForm
                                             sw.WriteLine(LoadStepCounter)
 
 
-                                            ' After the speed loop Speed holds the value one step
-                                            ' of 5 past the last one tried, e.g. 900 to 1000 ends
-                                            ' with Speed = 1005. This recalculation makes the
+                                            ' After a full speed loop Speed holds the value one
+                                            ' step past the last one tried, so it is moved back to
+                                            ' the last speed tried. This recalculation makes the
                                             ' cylinder values written below come from that final
-                                            ' speed. An Exit For here leaves the Ps loop, and
-                                            ' Using still closes the file.
+                                            ' speed. A cancel is handled once the file is complete.
+                                            If Speed > SpeedMax Then
+                                                Speed -= SpeedInc
+                                            End If
                                             If Speed <> SpeedMax - 5 Then
                                                 .ACI_ChangeSpeed(Speed)
                                                 .ACI_SetFrameMaxAllowedBHP(.ACI_FindMaxAllowedBHP(Speed))
 
                                                 Dim MaxBHP As Single = .ACI_FrameMaxAllowedBHP * PlotHelpers.SafetyFactor
-                                                If _cancelRequested Then Exit For
                                                 .ACI_ImplementLoadStepClrs(1)  'these are the ones we setup the cylinders with so lets calc with these clrs
                                                 .ACI_SetErrorsFound(0)
 
@@ -371,6 +372,7 @@ Partial Public Class ConversionForm
 
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
+                .ACI_SetAllowUnrunables(AlreadyUnrunable)
                 ACIMsgBox.Display("Failed to write to file. Message: " & ex.Message, MsgBoxStyle.OkOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
             End Try
         End With
