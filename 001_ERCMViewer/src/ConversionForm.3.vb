@@ -196,8 +196,7 @@ Partial Public Class ConversionForm
                 FirstDelimiter = FirstDelimiter & "0" & ControlChars.Tab & "0" & ControlChars.Tab & "2" & ControlChars.Tab & "2" & ControlChars.Tab
 
 
-                ColCount = Math.Max(0.4, PlotHelpers.Kernel.RangeInfo(1, 2) - PlotHelpers.Kernel.RangeInfo(1, 1) / 100)
-                SecondDelimiter = Format(ColCount, "##0.0")
+                SecondDelimiter = Format(Math.Max(0.4, (PlotHelpers.Kernel.RangeInfo(1, 2) - PlotHelpers.Kernel.RangeInfo(1, 1)) / 100), "##0.0")
                 FirstDelimiter = FirstDelimiter & SecondDelimiter & ControlChars.Tab & SecondDelimiter & ControlChars.Tab
 
                 FirstDelimiter = FirstDelimiter & "0" & ControlChars.Tab
