@@ -161,7 +161,7 @@ Partial Public Class ConversionForm
                 End If
 
                 If lstItems.GetItemChecked(18) Then 'cyclic PR limit
-                    If myRCM.ThrowInfo([throw], 22) > 1 And myRCM.ThrowInfo([throw], 11) Then
+                    If myRCM.ThrowInfo([throw], 22) > 1 And myRCM.ThrowInfo([throw], 11) And myRCM.ThrowInfo([throw], 12) <> 0 Then
                         ' When the ignore flag is 1, this group writes the same column 24/11 and
                         ' 27/12 ratios as item 17, instead of columns 29 and 30.
                         If myRCM.ACI_IgnoreInternalGasRodLoadErrors = 1 Then
