@@ -39,6 +39,8 @@ Partial Public Class ConversionForm
                     PlotHelpers.IsSmoothed = True
                 End If
             End If
+        Else
+            PlotHelpers.IsSmoothed = False
         End If
     End Sub
 
@@ -66,6 +68,7 @@ Partial Public Class ConversionForm
             If PlotHelpers.IsMetric = True Then
                 loUserMsg.Display("Automation Panel needs to be disabled prior to using this feature.",
                                   0, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+                chkBetaFormat.Checked = False
                 Exit Sub
             End If
 
@@ -88,6 +91,10 @@ Partial Public Class ConversionForm
             lsPassword = lsPassword + "2) Use a short filename as LS, Ps, Pd, Ts will be appended to filename!" + vbCrLf + vbCrLf
             lsPassword = lsPassword + "3) All data will be in American units (psiG, HP, etc...)"
             loUserMsg.Display(lsPassword, 0, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+        Else
+            ucSpeed1.Enabled = True
+            ucSpeed2.Enabled = True
+            ucSpeed3.Enabled = True
         End If
     End Sub
 
@@ -218,6 +225,7 @@ Partial Public Class ConversionForm
         Dim lnLoopTrq As Single
         Dim lnLoop As Integer
         Dim lnPointsCalculated As Integer
+        Dim lnPointsSaved As Integer
         Dim nLdStepNum As Integer
         Dim lnLoopSpeed As Single, lnLoopPd As Single, lnLoopPs As Single
         Dim lnLoop3 As Integer
@@ -435,6 +443,7 @@ Partial Public Class ConversionForm
                                                         ' counted below.
                                                         If (Not (chkSuppressNOGs.Checked)) Or (.ACI_ErrorsFound() And 8192UL) = 0 Then
                                                             swCSVFile2.WriteLine(BuildExportLine(nLdStepNum))
+                                                            lnPointsSaved = lnPointsSaved + 1
                                                         End If
 
                                                         lnPointsCalculated = lnPointsCalculated + 1
@@ -517,11 +526,14 @@ Partial Public Class ConversionForm
                 If _cancelRequested Then
                     lblCount.Text = "User halted calculations. " + Format(lnPointsCalculated, "###,###,##0") + " out of " + Format(_pointCount, "###,###,##0") + " points reviewed."
                 Else
-                    lblCount.Text = Format(_pointCount, "###,###,##0") + " points reviewed, " + Format(lnPointsCalculated, "###,###,##0") + " valid points saved."
+                    lblCount.Text = Format(_pointCount, "###,###,##0") + " points reviewed, " + Format(lnPointsSaved, "###,###,##0") + " valid points saved."
                 End If
                 ProgressBar1.Visible = False
             Catch exp As Exception
                 Me.Cursor = Cursors.Default
+
+                'restore unrunables flag:
+                Call .ACI_SetAllowUnrunables(lbAllowUnrunables)
 
                 loUserMsg.Display("Failed to write to file. Message: " + exp.Message,
                                   0, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
