@@ -50,6 +50,7 @@ Partial Public Class CrankAnalysisForm
 
         exitForm._ownerForm = Me
         exitForm.ShowDialog(Me)
+        exitForm.Dispose()
         ' The options dialog is modal, so copyAfterDialog is read only after it closes.
         If copyAfterDialog Then
             Call CopyDataToClipboard()
@@ -493,11 +494,11 @@ CopyRawData:
                 .ACI_SetLSCylEndEffClr(loadStepId, .ACI_CylinderToGraph, 0, 1)
                 .ACI_SetLSCylEndEffClr(loadStepId, .ACI_CylinderToGraph, 0, 2)
 
-                .ACI_SetCylEndPercentPressDrpIntoThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(10), 1)
-                .ACI_SetCylEndPercentPressDrpOutThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(11), 1)
+                .ACI_SetCylEndPercentPressDrpIntoThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(10) / 100, 1)
+                .ACI_SetCylEndPercentPressDrpOutThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(11) / 100, 1)
 
-                .ACI_SetCylEndPercentPressDrpIntoThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(10), 2)
-                .ACI_SetCylEndPercentPressDrpOutThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(11), 2)
+                .ACI_SetCylEndPercentPressDrpIntoThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(10) / 100, 2)
+                .ACI_SetCylEndPercentPressDrpOutThisEnd(.ACI_CylinderToGraph, dynAnalysisValues(11) / 100, 2)
 
                 'Changing the pressure back based on the affected valve and activating the pressure drop based on percent pressure drop. 
                 .ACI_ChangeSuctPressG(.StageInfo(.ACI_CylinderStage(.ACI_CylinderToGraph), 1), .ACI_CylinderStage(.ACI_CylinderToGraph), True)

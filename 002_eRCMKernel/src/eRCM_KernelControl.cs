@@ -120,8 +120,8 @@ namespace eRCM_Kernel
         static T Get<T>(T[] a, int i) => i >= 0 && i < a.Length ? a[i] : default(T);
 
         // ---- tables
-        public float HECylinderInfo(int cyl, int col) => (float)(col == 143 ? Get(dropIn, cyl, 0) : Get(he, cyl, col));
-        public float CECylinderInfo(int cyl, int col) => (float)(col == 143 ? Get(dropOut, cyl, 1) : Get(ce, cyl, col));
+        public float HECylinderInfo(int cyl, int col) => (float)(col == 143 ? Get(dropIn, cyl, 0) * 100 : Get(he, cyl, col));
+        public float CECylinderInfo(int cyl, int col) => (float)(col == 143 ? Get(dropOut, cyl, 1) * 100 : Get(ce, cyl, col));
         public float StageInfo(int stage, int col) => (float)(Get(stg, stage, col));
         public float ThrowInfo(int thrw, int col) => (float)(Get(thr, thrw, col));
         public float RangeInfo(int row, int col) => (float)(Get(rng, row, col));

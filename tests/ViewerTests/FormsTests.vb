@@ -73,4 +73,21 @@ Public Class FormsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CylinderGraphTriesThePressureDropsInPercentAndPutsThemBack()
+        Using form As New ERCMViewer.MainForm()
+            OpenInMainForm(form, ExampleUnit())
+            ' As Plots > PV/PT opens it: the graph target is set before the point is calculated.
+            ERCMViewer.PlotHelpers.Kernel.ACI_SetCylinderToGraph(1)
+            ERCMViewer.PlotHelpers.Kernel.ACI_CalcSinglePoint(1, True, True)
+            Using graph As New ERCMViewer.CrankAnalysisForm With {.loadStepId = 1}
+                graph.Show() ' the load tries the shown values on the kernel and writes the saved ones back
+                Assert.Equal(1.0F, graph.ucDynAnalysis10.ReturnValue, 3) ' the file's 1 %
+                Assert.Equal(1.0F, ERCMViewer.PlotHelpers.Kernel.HECylinderInfo(1, 143), 3)
+                Assert.Equal(1.0F, ERCMViewer.PlotHelpers.Kernel.CECylinderInfo(1, 143), 3)
+            End Using
+            ERCMViewer.PlotHelpers.Kernel.ACI_SetCylinderToGraph(-1)
+        End Using
+    End Sub
+
 End Class
