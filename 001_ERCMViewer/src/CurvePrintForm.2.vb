@@ -370,6 +370,7 @@ Partial Public Class CurvePrintForm
                             v10 = .ACI_XYTable(i + 1, j, 0)
                             v11 = .ACI_XYTable(i + 1, j + 1, 0)
                             v01 = .ACI_XYTable(i, j + 1, 0)
+                            hasMissing = (v00 = -2000000000 Or v10 = -2000000000 Or v11 = -2000000000 Or v01 = -2000000000)
 
                             ' Load curves use the layer-0 values directly; layer 1 serves only the
                             ' capacity curves.
@@ -637,7 +638,9 @@ Partial Public Class CurvePrintForm
                                     If colorMode = 0 Then fracA = 1 : markColor = Color.FromArgb(128, 128, 128)
 
                                     chartPen.Color = markColor
+                                    pts(0).X = cellX - dx / 2
                                     pts(0).Y = cellY - dy / 2
+                                    pts(1).X = cellX + dx / 2
                                     pts(1).Y = cellY + dy / 2
                                     pA = PlotHelpers.ToPlotPointWithOffset(pts(0).X, pts(0).Y, yMax, yMin, xMin, xMax, _clipWidth, _clipHeight, _clipY, _clipX)
                                     pB = PlotHelpers.ToPlotPointWithOffset(pts(1).X, pts(1).Y, yMax, yMin, xMin, xMax, _clipWidth, _clipHeight, _clipY, _clipX)
@@ -750,5 +753,6 @@ Partial Public Class CurvePrintForm
                 End If
             End If
         End With
+        labelFont.Dispose()
     End Sub
 End Class
