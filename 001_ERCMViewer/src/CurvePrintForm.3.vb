@@ -122,6 +122,9 @@ Partial Public Class CurvePrintForm
                 If .ACI_LoadStepActive(loadStep) = True Then
                     pointCount = 0
                     firstPoint = True
+                    lastIndex = 0
+                    _crossingXs(loadStep) = Single.NaN
+                    _peakXs(loadStep) = Single.NaN
                     'Find min max for each loadstep (don't exceed 150 points)
                     For resolutionIndex = 1 To .ACI_MaxResolution
 
@@ -227,6 +230,7 @@ Partial Public Class CurvePrintForm
             If Options.IsVisible = True Then
                 'Load step labels
                 For pos = 1 To .NumberOfLoadSteps
+                    If Not .ACI_LoadStepActive(pos) Or Single.IsNaN(_crossingXs(pos)) Then Continue For
                     x = _crossingXs(pos)
                     y = _crossingYs(pos)
                     If Me._isPrinting = True Then
@@ -236,9 +240,10 @@ Partial Public Class CurvePrintForm
                         labelPoint = ToPlotPoint(x, y, maxY, minY, 0,
                                                             .ACI_MaxResolution, pbCurves)
                     End If
-                    ' pos is an Integer converted to text. Each step number appears twice: at its
-                    ' first in-range point and at its last drawn point.
+                    ' pos is an Integer converted to text. Each step number appears at its first
+                    ' in-range point and, when one was stored, at its last drawn point.
                     g.DrawString(pos, stepFont, Brushes.Black, labelPoint.X, labelPoint.Y)
+                    If Single.IsNaN(_peakXs(pos)) Then Continue For
                     x = _peakXs(pos)
                     y = _peakYs(pos)
                     If Me._isPrinting = True Then
@@ -252,6 +257,8 @@ Partial Public Class CurvePrintForm
                 Next
             End If
         End With
+        stepFont.Dispose()
+        loadFont.Dispose()
     End Sub
 
     Private Sub DrawLoadStepSegment(ByVal g As Graphics,
