@@ -44,7 +44,7 @@ Partial Public Class CurvePrintForm
             SingleInfo = ""
 
             Try
-                Using fs As New StreamWriter(File.Open(TheFileName, FileMode.OpenOrCreate, FileAccess.Write))
+                Using fs As New StreamWriter(File.Open(TheFileName, FileMode.Create, FileAccess.Write))
                     fs.WriteLine("Graph: " & TempSingleInfo & MainForm.tabCurves.SelectedTab.Text)
                     fs.WriteLine("Date: " & TempSingleInfo & System.DateTime.Now.ToString("yyyy-MMM-dd"))
                     fs.WriteLine("Time: " & TempSingleInfo & System.DateTime.Now.ToString("h:mm tt"))
