@@ -198,6 +198,8 @@ Partial Public Class CurvePrintForm
         drawPen.Width = 1
 
         RenderCurves(e.Graphics, drawPen, 1)
+        drawPen.Dispose()
+        clrBox.Dispose()
 
         ' Get ready for next page.
         If Trim(_customPressures) <> "" Then
@@ -267,11 +269,11 @@ Partial Public Class CurvePrintForm
             If Strings.Right(reply, 1) <> ";" Then
                 reply = reply & ";"
             End If
-            ' Every character other than a digit, semicolon or space becomes a space, and all
-            ' spaces are then removed, so "1a0; 2 0;" becomes "10;20;".
+            ' Every character other than a digit, decimal point, minus sign, semicolon or space
+            ' becomes a space, and all spaces are then removed, so "1a0; 2 0;" becomes "10;20;".
             For index = 1 To Len(reply)
                 entry = Mid(reply, index, 1)
-                If InStr("0123456789; ", entry) = 0 Then
+                If InStr("0123456789.-; ", entry) = 0 Then
                     Mid(reply, index, 1) = " "
                 End If
             Next
@@ -279,6 +281,15 @@ Partial Public Class CurvePrintForm
                 index = InStr(reply, " ")
                 reply = Strings.Left(reply, index - 1) & Mid(reply, index + 1)
             Loop
+            Do Until InStr(reply, ";;") = 0
+                reply = Replace(reply, ";;", ";")
+            Loop
+            Do While Strings.Left(reply, 1) = ";"
+                reply = Mid(reply, 2)
+            Loop
+            If reply = "" Then
+                Exit Sub
+            End If
             _pendingVariant = VariantType.Empty
             _pendingVariant = Split(reply, Delimiter:=";", Compare:=vbTextCompare)
             sideName = ""
