@@ -138,6 +138,8 @@ Partial Public Class CurvePrintForm
                 WindowResizer.ResizeForm(Me, 0)
 
 
+                If _graphics IsNot Nothing Then _graphics.Dispose()
+                If _bitmap IsNot Nothing Then _bitmap.Dispose()
                 _bitmap = New Bitmap(pbCurves.Width, pbCurves.Height)
                 pbCurves.Image = _bitmap
 
@@ -162,6 +164,8 @@ Partial Public Class CurvePrintForm
 
                 WindowResizer.ResizeForm(Me, 0)
 
+                If _graphics IsNot Nothing Then _graphics.Dispose()
+                If _bitmap IsNot Nothing Then _bitmap.Dispose()
                 _bitmap = New Bitmap(pbCurves.Width, pbCurves.Height)
                 pbCurves.Image = _bitmap
 
