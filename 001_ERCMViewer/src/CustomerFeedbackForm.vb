@@ -44,10 +44,9 @@ Public Class CustomerFeedbackForm
       msg = msg & "%0d%0A"
 
       'Message
-      txtMessage.Text = txtMessage.Text.Replace(vbCr & vbLf, "%0d%0A")
-      ' Both replacements write back into txtMessage, so if opening the mail client fails the box
-      ' keeps the encoded text. Only CR LF pairs become line breaks.
-      txtMessage.Text = txtMessage.Text.Replace("""", "'")
+      txtMessage.Text = System.Uri.EscapeDataString(txtMessage.Text.Replace("""", "'"))
+      ' The encoded text is written back into txtMessage, so if opening the mail client fails the
+      ' box keeps it. Line breaks are carried as encoded CR and LF characters.
       msg = msg & txtMessage.Text
 
       'blank lines
