@@ -78,7 +78,7 @@ Public Class FlowMapForm
         End With
 
         'Set the X Axis Labels
-        YY = CSng(ucTargetFlow.Convert((maxX - minX) / 5, UnitTypeEnum.TypePressure, "psig", FlowUnit))
+        YY = CSng(ucTargetFlow.Convert(minX + (maxX - minX) / 5, UnitTypeEnum.TypePressure, "psig", FlowUnit) - ucTargetFlow.Convert(minX, UnitTypeEnum.TypePressure, "psig", FlowUnit))
         XX = CSng(ucTargetFlow.Convert(minX, UnitTypeEnum.TypePressure, "psig", FlowUnit))
         lblXAxis0.Text = Format(XX, "######0.00")
         lblXAxis1.Text = Format(XX + YY, "######0.00")
@@ -89,7 +89,7 @@ Public Class FlowMapForm
         lblXAxis5.Text = Format(XX, "######0.00")
 
         'Set the Y Axis Labels
-        YY = CSng(ucTargetFlow.Convert((maxY - minY) / 5, UnitTypeEnum.TypePressure, "psig", FlowUnit))
+        YY = CSng(ucTargetFlow.Convert(minY + (maxY - minY) / 5, UnitTypeEnum.TypePressure, "psig", FlowUnit) - ucTargetFlow.Convert(minY, UnitTypeEnum.TypePressure, "psig", FlowUnit))
         XX = CSng(ucTargetFlow.Convert(minY, UnitTypeEnum.TypePressure, "psig", FlowUnit))
         ' Y labels are filled top-down: lblYAxis0 holds maxY. This matches the maxY, minY order
         ' passed to ApplyPlotScale.
@@ -129,7 +129,9 @@ Public Class FlowMapForm
         plotBitmap = New Bitmap(pbGraph.Width, pbGraph.Height)
         pbGraph.Image = plotBitmap
         plotGraphics = Graphics.FromImage(plotBitmap)
-        DrawScaledGrid(pbGraph, plotGraphics, New Pen(Brushes.LightGray), 5, 5, 25, 25)
+        Using gridPen As New Pen(Brushes.LightGray)
+            DrawScaledGrid(pbGraph, plotGraphics, gridPen, 5, 5, 25, 25)
+        End Using
 
         'Default flow closeness of 2%
         flowRange = 0.02
@@ -186,7 +188,9 @@ Public Class FlowMapForm
         plotGraphics.Clear(Color.White)
         ' Clears any transform left on plotGraphics so the grid is drawn in pixel units.
         plotGraphics.ResetTransform()
-        DrawScaledGrid(pbGraph, plotGraphics, New Pen(Brushes.LightGray), 5, 5, 25, 25)
+        Using gridPen As New Pen(Brushes.LightGray)
+            DrawScaledGrid(pbGraph, plotGraphics, gridPen, 5, 5, 25, 25)
+        End Using
         pbGraph.Refresh()
         ToolTip1.SetToolTip(pbGraph, "")
         If Label0.Visible Then
@@ -321,7 +325,7 @@ Public Class FlowMapForm
                                 If Kernel.ACI_OneVLineYFlow(LS) > LimitedFlow Then
                                     LimitedFlow = Kernel.ACI_OneVLineYFlow(LS)
                                 End If
-                                If Kernel.ACI_OneVLineYFlow(LS) > TempFlow Then
+                                If Kernel.ACI_OneVLineYFlow(LS) < TempFlow Then
                                     TempFlow = Kernel.ACI_OneVLineYFlow(LS)
                                 End If
                             End If
@@ -470,6 +474,8 @@ Public Class FlowMapForm
         'If the target flow is specified and it is not above 0 then warn them
         If targetFlow <= 0 And cntrl Then
             MsgB.Display(LocalizedText.GetString("sNegativeTargetFlow"), MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+            MyOutlinePen.Dispose()
+            MyFillBrush.Dispose()
             Exit Sub
         End If
         ' DoEvents runs during the loop. Disabling these controls keeps their clicks from starting
@@ -478,12 +484,17 @@ Public Class FlowMapForm
         cmdCopy.Enabled = False
         cmdGenerate.Enabled = False
         cmbResolution.Enabled = False
+        cmbPlotType.Enabled = False
+        cmbFlowCloseness.Enabled = False
         ucTargetFlow.Enabled = False
         stopPlot = False
 
         'Clear the drawing area
         plotGraphics.Clear(Color.White)
-        DrawScaledGrid(pbGraph, plotGraphics, New Pen(Brushes.LightGray), 5, 5, 25, 25)
+        plotGraphics.ResetTransform()
+        Using gridPen As New Pen(Brushes.LightGray)
+            DrawScaledGrid(pbGraph, plotGraphics, gridPen, 5, 5, 25, 25)
+        End Using
         pbGraph.Refresh()
 
         'Set up the scaling parameters for an essentially direct plot point evaluating function
@@ -558,6 +569,10 @@ Public Class FlowMapForm
         cmdCopy.Enabled = True
         ucTargetFlow.Enabled = True
         cmbResolution.Enabled = True
+        cmbPlotType.Enabled = True
+        cmbFlowCloseness.Enabled = True
+        MyOutlinePen.Dispose()
+        MyFillBrush.Dispose()
 
         'Redraw the picture box
         pbGraph.Refresh()
