@@ -81,6 +81,7 @@ Public Class FormResizer
         End If
 
         For controlIndex As Integer = 0 To parent.Controls.Count - 1
+            If parent.Controls(controlIndex) Is _snapshot Then Continue For
             controlType = parent.Controls(controlIndex).GetType
 
             'First resize the controls itself
@@ -136,6 +137,7 @@ Public Class FormResizer
         Static isBusy As Boolean = False
         ' A value of -1 means no window state has been recorded yet.
         Static lastState As Integer = -1
+        Dim stateChanged As Boolean = False
 
         If _form.Visible AndAlso isBusy = False Then
             If _form.WindowState = FormWindowState.Minimized Then
@@ -156,6 +158,7 @@ Public Class FormResizer
                     _snapshot.Visible = True
                     _snapshot.BringToFront()
                 End If
+                stateChanged = (_form.WindowState = FormWindowState.Maximized OrElse lastState = FormWindowState.Maximized)
                 lastState = _form.WindowState
             End If
             isBusy = True
@@ -164,6 +167,7 @@ Public Class FormResizer
             ' This lets the snapshot repaint before the slow scaling pass runs.
             Application.DoEvents()
             ScaleForm(_form)
+            If stateChanged Then Form_ResizeEnd(_form, EventArgs.Empty)
             isBusy = False
         End If
 
@@ -175,7 +179,9 @@ Public Class FormResizer
             ' finished layout.
             ScaleForm(_form)
 
+            Dim oldImage As Image = _snapshot.BackgroundImage
             _snapshot.BackgroundImage = Nothing
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             _snapshot.Visible = False
 
             Application.DoEvents()
@@ -209,6 +215,7 @@ Public Class FormResizer
                          0, _
                          0, _
                          capture.Size)
+        g.Dispose()
         Return capture
 
     End Function
