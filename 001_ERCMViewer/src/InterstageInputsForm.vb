@@ -216,6 +216,7 @@ Public Class InterstageInputsForm
         ' is never set.
         pageImage = PlotHelpers.CaptureControl(Me)
         e.Graphics.DrawImage(pageImage, 0, 0)
+        pageImage.Dispose()
     End Sub
 
     Private Sub InterstageInputsForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
