@@ -3,6 +3,9 @@ Imports UnitConversion
 Partial Public Class LoadStepForm
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly _gridRegularFont As New Font("Tahoma", 9, FontStyle.Regular)
+    Private Shared ReadOnly _gridBoldFont As New Font("Tahoma", 9, FontStyle.Bold)
+
     Private Sub ConfigureGridColumns()
         With DataGridView1
             .Columns(1).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -81,6 +84,7 @@ Partial Public Class LoadStepForm
         End If
         'logic to update all pressure fields to match the pressure units
         Me.StageSuctionPressure1.DisplayUnit = _pressureUnit
+        Me.ucStgPd1.DisplayUnit = _pressureUnit
         Me.ucStgPd2.DisplayUnit = _pressureUnit
         Me.ucStgPd3.DisplayUnit = _pressureUnit
         Me.ucStgPd4.DisplayUnit = _pressureUnit
@@ -118,7 +122,7 @@ Partial Public Class LoadStepForm
                 ' Rows are reused across refreshes, so the font, back color and fore color are set
                 ' on every pass. Otherwise a step that was current or in error would keep its old
                 ' styling.
-                .Item(0, j).Style.Font = New Font("Tahoma", 9, FontStyle.Regular)
+                .Item(0, j).Style.Font = _gridRegularFont
                 ' The checks run in order, so a step that is both NSD and NSU, or also the current
                 ' step, is shown only as NSD.
                 If loadStep = PlotHelpers.Kernel.NextLoadStepDown Then
@@ -132,7 +136,7 @@ Partial Public Class LoadStepForm
                 ElseIf loadStep = PlotHelpers.Kernel.CurrentLoadStep Then
                     'current load step
                     .Item(0, j).Value = "CurrLS"
-                    .Item(0, j).Style.Font = New Font("Tahoma", 9, FontStyle.Bold)
+                    .Item(0, j).Style.Font = _gridBoldFont
                     .Rows(j).DefaultCellStyle.BackColor = Color.PaleGreen
                 Else
                     .Item(0, j).Value = ""
