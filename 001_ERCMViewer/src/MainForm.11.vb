@@ -548,7 +548,7 @@ Partial Public Class MainForm
                                 Case Else
                                     gridThrows(7, row).Style.ForeColor = Color.Black
                                     gridThrows(7, row).Value() = "N/A"
-                                    gridThrows(6, row).Value() = "N/A"
+                                    gridThrows(8, row).Value() = "N/A"
                             End Select
 
                         End If
