@@ -393,7 +393,7 @@ Partial Public Class MainForm
         If PlotHelpers.YAxisTitle <> "" Then
             PlotHelpers.YAxisTitle = PlotHelpers.Kernel.ACI_SafeDir(PlotHelpers.YAxisTitle, 0)
             Try
-                Using binWriter As New System.IO.BinaryWriter(File.Open(PlotHelpers.YAxisTitle, FileMode.OpenOrCreate, FileAccess.Write))
+                Using binWriter As New System.IO.BinaryWriter(File.Open(PlotHelpers.YAxisTitle, FileMode.Create, FileAccess.Write))
                     For iFileNumToSave = 0 To lstLoadSteps.Items.Count - 1
                         binWriter.Write(lstLoadSteps.GetItemChecked(iFileNumToSave))
                     Next
