@@ -97,7 +97,7 @@ Partial Public Class MainForm
             ' visibility.
             For i = 0 To 8
                 temp = front(i)
-                Trim(temp)
+                temp = Trim(temp)
 
                 If temp <> "" Then
                     valid = valid + 1
@@ -133,6 +133,7 @@ Partial Public Class MainForm
                 End If
             Next i
         End If
+        key.Close()
     End Sub
 
     Private Sub LoadRecentFiles()
@@ -150,7 +151,7 @@ Partial Public Class MainForm
             ' visibility.
             For i = 0 To 8
                 temp = front(i)
-                Trim(temp)
+                temp = Trim(temp)
 
                 If temp <> "" Then
                     valid = valid + 1
@@ -186,6 +187,7 @@ Partial Public Class MainForm
                 End If
             Next i
         End If
+        key.Close()
     End Sub
 
     Private Sub SaveRecentFiles()
