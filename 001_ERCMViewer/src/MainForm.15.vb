@@ -15,7 +15,7 @@ Partial Public Class MainForm
 
         _isSyncingSelection = True
 
-        If lstLSDisplay.Visible = True Then
+        If lstLSDisplay.Visible = True AndAlso lstLoadSteps.SelectedIndex >= 0 Then
             For i = 0 To lstLSDisplay.Items.Count - 1
                 If lstLSDisplay.Items(i).ToString = lstLoadSteps.Items(lstLoadSteps.SelectedIndex).ToString Then
                     lstLSDisplay.SelectedIndex = i
@@ -367,7 +367,6 @@ Partial Public Class MainForm
     Private Sub ToggleMonitoring()
         'Will con the user to hook up/or disconnect from active monitoring
         Dim msgbox As New ACI_Message_Box.ACIMsgBox
-        Dim GetOPCSevers As New ConversionForm
 
 
         ' When monitoring is already active this only shows a message. Nothing is disconnected
@@ -384,7 +383,9 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
-        GetOPCSevers.ShowDialog(Me)
+        Using GetOPCSevers As New ConversionForm
+            GetOPCSevers.ShowDialog(Me)
+        End Using
 
         ' HasData is consumed here: settings are applied once and the flag is reset, so a later
         ' dialog does not apply them again.
