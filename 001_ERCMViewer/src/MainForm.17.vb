@@ -417,7 +417,8 @@ Partial Public Class MainForm
                     _suppressDeviceUpdate = True
                     For thisVVPIdx = 0 To 9 ' VVPs
                         perfVarUnit = CType(FindControlByName(TabPage9, "ucPerfVarDevice" & (thisVVPIdx + 1)), UnitConversion.UnitConvert)
-                        If perfVarUnit.Tag.ToString = "0" Then
+                        lockPerfVarBtn = CType(FindControlByName(TabPage9, "chkLockPerfVarDevice" & (thisVVPIdx + 1)), CheckBox)
+                        If (perfVarUnit.Tag.ToString = "0") AndAlso Not lockPerfVarBtn.Checked Then
                             perfVarUnit.ReturnValue = vvp_Max * 100
                         End If
                     Next thisVVPIdx
@@ -446,7 +447,8 @@ Partial Public Class MainForm
                 _suppressDeviceUpdate = True
                 For thisVVPIdx = 0 To 9 ' VVPs
                     perfVarUnit = CType(FindControlByName(TabPage9, "ucPerfVarDevice" & (thisVVPIdx + 1)), UnitConversion.UnitConvert)
-                    If perfVarUnit.Tag.ToString = "0" Then
+                    lockPerfVarBtn = CType(FindControlByName(TabPage9, "chkLockPerfVarDevice" & (thisVVPIdx + 1)), CheckBox)
+                    If (perfVarUnit.Tag.ToString = "0") AndAlso Not lockPerfVarBtn.Checked Then
                         ' Example: 0.37 becomes 37 %, which is then converted into
                         ' PlotHelpers.PressureUnit for display.
                         perfVarUnit.ReturnValue = CSng(perfVarUnit.Convert(vvp_Min * 100, UnitConversion.UnitTypeEnum.TypeStroke, "%", PlotHelpers.PressureUnit))
