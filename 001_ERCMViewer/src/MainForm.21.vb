@@ -71,6 +71,7 @@ Partial Class MainForm
     Private Sub OnSettingsDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuCompressionRatios.Click
         Dim dlg As New SettingsDialog2
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         ' HasData is treated as a one-shot signal from the modal dialog: it is consumed and reset
         ' here, so the next dialog starts from False.
         If PlotHelpers.HasData = True Then
@@ -94,6 +95,7 @@ Partial Class MainForm
         Else
             Dim dlg As New StagesDialog
             dlg.ShowDialog(Me)
+            dlg.Dispose()
             If PlotHelpers.HasData = True Then
                 ApplyUnitSettings()
                 PlotHelpers.HasData = False
@@ -106,6 +108,7 @@ Partial Class MainForm
     Private Sub OnCompressorDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuRodLoads.Click
         Dim dlg As New CompressorDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -117,6 +120,7 @@ Partial Class MainForm
     Private Sub OnValveDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuPinReversals.Click
         Dim dlg As New ValveDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -128,6 +132,7 @@ Partial Class MainForm
     Private Sub OnCylinderDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuPulsationEffects.Click
         Dim dlg As New CylinderDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -139,6 +144,7 @@ Partial Class MainForm
     Private Sub OnPistonDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuLoadFlowAdjMap.Click
         Dim dlg As New PistonDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -150,6 +156,7 @@ Partial Class MainForm
     Private Sub OnRodDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuLSCurves.Click
         Dim dlg As New RodDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -161,6 +168,7 @@ Partial Class MainForm
     Private Sub OnBearingDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuLSSafety.Click
         Dim dlg As New BearingDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -172,6 +180,7 @@ Partial Class MainForm
     Private Sub OnFlowDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuUnitRunnability.Click
         Dim dlg As New FlowDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -183,6 +192,7 @@ Partial Class MainForm
     Private Sub OnPointDialogClick(sender As System.Object, e As System.EventArgs) Handles mnuUnitOpRobust.Click
         Dim dlg As New PointDialog
         dlg.ShowDialog(Me)
+        dlg.Dispose()
         If PlotHelpers.HasData = True Then
             ApplyUnitSettings()
             PlotHelpers.HasData = False
@@ -427,12 +437,12 @@ Partial Class MainForm
                             ' Tabs 0 and 1 use condition 0, and tabs 2 and 3 use condition 1. A
                             ' previous value of 4 (the suction/discharge tab) recalculates both.
                             If tabCurves.SelectedIndex < 2 Or DoTheseCurvesExistAlready = 4 Then
-                                If Not _isSyncingSelection Then ucOptCond0.ReturnValue = dum
+                                ucOptCond0.ReturnValue = dum
                                 ucOptCond0.Tag = "*"
                                 RecalculateLoadStep(ucOptCond0)
                             End If
                             If tabCurves.SelectedIndex >= 2 Or DoTheseCurvesExistAlready = 4 Then
-                                If Not _isSyncingSelection Then ucOptCond1.ReturnValue = dum2
+                                ucOptCond1.ReturnValue = dum2
                                 ucOptCond1.Tag = "*"
                                 RecalculateLoadStep(ucOptCond1)
                             End If
