@@ -18,6 +18,7 @@ Partial Public Class MainForm
 		If Me._isLoading Then Exit Sub
 		Dim dlg As New ConditionsDialog
 		dlg.ShowDialog(Me)
+		dlg.Dispose()
 		' Runs after the dialog closes, whatever the dialog result.
 		Me.MarkVisibleOperatingConditions()
 	End Sub
@@ -42,6 +43,7 @@ Partial Public Class MainForm
 
 		If Me._isLoading Then Exit Sub
 		dlg.ShowDialog(Me)
+		dlg.Dispose()
 
 		Dim valueMin, valueMax As Single
 		With PlotHelpers.Kernel
@@ -80,8 +82,8 @@ Partial Public Class MainForm
 		'vary all the user data fields
 		Dim curveIndex As Integer
 
-		If Me.tabPointPerf.SelectedIndex = 1 And Me.timerDemo.Interval < 2000 Then
-			Me.timerDemo.Interval = 2000
+		If Me.tabPointPerf.SelectedIndex = 1 Then
+			If Me.timerDemo.Interval < 2000 Then Me.timerDemo.Interval = 2000
 		ElseIf Me.timerDemo.Interval <> 500 Then
 			Me.timerDemo.Interval = 500
 		End If
@@ -192,6 +194,7 @@ Partial Public Class MainForm
 
 		Dim frmDlg As New MiscUnitInfoForm
 		frmDlg.ShowDialog(Me)
+		frmDlg.Dispose()
 	End Sub
 
 	Private Sub ShowGasAnalysis(ByVal sender As Object, ByVal e As EventArgs) Handles mnuShowGasAnalysis.Click
@@ -332,6 +335,7 @@ Partial Public Class MainForm
 	Private Sub OpenSettingsDialog2(ByVal sender As Object, ByVal e As EventArgs) Handles mnuManualStageData.Click
 		Dim dlg As New InterstageInputsForm
 		dlg.ShowDialog(Me)
+		dlg.Dispose()
 		Me.MarkVisibleOperatingConditions()
 	End Sub
 
