@@ -549,8 +549,10 @@ Partial Public Class MainForm
 
         'Replace the logo
         position = report.IndexOf("[ACILOGO]", 0)
-        report = report.Remove(position, "[ACILOGO]".Length)
-        report = report.Insert(position, OutputText)
+        If position <> -1 Then
+            report = report.Remove(position, "[ACILOGO]".Length)
+            report = report.Insert(position, OutputText)
+        End If
 
         Try
             ' Only the conversion and the file write are inside the handler.
