@@ -23,8 +23,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ShowHelpDialog(sender As Object, e As EventArgs) Handles mnuVVPHints.Click
-        Dim tmpForm As New VvcpHelpForm
-        tmpForm.ShowDialog(Me)
+        Using tmpForm As New VvcpHelpForm
+            tmpForm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub FocusNextControl(sender As Object)
@@ -284,8 +285,6 @@ Partial Public Class MainForm
     Private Sub OnPanMouseMove(sender As Object, e As MouseEventArgs) Handles pbUnitDiagram.MouseMove
         Static _lastPanX As Integer = 0
         Static _lastPanY As Integer = 0
-        Static _callCount As Integer = 0
-        Static _lastScrollY As Integer = 0
 
         If _isPanning Then
 
@@ -299,15 +298,12 @@ Partial Public Class MainForm
                 Else
                     XMulFactor = 1
                 End If
-                ' Dragging left scrolls left. The position is built from the value stored after
-                ' the last step, not from the mouse offset.
-                pnlUnitDiag.AutoScrollPosition = New Point(_callCount +
+                ' Dragging left scrolls left. The position is built from the current scroll
+                ' value, not from the mouse offset.
+                pnlUnitDiag.AutoScrollPosition = New Point(pnlUnitDiag.HorizontalScroll.Value +
                                                     0.01 *
                                                     pnlUnitDiag.HorizontalScroll.Maximum * XMulFactor, pnlUnitDiag.VerticalScroll.Value
                                                     )
-                ' Read back from the scrollbar, because the panel clamps the requested position to
-                ' its scroll range.
-                _callCount = pnlUnitDiag.HorizontalScroll.Value
                 _lastPanX = e.X
 
             End If
@@ -320,11 +316,9 @@ Partial Public Class MainForm
                 Else
                     YMulFactor = -1
                 End If
-                pnlUnitDiag.AutoScrollPosition = New Point(pnlUnitDiag.HorizontalScroll.Value, _lastScrollY +
+                pnlUnitDiag.AutoScrollPosition = New Point(pnlUnitDiag.HorizontalScroll.Value, pnlUnitDiag.VerticalScroll.Value +
                                                     0.01 *
                                                     pnlUnitDiag.VerticalScroll.Maximum * YMulFactor)
-                ' Stores the clamped value, as for the horizontal axis.
-                _lastScrollY = pnlUnitDiag.VerticalScroll.Value
                 _lastPanY = e.Y
 
             End If
