@@ -41,7 +41,7 @@ Partial Public Class MainForm
 
             sTemp = Format(ucFlow.Convert(.RangeInfo(1, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
             sSearchString = "[PSMAX]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -49,7 +49,7 @@ Partial Public Class MainForm
 
             sTemp = Format(ucFlow.Convert(.RangeInfo(1, 3), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
             sSearchString = "[PDMIN]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -57,7 +57,7 @@ Partial Public Class MainForm
 
             sTemp = Format(ucFlow.Convert(.RangeInfo(1, 4), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
             sSearchString = "[PDMAX]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -65,7 +65,7 @@ Partial Public Class MainForm
 
             sTemp = Format(.RangeInfo(1, 5), "#####0.00")
             sSearchString = "[SMIN]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -73,7 +73,7 @@ Partial Public Class MainForm
 
             sTemp = Format(.RangeInfo(1, 6), "#####0.00")
             sSearchString = "[SMAX]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -82,7 +82,7 @@ Partial Public Class MainForm
             ' Stored as a fraction and printed as a percentage, so 0.85 becomes "85.00".
             sTemp = Format(.RangeInfo(1, 7) * 100, "#####0.00")
             sSearchString = "[TORMIN]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -90,7 +90,7 @@ Partial Public Class MainForm
 
             sTemp = Format(.RangeInfo(1, 8) * 100, "#####0.00")
             sSearchString = "[TORMAX]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -113,7 +113,7 @@ Partial Public Class MainForm
             If .ACI_EngineDataMaxRPM > 0 Then sTemp = Format(.ACI_EngineDataMaxRPM, "######0") _
             Else sTemp = Format(.ACI_FrameRatedSpeed, "######0")
             sSearchString = "[RATSPEED]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -121,7 +121,7 @@ Partial Public Class MainForm
 
             sTemp = Format(ucFlow.Convert(.Auxload, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit), "#####0.00")
             sSearchString = "[AUXLOAD]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -133,14 +133,14 @@ Partial Public Class MainForm
                 If i > .NumberOfStages Then
                     sTemp = ""
                     sSearchString = "[TS" + CStr(i) + "MIN]"
-                    iPos = vBuffer.IndexOf(sSearchString, iPos)
+                    iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                     If iPos > 0 Then
                         vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                         vBuffer = vBuffer.Insert(iPos, sTemp)
                     End If
                     sTemp = ""
                     sSearchString = "[TS" + CStr(i) + "MAX]"
-                    iPos = vBuffer.IndexOf(sSearchString, iPos)
+                    iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                     If iPos > 0 Then
                         vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                         vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -148,7 +148,7 @@ Partial Public Class MainForm
 
                     sTemp = ""
                     sSearchString = "[TD" + CStr(i) + "MAX]"
-                    iPos = vBuffer.IndexOf(sSearchString, iPos)
+                    iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                     If iPos > 0 Then
                         vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                         vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -156,7 +156,7 @@ Partial Public Class MainForm
                 Else
                     sTemp = Format(ucFlow.Convert(.RangeInfo(i, 11), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", PlotHelpers.TemperatureLabel), "#####0.00")
                     sSearchString = "[TS" + CStr(i) + "MIN]"
-                    iPos = vBuffer.IndexOf(sSearchString, iPos)
+                    iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                     If iPos > 0 Then
                         vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                         vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -164,7 +164,7 @@ Partial Public Class MainForm
 
                     sTemp = Format(ucFlow.Convert(.RangeInfo(i, 12), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", PlotHelpers.TemperatureLabel), "#####0.00")
                     sSearchString = "[TS" + CStr(i) + "MAX]"
-                    iPos = vBuffer.IndexOf(sSearchString, iPos)
+                    iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                     If iPos > 0 Then
                         vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                         vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -180,7 +180,7 @@ Partial Public Class MainForm
                     Next
                     sTemp = Format(ucFlow.Convert(CSng(dMyBestCase), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", PlotHelpers.TemperatureLabel), "#####0.00")
                     sSearchString = "[TD" + CStr(i) + "MAX]"
-                    iPos = vBuffer.IndexOf(sSearchString, iPos)
+                    iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                     If iPos > 0 Then
                         vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                         vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -194,7 +194,7 @@ Partial Public Class MainForm
             For i = 1 To 5
                 sTemp = Format(.ACI_AsUsedRPMContraintsSpeed(i, 0), "#####0")
                 sSearchString = "[MINS" + CStr(i) + "]"
-                iPos = vBuffer.IndexOf(sSearchString, iPos)
+                iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                 If iPos > 0 Then
                     vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                     vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -202,7 +202,7 @@ Partial Public Class MainForm
 
                 sTemp = Format(.ACI_AsUsedRPMContraintsSpeed(i, 1), "#####0")
                 sSearchString = "[MAXS" + CStr(i) + "]"
-                iPos = vBuffer.IndexOf(sSearchString, iPos)
+                iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                 If iPos > 0 Then
                     vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                     vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -211,7 +211,7 @@ Partial Public Class MainForm
                 ' The load step text is inserted as it is, without formatting.
                 sTemp = .ACI_AsUsedRPMContraintsLS(i)
                 sSearchString = "[EFFLS" + CStr(i) + "]"
-                iPos = vBuffer.IndexOf(sSearchString, iPos)
+                iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
                 If iPos > 0 Then
                     vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                     vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -220,7 +220,7 @@ Partial Public Class MainForm
 
             sTemp = Format(.ACI_AbsMinRatio, "#####0.00")
             sSearchString = "[MINSRAT]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -228,7 +228,7 @@ Partial Public Class MainForm
 
             sTemp = Format(.ACI_AbsMaxRatio, "#####0.00")
             sSearchString = "[MAXSRAT]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -254,7 +254,7 @@ Partial Public Class MainForm
             ' is used for [ATMPRESS], [PB] and the [uABSPRES] label.
             sTemp = Format(ucFlow.Convert(.StageInfo(1, 134), UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", sTempPress), "#####0.00")
             sSearchString = "[MAXPDIFF]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -263,7 +263,7 @@ Partial Public Class MainForm
             ' ***FILL IN the Min Load for ABS min speed ***
             sTemp = Format(ucFlow.Convert(.ACI_AbsMinLoadHP, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit), "#####0.00")
             sSearchString = "[ABSMINPWR]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -273,7 +273,7 @@ Partial Public Class MainForm
             ' *** LOAD STEP Tool tip info, PS Change, LS basis, FLOW INCR ***
             sTemp = ToolTip1.GetToolTip(Me.lblMinLoadFlowInc)
             sSearchString = "[MINLC]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -281,14 +281,14 @@ Partial Public Class MainForm
 
             sTemp = ToolTip1.GetToolTip(Me.lblMaxLoadChng)
             sSearchString = "[MAXLC]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
             End If
             sTemp = ToolTip1.GetToolTip(Me.lblNextLSBasis)
             sSearchString = "[LSSEL]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -297,7 +297,7 @@ Partial Public Class MainForm
             ' *** Elevation *** 
             sTemp = Format(.Elevation, "#####0.00")
             sSearchString = "[ELEV]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -306,7 +306,7 @@ Partial Public Class MainForm
             ' *** ATM Press *** 
             sTemp = Format(ucFlow.Convert(.AtmPress, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", sTempPress), "#####0.00")
             sSearchString = "[ATMPRESS]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -315,7 +315,7 @@ Partial Public Class MainForm
             ' *** PB/TB *** 
             sTemp = Format(ucFlow.Convert(.ACI_FrameBasePressAbsForFlow, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", sTempPress), "#####0.00")
             sSearchString = "[PB]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -323,7 +323,7 @@ Partial Public Class MainForm
 
             sTemp = Format(ucFlow.Convert(.ACI_FrameBaseTempRForFlow, UnitConversion.UnitTypeEnum.TypeTemperature, "deg R", PlotHelpers.TemperatureLabel), "#####0.00")
             sSearchString = "[TB]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -367,7 +367,7 @@ Partial Public Class MainForm
             Next
 
             sSearchString = "[AMBDERATEMSG]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
@@ -385,7 +385,7 @@ Partial Public Class MainForm
             Next
 
             sSearchString = "[SSMSG]"
-            iPos = vBuffer.IndexOf(sSearchString, iPos)
+            iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
                 vBuffer = vBuffer.Remove(iPos, sSearchString.Length)
                 vBuffer = vBuffer.Insert(iPos, sTemp)
