@@ -142,7 +142,7 @@ Partial Public Class MainForm
                     tempLSName = lstLoadSteps.Items(i - 1).ToString
                     If tempLSName.Contains("[" & i & "]") Then
                         tempLSName = tempLSName.Replace("[" & i & "]", "")
-                        tempLSName.Trim()
+                        tempLSName = tempLSName.Trim()
                     End If
                     lstLSDisplay.Items.Add(tempLSName) '3.12
                     ' Both lists are filled in the same order, so an index in one matches the
@@ -332,40 +332,66 @@ Partial Public Class MainForm
         Dim ds As New DataSet
         Dim sSQL As String
         _database = New SQLiteConnection("Data Source=" & PlotHelpers.TemperatureUnit & "AdsDb.db;Version=3;")  '3.23
-        _database.SetPassword(BuildPasswordFromEncodedText())
-        _database.Open()
-        sSQL = "SELECT * FROM Ads ORDER BY ID Asc"
-        Dim da As New SQLiteDataAdapter(sSQL, _database)
-        da.Fill(ds)
-        ' Values below 100 are 1-based row positions in Ads ordered by ID. Values of 100 or more
-        ' encode a FreeAds ID.
-        If _binCounts(nAdCounter3) < 100 Then
-            Dim sExp As String = CStr(ds.Tables(0).Rows(_binCounts(nAdCounter3) - 1).Item("ExpirationDate"))
-            ' ExpirationDate is read by fixed positions as MM?DD?YYYY, so any other layout fails
-            ' here.
-            Dim nMonth As Integer = CInt(sExp.Substring(0, 2))
-            Dim nDay As Integer = CInt(sExp.Substring(3, 2))
-            Dim nYear As Integer = CInt(sExp.Substring(6, 4))
-            Dim dateExp = New Date(nYear, nMonth, nDay)
-            If Date.Compare(Date.Now(), dateExp) < 0 Then
-                Dim myImage() As Byte
-                Dim myBitmap As Bitmap
-                myImage = DirectCast(ds.Tables(0).Rows(_binCounts(nAdCounter3) - 1).Item("Img"), Byte())
-                Using ms As New IO.MemoryStream(myImage)
-                    myBitmap = New Bitmap(ms)
-                End Using
-                AdsPictureBox.BackgroundImage = myBitmap
-                ' The Tag carries the ad link that OpenAdWindow passes to the details form.
-                AdsPictureBox.Tag = ds.Tables(0).Rows(_binCounts(nAdCounter3) - 1).Item("Link")
+        Try
+            _database.SetPassword(BuildPasswordFromEncodedText())
+            _database.Open()
+            sSQL = "SELECT * FROM Ads ORDER BY ID Asc"
+            Dim da As New SQLiteDataAdapter(sSQL, _database)
+            da.Fill(ds)
+            ' Values below 100 are 1-based row positions in Ads ordered by ID. Values of 100 or more
+            ' encode a FreeAds ID.
+            If _binCounts(nAdCounter3) < 100 Then
+                Dim sExp As String = CStr(ds.Tables(0).Rows(_binCounts(nAdCounter3) - 1).Item("ExpirationDate"))
+                ' ExpirationDate is read by fixed positions as MM?DD?YYYY, so any other layout fails
+                ' here.
+                Dim nMonth As Integer = CInt(sExp.Substring(0, 2))
+                Dim nDay As Integer = CInt(sExp.Substring(3, 2))
+                Dim nYear As Integer = CInt(sExp.Substring(6, 4))
+                Dim dateExp = New Date(nYear, nMonth, nDay)
+                If Date.Compare(Date.Now(), dateExp) < 0 Then
+                    Dim myImage() As Byte
+                    Dim myBitmap As Bitmap
+                    myImage = DirectCast(ds.Tables(0).Rows(_binCounts(nAdCounter3) - 1).Item("Img"), Byte())
+                    Using ms As New IO.MemoryStream(myImage)
+                        myBitmap = New Bitmap(ms)
+                    End Using
+                    AdsPictureBox.BackgroundImage = myBitmap
+                    ' The Tag carries the ad link that OpenAdWindow passes to the details form.
+                    AdsPictureBox.Tag = ds.Tables(0).Rows(_binCounts(nAdCounter3) - 1).Item("Link")
+                Else
+                    ' An expired paid ad is replaced by the FreeAds row whose ID equals the same
+                    ' counter value.
+                    Dim nTemp As Integer = _binCounts(nAdCounter3)
+                    sSQL = "SELECT * FROM FreeAds WHERE ID = @id"
+                    Dim da2 As New SQLiteDataAdapter(sSQL, _database)
+                    da2.SelectCommand.Parameters.AddWithValue("@id", nTemp)
+                    ds.Tables.Clear()
+                    If da2.Fill(ds) < 1 Then
+                        _database.Close()
+                        Exit Sub
+                    End If
+                    Dim myImage() As Byte
+                    Dim myBitmap As Bitmap
+                    myImage = DirectCast(ds.Tables(0).Rows(0).Item("Img"), Byte())
+                    Using ms As New IO.MemoryStream(myImage)
+                        myBitmap = New Bitmap(ms)
+                    End Using
+                    AdsPictureBox.BackgroundImage = myBitmap
+                    AdsPictureBox.Tag = ds.Tables(0).Rows(0).Item("Link")
+                End If
             Else
-                ' An expired paid ad is replaced by the FreeAds row whose ID equals the same
-                ' counter value.
-                Dim nTemp As Integer = _binCounts(nAdCounter3)
+                Dim nTemp As Integer
+                ' CInt rounds half to even, so 300 gives ID 3 and 250 gives ID 2.
+                nTemp = CInt(_binCounts(nAdCounter3) / 100)
                 sSQL = "SELECT * FROM FreeAds WHERE ID = @id"
                 Dim da2 As New SQLiteDataAdapter(sSQL, _database)
                 da2.SelectCommand.Parameters.AddWithValue("@id", nTemp)
                 ds.Tables.Clear()
-                da2.Fill(ds)
+                ' When no FreeAds row matches, the current picture and link stay as they are.
+                If da2.Fill(ds) < 1 Then
+                    _database.Close()
+                    Exit Sub
+                End If
                 Dim myImage() As Byte
                 Dim myBitmap As Bitmap
                 myImage = DirectCast(ds.Tables(0).Rows(0).Item("Img"), Byte())
@@ -375,29 +401,9 @@ Partial Public Class MainForm
                 AdsPictureBox.BackgroundImage = myBitmap
                 AdsPictureBox.Tag = ds.Tables(0).Rows(0).Item("Link")
             End If
-        Else
-            Dim nTemp As Integer
-            ' CInt rounds half to even, so 300 gives ID 3 and 250 gives ID 2.
-            nTemp = CInt(_binCounts(nAdCounter3) / 100)
-            sSQL = "SELECT * FROM FreeAds WHERE ID = @id"
-            Dim da2 As New SQLiteDataAdapter(sSQL, _database)
-            da2.SelectCommand.Parameters.AddWithValue("@id", nTemp)
-            ds.Tables.Clear()
-            ' When no FreeAds row matches, the current picture and link stay as they are.
-            If da2.Fill(ds) < 1 Then
-                _database.Close()
-                Exit Sub
-            End If
-            Dim myImage() As Byte
-            Dim myBitmap As Bitmap
-            myImage = DirectCast(ds.Tables(0).Rows(0).Item("Img"), Byte())
-            Using ms As New IO.MemoryStream(myImage)
-                myBitmap = New Bitmap(ms)
-            End Using
-            AdsPictureBox.BackgroundImage = myBitmap
-            AdsPictureBox.Tag = ds.Tables(0).Rows(0).Item("Link")
-        End If
-        _database.Close()
+        Finally
+            _database.Close()
+        End Try
     End Sub
 
     Private Sub GoToPreviousAd(sender As System.Object, e As System.EventArgs) Handles cmdPrevAd.Click
@@ -435,7 +441,7 @@ Partial Public Class MainForm
 
         ' MouseLeave also fires when moving onto the overlaid buttons. The panel is hidden only
         ' when the cursor is outside the picture box area.
-        ptScreenRect = AdsPictureBox.Location
+        ptScreenRect = Point.Empty
         mousePos = AdsPictureBox.PointToClient(Cursor.Position)
         If mousePos.X >= (AdsPictureBox.Width) Or (mousePos.X <= ptScreenRect.X) Then
             pnlAdButtons.Visible = False
