@@ -217,6 +217,7 @@ Partial Public Class MainForm
         VolumeUnit = unitsKey.GetValue("ForceUnits", "lbf")
         SpeedUnit = unitsKey.GetValue("FuelrateUnits", "scf/hr")
         LengthUnit = unitsKey.GetValue("LengthUnits", "in")
+        unitsKey.Close()
 
         'Optimization Condition Pressures
         ucOptCond0.QuickSet(0.0F, UnitTypeEnum.TypePressure, FlowUnit, "psig", "#####0.00", Color.PeachPuff)
