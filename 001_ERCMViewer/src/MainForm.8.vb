@@ -153,6 +153,7 @@ Partial Public Class MainForm
             Dim PDropMax As Double
             Dim ClrMin As Double
             Dim ClrMax As Double
+            Dim PDropValues(8) As Double
 
             Using Reader As New StreamReader(File.Open(strSupportFile, FileMode.Open, FileAccess.Read, FileShare.Read))
 
@@ -204,6 +205,7 @@ Partial Public Class MainForm
                     For i = 1 To 8
                         ValueString = Reader.ReadLine  ':  27.50    28.00    29.75    34.50    37.50    44.25    44.25    44.00
                         Value = Convert.ToDouble(ValueString)
+                        PDropValues(CInt(i)) = Value
                         ' Drops are stored as the square root of their magnitude, so 44.25 becomes
                         ' about 6.65.
                         ercmK.ACI_SetKnownPressureDropsPDrops(1, tline, si, Math.Sqrt(Math.Abs(Value)))
@@ -216,7 +218,7 @@ Partial Public Class MainForm
                     si = 1
 
                     For i = 1 To 8
-                        ercmK.ACI_SetKnownPressureDropsPDrops(1, tline, si, Math.Sqrt(Math.Abs(Value)))
+                        ercmK.ACI_SetKnownPressureDropsPDrops(1, tline, si, Math.Sqrt(Math.Abs(PDropValues(CInt(i)))))
                         si = si + 1
                     Next
 
