@@ -155,9 +155,9 @@ next_pt:                iLine += 1
                         ' lets those events run.
                         If Abort = True Then GoTo all_done
 
-                        ' Progress shows on every row under 100 lines and on every 10th row above
-                        ' 100. At exactly 100 lines it never updates.
-                        If (((iLine Mod 10) = 0) And (NumLinesRead > 100)) Or NumLinesRead < 100 Then
+                        ' Progress shows on every row up to 100 lines and on every 10th row above
+                        ' 100.
+                        If (((iLine Mod 10) = 0) And (NumLinesRead > 100)) Or NumLinesRead <= 100 Then
                             lblStatus.Text = "Working...Item " & iLine & " of " & NumLinesRead - 1
                             Application.DoEvents()
                         End If
