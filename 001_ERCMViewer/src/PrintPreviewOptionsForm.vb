@@ -447,7 +447,7 @@ Public Class PrintPreviewOptionsForm
         SaveFileDialog1.Filter = "Print Preview Settings (*.pps) |*.pps"
         If SaveFileDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             Try
-                Using sw As New StreamWriter(File.Open(SaveFileDialog1.FileName, FileMode.OpenOrCreate, FileAccess.Write))
+                Using sw As New StreamWriter(File.Open(SaveFileDialog1.FileName, FileMode.Create, FileAccess.Write))
                     With sw
                         .WriteLine(txtUserTitle.Text)             ' save the contents
                         .WriteLine(txtUserMsg.Text)             ' of the form to a
