@@ -181,7 +181,7 @@ Public Class SetUnitsForm
         PlotHelpers.FlowRateUnit = "Mscmd"
         PlotHelpers.HasData = True
 
-        PlotHelpers.FlowUnit = "barg"
+        PlotHelpers.FlowUnit = "kpag"
         PlotHelpers.HasData = True
 
         PlotHelpers.TemperatureLabel = "deg C"
@@ -199,7 +199,7 @@ Public Class SetUnitsForm
         PlotHelpers.LengthUnit = "in"
         PlotHelpers.HasData = True
 
-        PlotHelpers.VolumeUnit = "kpag"
+        PlotHelpers.VolumeUnit = "kg"
         PlotHelpers.HasData = True
 
         Me.Close()

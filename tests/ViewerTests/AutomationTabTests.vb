@@ -34,6 +34,22 @@ Public Class AutomationTabTests
                 ERCMViewer.PlotHelpers.FlowRateUnit = "MMscfd"
                 applyUnits.Invoke(form, Nothing)
             End Try
+            ' Quick Sets > Metric (kPa) gives pressures in kPa.
+            Dim names As String() = {"FlowUnit", "TemperatureLabel", "PressureUnit", "FlowRateUnit", "PowerUnit", "LengthUnit", "VolumeUnit", "SpeedUnit"}
+            Dim stored As Object() = names.Select(Function(n) GetType(ERCMViewer.PlotHelpers).GetField(n).GetValue(Nothing)).ToArray()
+            Try
+                Using units As New ERCMViewer.SetUnitsForm()
+                    units.mnuMetricKPA.PerformClick()
+                End Using
+                applyUnits.Invoke(form, Nothing)
+                Assert.Equal(413.69, form.ucOptCond0.DisplayValue, 2) ' 60 psig
+                Assert.Equal("kg", ERCMViewer.PlotHelpers.VolumeUnit)
+            Finally
+                For i As Integer = 0 To names.Length - 1
+                    GetType(ERCMViewer.PlotHelpers).GetField(names(i)).SetValue(Nothing, stored(i))
+                Next
+                applyUnits.Invoke(form, Nothing)
+            End Try
         End Using
     End Sub
 
