@@ -2,8 +2,6 @@ Public Class SuctionDischargePlotDialog
 
     Private Sub cmdContinue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles cmdContinue.Click
-        ' Only Continue sets this true, so it tells callers the user confirmed the dialog.
-        PlotHelpers.ShowCurveLabels = True
         If Me.radio0.Checked = True Then
             ' one or more load steps will be selected so turn off the current selection and get them by clicking the check boxes
             PlotHelpers.ReportMode = 0
@@ -41,6 +39,8 @@ Public Class SuctionDischargePlotDialog
                 End If
             End If
         End If
+        ' Only Continue sets this true, so it tells callers the user confirmed the dialog.
+        PlotHelpers.ShowCurveLabels = True
         Me.Close()
     End Sub
 
