@@ -35,7 +35,7 @@ Public Class TablesCopyForm
             If strRtn = "N/A" Or strRtn = "" Or strRtn = "UNSAFE" Then strRtn = -1
             strCB = strCB & strRtn
             For c = 1 To objDGV.ColumnCount - 1
-                strRtn = objDGV.Item(c, r).Value
+                strRtn = Convert.ToString(objDGV.Item(c, r).Value)
                 strRtn = strRtn.Trim
                 strRtn = strRtn.ToUpper
                 If strRtn = "N/A" Or strRtn = "" Or strRtn = "UNSAFE" Then strRtn = -1
@@ -76,7 +76,7 @@ Public Class TablesCopyForm
             If strRtn = "N/A" Or strRtn = "" Or strRtn = "UNSAFE" Then strRtn = -1
             strCB = strCB & strRtn
             For r = objDGV.RowCount - 2 To 0 Step -1
-                strRtn = objDGV.Item(c, r).Value
+                strRtn = Convert.ToString(objDGV.Item(c, r).Value)
                 strRtn = strRtn.Trim
                 strRtn = strRtn.ToUpper
                 If strRtn = "N/A" Or strRtn = "" Or strRtn = "UNSAFE" Then strRtn = -1
@@ -117,7 +117,7 @@ Public Class TablesCopyForm
                 strPD1 = strPD1.Trim
                 strPD1 = strPD1.ToUpper
                 If strPD1 = "N/A" Or strPD1 = "" Or strPD1 = "UNSAFE" Then strPD1 = -1
-                strPD2 = objDGV.Item(c, r).Value
+                strPD2 = Convert.ToString(objDGV.Item(c, r).Value)
                 strPD2 = strPD2.Trim
                 strPD2 = strPD2.ToUpper
                 If strPD2 = "N/A" Or strPD2 = "" Or strPD2 = "UNSAFE" Then strPD2 = -1
