@@ -3,7 +3,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Grid rows are Suction, Discharge and Speed. Columns 1 and 2 hold the absolute limits and columns
-''' 3 and 4 hold the user range. Pressures are kept in psiG and shown in PlotHelpers.FlowUnit.
+''' 3 and 4 hold the user range. Pressures are kept in psiG and shown in PlotHelpers.PressureUnit.
 ''' </summary>
 Public Class AdjustRangesForm
 
@@ -15,7 +15,7 @@ Public Class AdjustRangesForm
     unitConv = New UnitConvert
     unitConv.AtmPressure = PlotHelpers.Kernel.AtmPress
 
-    lblPressUnits.Text = PlotHelpers.FlowUnit
+    lblPressUnits.Text = PlotHelpers.PressureUnit
 
     With Grid
       .Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.TopLeft
@@ -29,37 +29,37 @@ Public Class AdjustRangesForm
 
       ' OffsetX/OffsetY are the suction limits, ScaleX/ScaleY the discharge limits, and
       ' PaddingX/PaddingY the speed limits in RPM.
-      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 1).Value = value
 
       .Item(1, 2).Value = PlotHelpers.PaddingX
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 1).Value = value
 
       .Item(2, 2).Value = PlotHelpers.PaddingY
 
 
-      value = unitConv.Convert(MainForm.ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(3, 0).Value = value
 
-      value = unitConv.Convert(MainForm.ucOptCond1.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond1.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(3, 1).Value = value
 
       .Item(3, 2).Value = MainForm.ucOptCond2.Min
 
 
-      value = unitConv.Convert(MainForm.ucOptCond0.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond0.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(4, 0).Value = value
 
-      value = unitConv.Convert(MainForm.ucOptCond1.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(MainForm.ucOptCond1.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(4, 1).Value = value
 
       .Item(4, 2).Value = MainForm.ucOptCond2.Max
@@ -87,37 +87,37 @@ Public Class AdjustRangesForm
 
     With Grid
       'Set min/max values to absolutes because we can measure pressure to full vacuum.....
-      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 1).Value = value
 
       .Item(1, 2).Value = PlotHelpers.PaddingX
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 1).Value = value
 
       .Item(2, 2).Value = PlotHelpers.PaddingY
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(3, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(3, 1).Value = value
 
       .Item(3, 2).Value = PlotHelpers.PaddingX
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(4, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(4, 1).Value = value
 
       .Item(4, 2).Value = PlotHelpers.PaddingY
@@ -137,14 +137,14 @@ Public Class AdjustRangesForm
     unitConv.AtmPressure = PlotHelpers.Kernel.AtmPress
 
     With Grid
-      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
       ' A user min may equal the absolute min but must stay below the absolute max. A user max,
       ' further down, must be above the min and may equal the max.
       If value >= PlotHelpers.OffsetX And value < PlotHelpers.OffsetY Then
         PlotHelpers.Kernel.ACI_SetRangesSuctPressG(1, value)
       End If
 
-      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
       If value >= PlotHelpers.ScaleX And value < PlotHelpers.ScaleY Then
         PlotHelpers.Kernel.ACI_SetRangesDischPressG(1, value)
       End If
@@ -154,12 +154,12 @@ Public Class AdjustRangesForm
         PlotHelpers.Kernel.ACI_SetRangesSpeed(1, value)
       End If
 
-      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
       If value > PlotHelpers.OffsetX And value <= PlotHelpers.OffsetY Then
         PlotHelpers.Kernel.ACI_SetRangesSuctPressG(2, value)
       End If
 
-      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+      value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
       If value > PlotHelpers.ScaleX And value <= PlotHelpers.ScaleY Then
         PlotHelpers.Kernel.ACI_SetRangesDischPressG(2, value)
       End If

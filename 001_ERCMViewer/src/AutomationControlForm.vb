@@ -126,11 +126,11 @@ Public Class AutomationControlForm
         kernelControl.ACI_FindPsRange()
 
         ' The speed variables are reused to hold the suction pressures, converted from psiG to
-        ' PlotHelpers.FlowUnit.
+        ' PlotHelpers.PressureUnit.
         tempMinSpeed = kernelControl.MinSuctPressureCurrentLS
-        tempMinSpeed = UnitConvert.Convert(tempMinSpeed, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+        tempMinSpeed = UnitConvert.Convert(tempMinSpeed, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
         tempMaxSpeed = kernelControl.MaxSuctPressureCurrentLS
-        tempMaxSpeed = UnitConvert.Convert(tempMaxSpeed, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+        tempMaxSpeed = UnitConvert.Convert(tempMaxSpeed, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
 
         grid.Item(1, 5).Value = Format(tempMinSpeed, "####0")
         grid.Item(1, 6).Value = Format(tempMaxSpeed, "####0")

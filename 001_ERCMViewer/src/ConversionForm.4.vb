@@ -25,9 +25,9 @@ Partial Public Class ConversionForm
         If lstItems.GetItemChecked(0) Then sRet = sRet & Format(iRPM) & vbTab 'rpm
         If lstItems.GetItemChecked(1) Then sRet = sRet & Format(myRCM.ACI_CurrentRPM) & vbTab 'pumping speed 
         ' Discharge pressure is read from the last stage and suction pressure from stage 1. Both
-        ' are converted from psiG into PlotHelpers.FlowUnit.
-        If lstItems.GetItemChecked(2) Then sRet = sRet & Format(ucSpeed1.Convert(myRCM.StageInfo(myRCM.NumberOfStages, 2), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)) & vbTab 'Discharge pressure
-        If lstItems.GetItemChecked(3) Then sRet = sRet & Format(ucSpeed1.Convert(myRCM.StageInfo(1, 1), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)) & vbTab 'suction pressure
+        ' are converted from psiG into PlotHelpers.PressureUnit.
+        If lstItems.GetItemChecked(2) Then sRet = sRet & Format(ucSpeed1.Convert(myRCM.StageInfo(myRCM.NumberOfStages, 2), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)) & vbTab 'Discharge pressure
+        If lstItems.GetItemChecked(3) Then sRet = sRet & Format(ucSpeed1.Convert(myRCM.StageInfo(1, 1), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)) & vbTab 'suction pressure
         If lstItems.GetItemChecked(4) Then sRet = sRet & Format(ucSpeed1.Convert(myRCM.ACI_SinglePointUnitBHP, UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit)) & vbTab 'unit BHP
         If lstItems.GetItemChecked(5) Then sRet = sRet & Format(ucSpeed1.Convert(myRCM.ACI_SinglePointUnitFlow, UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit)) & vbTab 'unit flow
         ' Torque is scaled by 100 and is not passed through unit conversion.
@@ -213,19 +213,19 @@ Partial Public Class ConversionForm
         For [throw] = 1 To myRCM.NumberOfCylinders
             If lstItems.GetItemChecked(21) Then 'measured pressure
                 'head end
-                temp = ucSpeed1.Convert(myRCM.HECylinderInfo([throw], 1), UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(myRCM.HECylinderInfo([throw], 1), UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab
                 'crank end
-                temp = ucSpeed1.Convert(myRCM.CECylinderInfo([throw], 1), UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(myRCM.CECylinderInfo([throw], 1), UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab
             End If
 
             If lstItems.GetItemChecked(22) Then 'min
                 'head end
-                temp = ucSpeed1.Convert(myRCM.HECylinderInfo([throw], 2), UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(myRCM.HECylinderInfo([throw], 2), UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab
                 'crank end
-                temp = ucSpeed1.Convert(myRCM.CECylinderInfo([throw], 2), UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(myRCM.CECylinderInfo([throw], 2), UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab
             End If
 
@@ -440,22 +440,22 @@ Partial Public Class ConversionForm
         For i = 1 To myRCM.NumberOfStages
             If lstItems.GetItemChecked(35) Then
                 temp = (myRCM.StageInfo(i, 127) - AtmPress)
-                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab 'Discharge pressure
             End If
             If lstItems.GetItemChecked(36) Then
                 temp = (myRCM.StageInfo(i, 26) - AtmPress)
-                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab 'suction pressure
             End If
             If lstItems.GetItemChecked(37) Then
                 temp = (myRCM.StageInfo(i, 22) - AtmPress)
-                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab 'Disc Plen
             End If
             If lstItems.GetItemChecked(38) Then
                 temp = (myRCM.StageInfo(i, 128) - AtmPress)
-                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit)
+                temp = ucSpeed1.Convert(temp, UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit)
                 sRet = sRet & temp & vbTab 'sUCT
             End If
         Next

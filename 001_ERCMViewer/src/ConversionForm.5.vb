@@ -113,12 +113,12 @@ Partial Public Class ConversionForm
                     lstItems.SetItemChecked(setCheck, True)
                 Next
 
-                DischargePressureMin.DisplayUnit = PlotHelpers.FlowUnit
-                DischargePressureMax.DisplayUnit = PlotHelpers.FlowUnit
-                DischargePressureStep.DisplayUnit = PlotHelpers.FlowUnit
-                SuctionPressureMin.DisplayUnit = PlotHelpers.FlowUnit
-                SuctionPressureMax.DisplayUnit = PlotHelpers.FlowUnit
-                SuctionPressureStep.DisplayUnit = PlotHelpers.FlowUnit
+                DischargePressureMin.DisplayUnit = PlotHelpers.PressureUnit
+                DischargePressureMax.DisplayUnit = PlotHelpers.PressureUnit
+                DischargePressureStep.DisplayUnit = PlotHelpers.PressureUnit
+                SuctionPressureMin.DisplayUnit = PlotHelpers.PressureUnit
+                SuctionPressureMax.DisplayUnit = PlotHelpers.PressureUnit
+                SuctionPressureStep.DisplayUnit = PlotHelpers.PressureUnit
 
                 Stage1TempMin.DisplayUnit = PlotHelpers.TemperatureLabel
                 Stage1TempMax.DisplayUnit = PlotHelpers.TemperatureLabel
@@ -191,7 +191,7 @@ Partial Public Class ConversionForm
 
             ' The chosen unit is stored globally, so the next time the form loads it starts in
             ' this unit.
-            PlotHelpers.FlowUnit = ucTx.DisplayUnit
+            PlotHelpers.PressureUnit = ucTx.DisplayUnit
             PlotHelpers.HasData = True
 
             DischargePressureMin.DisplayUnit = ucTx.DisplayUnit

@@ -346,10 +346,10 @@ CopyRawData:
         crosshairOrigin.X = crosshairOrigin.X
         crosshairOrigin.Y = yPos + pbCurves.Location.Y
 
-        ' The pressure range comes from the bottom and top Y axis labels, converted from FlowUnit
+        ' The pressure range comes from the bottom and top Y axis labels, converted from PressureUnit
         ' to psiG.
-        xMax = ucXCrossHair.Convert(ParseFloatOrZero(lblYAxis4.Text), UnitConversion.UnitTypeEnum.TypePressure, FlowUnit, "psiG")
-        xMin = ucXCrossHair.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, FlowUnit, "psiG")
+        xMax = ucXCrossHair.Convert(ParseFloatOrZero(lblYAxis4.Text), UnitConversion.UnitTypeEnum.TypePressure, PressureUnit, "psiG")
+        xMin = ucXCrossHair.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, PressureUnit, "psiG")
         rotorLay = 0
 
         ' The X range is a fraction (0 to 1) on the volume card and degrees on the time card. The

@@ -75,19 +75,19 @@ Partial Public Class CrankAnalysisForm
 
             ucYCrossHair.DisplayUnit = NewUnit.DisplayUnit
 
-            ' The old unit must be read before FlowUnit is overwritten, since each label converts
+            ' The old unit must be read before PressureUnit is overwritten, since each label converts
             ' from it to the new one.
             Dim OldUnit As String
-            OldUnit = PlotHelpers.FlowUnit
-            PlotHelpers.FlowUnit = NewUnit.DisplayUnit
+            OldUnit = PlotHelpers.PressureUnit
+            PlotHelpers.PressureUnit = NewUnit.DisplayUnit
             ' Labels are converted from their shown text, already rounded to two decimals, so
             ' repeated unit changes can drift. The format keeps at least one integer digit, so 0.5
             ' shows as "0.50".
-            lblYAxis0.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.FlowUnit), "######0.00")
-            lblYAxis1.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis1.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.FlowUnit), "######0.00")
-            lblYAxis2.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis2.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.FlowUnit), "######0.00")
-            lblYAxis3.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis3.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.FlowUnit), "######0.00")
-            lblYAxis4.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis4.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.FlowUnit), "######0.00")
+            lblYAxis0.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.PressureUnit), "######0.00")
+            lblYAxis1.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis1.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.PressureUnit), "######0.00")
+            lblYAxis2.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis2.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.PressureUnit), "######0.00")
+            lblYAxis3.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis3.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.PressureUnit), "######0.00")
+            lblYAxis4.Text = Format(ucYCrossHair.Convert(PlotHelpers.ParseFloatOrZero(lblYAxis4.Text), UnitConversion.UnitTypeEnum.TypePressure, OldUnit, PlotHelpers.PressureUnit), "######0.00")
 
             PlotHelpers.HasData = True
             _unitUpdating = False

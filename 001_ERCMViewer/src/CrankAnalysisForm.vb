@@ -191,14 +191,14 @@ Partial Public Class CrankAnalysisForm
             yScale = CSng((max_Y - min_Y) / (4))
             'set the scale components. Note that we've always set it for psi.
             If isLoading = True Then
-                lblYAxis0.Text = Format(ucDynAnalysis0.Convert(min_Y, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##,##0.0")
-                lblYAxis1.Text = Format(ucDynAnalysis0.Convert((min_Y + yScale), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##,##0.0")
-                lblYAxis2.Text = Format(ucDynAnalysis0.Convert((min_Y + 2 * yScale), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##,##0.0")
-                lblYAxis3.Text = Format(ucDynAnalysis0.Convert((min_Y + 3 * yScale), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##,##0.0")
-                lblYAxis4.Text = Format(ucDynAnalysis0.Convert(max_Y, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##,##0.0")
+                lblYAxis0.Text = Format(ucDynAnalysis0.Convert(min_Y, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##,##0.0")
+                lblYAxis1.Text = Format(ucDynAnalysis0.Convert((min_Y + yScale), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##,##0.0")
+                lblYAxis2.Text = Format(ucDynAnalysis0.Convert((min_Y + 2 * yScale), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##,##0.0")
+                lblYAxis3.Text = Format(ucDynAnalysis0.Convert((min_Y + 3 * yScale), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##,##0.0")
+                lblYAxis4.Text = Format(ucDynAnalysis0.Convert(max_Y, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##,##0.0")
             Else
-                max_Y = CSng(ucDynAnalysis0.Convert(CSng(lblYAxis4.Text), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
-                min_Y = CSng(ucDynAnalysis0.Convert(CSng(lblYAxis0.Text), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+                max_Y = CSng(ucDynAnalysis0.Convert(CSng(lblYAxis4.Text), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
+                min_Y = CSng(ucDynAnalysis0.Convert(CSng(lblYAxis0.Text), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
             End If
 
             ' The grid is drawn before the range check, so an invalid range still shows an empty
@@ -295,8 +295,8 @@ Partial Public Class CrankAnalysisForm
     Private Sub RedrawCurves()
         Dim max_Y As Single
         Dim min_Y As Single
-        max_Y = ucDynAnalysis0.Convert(CSng(lblYAxis4.Text), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psig")
-        min_Y = ucDynAnalysis0.Convert(CSng(lblYAxis0.Text), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psig")
+        max_Y = ucDynAnalysis0.Convert(CSng(lblYAxis4.Text), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psig")
+        min_Y = ucDynAnalysis0.Convert(CSng(lblYAxis0.Text), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psig")
         'NOW, redraw curves
         crosshairPen.Width = 1
         ' Equal limits fall back to the 0 to 360 scale even when the PV card is selected.

@@ -60,13 +60,13 @@ Partial Public Class CurvePrintForm
                         MinY = PlotHelpers.Kernel.RangeInfo(1, 3)
                         MaxY = PlotHelpers.Kernel.RangeInfo(1, 4)
                         ' The kernel ranges are held in psiG and are converted to the user's
-                        ' FlowUnit before being written.
-                        FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-                        LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-                        MinY = objConversion.Convert(MinY, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-                        MaxY = objConversion.Convert(MaxY, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                        ' PressureUnit before being written.
+                        FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+                        LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+                        MinY = objConversion.Convert(MinY, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+                        MaxY = objConversion.Convert(MaxY, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
                         fs.WriteLine()
-                        fs.WriteLine("Rows = Discharge Pressure (" & PlotHelpers.FlowUnit & "): Columns = Suction Pressures.")
+                        fs.WriteLine("Rows = Discharge Pressure (" & PlotHelpers.PressureUnit & "): Columns = Suction Pressures.")
                         fs.WriteLine()
                         TempStr = "Pressures"
                         ' The BHP map exports every other grid point, giving MaxResolution \ 2 + 1
@@ -107,18 +107,18 @@ Partial Public Class CurvePrintForm
                         Select Case MainForm.tabCurves.SelectedIndex
                             Case 0, 1
                                 TempYstr = "Suction"
-                                fs.WriteLine("Pd (" & PlotHelpers.FlowUnit & ")" & TempSingleInfo & MainForm.ucOptCond1.DisplayValue)
+                                fs.WriteLine("Pd (" & PlotHelpers.PressureUnit & ")" & TempSingleInfo & MainForm.ucOptCond1.DisplayValue)
                                 FirstValue = PlotHelpers.Kernel.RangeInfo(1, 1)
                                 LastValue = PlotHelpers.Kernel.RangeInfo(1, 2)
-                                FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-                                LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                                FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+                                LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
                             Case 2, 3
                                 TempYstr = "Discharge"
-                                fs.WriteLine("Ps (" & PlotHelpers.FlowUnit & ")" & TempSingleInfo & MainForm.ucOptCond0.DisplayValue)
+                                fs.WriteLine("Ps (" & PlotHelpers.PressureUnit & ")" & TempSingleInfo & MainForm.ucOptCond0.DisplayValue)
                                 FirstValue = PlotHelpers.Kernel.RangeInfo(1, 3)
                                 LastValue = PlotHelpers.Kernel.RangeInfo(1, 4)
-                                FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-                                LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                                FirstValue = objConversion.Convert(FirstValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+                                LastValue = objConversion.Convert(LastValue, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
                         End Select
                         fs.WriteLine()
                         fs.WriteLine("Far left column lists " & TempYstr & " Pressures, while other columns are " & SingleInfo & " values for various load steps.")

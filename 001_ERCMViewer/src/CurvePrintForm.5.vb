@@ -34,7 +34,7 @@ Partial Public Class CurvePrintForm
             If MainForm.tabCurves.SelectedIndex < 2 Then
                 ' Outlet data.
                 pressure = Math.Max(Math.Min(CSng(_pendingVariant(_pageIndex)), PlotHelpers.Kernel.RangeInfo(1, 4)), PlotHelpers.Kernel.RangeInfo(1, 3))
-                lblOptCond.Text = "Pd=" & pressure & " " & PlotHelpers.FlowUnit & ", " &
+                lblOptCond.Text = "Pd=" & pressure & " " & PlotHelpers.PressureUnit & ", " &
                     "Ts=" & MainForm.ucOptCond3.DisplayValue &
                     " " & PlotHelpers.TemperatureLabel & ", " &
                     MainForm.ucOptCond2.DisplayValue &
@@ -47,7 +47,7 @@ Partial Public Class CurvePrintForm
             Else
                 ' Inlet data.
                 pressure = Math.Max(Math.Min(CSng(_pendingVariant(_pageIndex)), PlotHelpers.Kernel.RangeInfo(1, 2)), PlotHelpers.Kernel.RangeInfo(1, 1))
-                lblOptCond.Text = "Ps=" & pressure & " " & PlotHelpers.FlowUnit & ", " &
+                lblOptCond.Text = "Ps=" & pressure & " " & PlotHelpers.PressureUnit & ", " &
                     "Ts=" & MainForm.ucOptCond3.DisplayValue &
                     " " & PlotHelpers.TemperatureLabel & ", " &
                     MainForm.ucOptCond2.DisplayValue &
@@ -260,7 +260,7 @@ Partial Public Class CurvePrintForm
         If Strings.Right(entry, 1) <> ";" Then
             entry = entry & ";"
         End If
-        prompt = "Enter series of " & sideName & " pressures (" & PlotHelpers.FlowUnit &
+        prompt = "Enter series of " & sideName & " pressures (" & PlotHelpers.PressureUnit &
                 ") for these curves:" & vbCrLf &
                 "(Seperate items by semicolons. Example: 100;200;300;)"
         reply = CType(inputBox.Display(prompt, "eRCM Viewer", PlotHelpers.LocalizedText.GetString("sOk"), entry, Nothing, Nothing, False), String)

@@ -11,27 +11,27 @@ Partial Public Class CurvePrintForm
         Select Case My.Forms.MainForm.tabCurves.SelectedIndex
             Case 0 'suction vs load
                 lblYAxisTitle.Text = "Load (" & PlotHelpers.PowerUnit & ")"
-                lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.FlowUnit & ")"
+                lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.PressureUnit & ")"
                 lblTitle.Text = "Suction vs Load"
-                lblOptCond.Text = "Pd=" & My.Forms.MainForm.ucOptCond1.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Pd=" & My.Forms.MainForm.ucOptCond1.DisplayValue & " " & PlotHelpers.PressureUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 1 'suction vs flow
                 lblYAxisTitle.Text = "Flow (" & PlotHelpers.FlowRateUnit & ")"
-                lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.FlowUnit & ")"
+                lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.PressureUnit & ")"
                 lblTitle.Text = "Suction vs Flow"
-                lblOptCond.Text = "Pd=" & My.Forms.MainForm.ucOptCond1.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Pd=" & My.Forms.MainForm.ucOptCond1.DisplayValue & " " & PlotHelpers.PressureUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 2 ' Discharge vs Load
                 lblYAxisTitle.Text = "Load (" & PlotHelpers.PowerUnit & ")"
-                lblXAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.FlowUnit & ")"
+                lblXAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.PressureUnit & ")"
                 lblTitle.Text = "Discharge vs Load"
-                lblOptCond.Text = "Ps=" & My.Forms.MainForm.ucOptCond0.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Ps=" & My.Forms.MainForm.ucOptCond0.DisplayValue & " " & PlotHelpers.PressureUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 3 ' discharge vs flow
                 lblYAxisTitle.Text = "Flow (" & PlotHelpers.FlowRateUnit & ")"
-                lblXAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.FlowUnit & ")"
+                lblXAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.PressureUnit & ")"
                 lblTitle.Text = "Discharge vs Flow"
-                lblOptCond.Text = "Ps=" & My.Forms.MainForm.ucOptCond0.DisplayValue & " " & PlotHelpers.FlowUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
+                lblOptCond.Text = "Ps=" & My.Forms.MainForm.ucOptCond0.DisplayValue & " " & PlotHelpers.PressureUnit & ", Ts=" & My.Forms.MainForm.ucOptCond3.DisplayValue & " " & PlotHelpers.TemperatureLabel & ", " & My.Forms.MainForm.ucOptCond2.DisplayValue & " rpm"
             Case 4 ' Load Curves
-                lblYAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.FlowUnit & ")"
-                lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.FlowUnit & ")"
+                lblYAxisTitle.Text = "Discharge Pressure (" & PlotHelpers.PressureUnit & ")"
+                lblXAxisTitle.Text = "Suction Pressure (" & PlotHelpers.PressureUnit & ")"
                 ' Requires a load step to be selected in lstLoadSteps. With none selected,
                 ' SelectedItem is Nothing and ToString throws.
                 lblTitle.Text = "Load Curves for Load Step " & My.Forms.MainForm.lstLoadSteps.SelectedItem.ToString

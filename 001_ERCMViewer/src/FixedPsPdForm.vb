@@ -27,8 +27,8 @@ Public Class FixedPsPdForm
                                           Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), _
                                                                              UnitTypeEnum.TypePressure, _
                                                                              "psiG", _
-                                                                             PlotHelpers.FlowUnit), _
-                                                 "#######0.000") & " " & PlotHelpers.FlowUnit
+                                                                             PlotHelpers.PressureUnit), _
+                                                 "#######0.000") & " " & PlotHelpers.PressureUnit
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & _
@@ -45,9 +45,9 @@ Public Class FixedPsPdForm
 
         PlotHelpers.SetAtmPressureRecursive(Me, PlotHelpers.Kernel.AtmPress)
 
-        ' FlowUnit holds the pressure display unit here; ucUsePressure_UnitsChanged writes it
+        ' PressureUnit holds the pressure display unit here; ucUsePressure_UnitsChanged writes it
         ' back, so the chosen unit carries over.
-        ucUsePressure.DisplayUnit = PlotHelpers.FlowUnit
+        ucUsePressure.DisplayUnit = PlotHelpers.PressureUnit
         ucMaxFlow.DisplayUnit = PlotHelpers.FlowRateUnit
         ucMinFlow.DisplayUnit = PlotHelpers.FlowRateUnit
         ucMaxLoad.DisplayUnit = PlotHelpers.PowerUnit
@@ -404,7 +404,7 @@ Public Class FixedPsPdForm
     Private Sub ucUsePressure_UnitsChanged(peerObject As Object) Handles ucUsePressure.UnitsChanged
 
         PlotHelpers.HasData = True
-        PlotHelpers.FlowUnit = ucUsePressure.DisplayUnit
+        PlotHelpers.PressureUnit = ucUsePressure.DisplayUnit
 
     End Sub
 

@@ -49,7 +49,7 @@ Public Class FlowMapForm
             Case 1
                 ' Only modes 1 and 2 set this text. Any other mode leaves lblSpecial2StgText
                 ' unchanged.
-                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(CSng(Kernel.StageInfo(1, 139)), UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
+                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(CSng(Kernel.StageInfo(1, 139)), UnitTypeEnum.TypePressure, "psiG", PressureUnit), "#######0.000") & " " & PressureUnit
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(MainForm.ucFlow.Convert(CSng(Kernel.StageInfo(1, 130)), UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
@@ -59,7 +59,7 @@ Public Class FlowMapForm
         'Set the form's Text
         SetAtmPressureRecursive(Me, CSng(Kernel.AtmPress))
         Me.Text = Me.Text & BuildSuctionTempText()
-        lblGraphCaption.Text = lblGraphCaption.Text & "(" & FlowUnit & ")"
+        lblGraphCaption.Text = lblGraphCaption.Text & "(" & PressureUnit & ")"
 
         'Save the min and max pressures and speeds for plotting
         With Kernel
@@ -78,19 +78,19 @@ Public Class FlowMapForm
         End With
 
         'Set the X Axis Labels
-        YY = CSng(ucTargetFlow.Convert(minX + (maxX - minX) / 5, UnitTypeEnum.TypePressure, "psig", FlowUnit) - ucTargetFlow.Convert(minX, UnitTypeEnum.TypePressure, "psig", FlowUnit))
-        XX = CSng(ucTargetFlow.Convert(minX, UnitTypeEnum.TypePressure, "psig", FlowUnit))
+        YY = CSng(ucTargetFlow.Convert(minX + (maxX - minX) / 5, UnitTypeEnum.TypePressure, "psig", PressureUnit) - ucTargetFlow.Convert(minX, UnitTypeEnum.TypePressure, "psig", PressureUnit))
+        XX = CSng(ucTargetFlow.Convert(minX, UnitTypeEnum.TypePressure, "psig", PressureUnit))
         lblXAxis0.Text = Format(XX, "######0.00")
         lblXAxis1.Text = Format(XX + YY, "######0.00")
         lblXAxis2.Text = Format(XX + 2 * YY, "######0.00")
         lblXAxis3.Text = Format(XX + 3 * YY, "######0.00")
         lblXAxis4.Text = Format(XX + 4 * YY, "######0.00")
-        XX = CSng(ucTargetFlow.Convert(maxX, UnitTypeEnum.TypePressure, "psig", FlowUnit))
+        XX = CSng(ucTargetFlow.Convert(maxX, UnitTypeEnum.TypePressure, "psig", PressureUnit))
         lblXAxis5.Text = Format(XX, "######0.00")
 
         'Set the Y Axis Labels
-        YY = CSng(ucTargetFlow.Convert(minY + (maxY - minY) / 5, UnitTypeEnum.TypePressure, "psig", FlowUnit) - ucTargetFlow.Convert(minY, UnitTypeEnum.TypePressure, "psig", FlowUnit))
-        XX = CSng(ucTargetFlow.Convert(minY, UnitTypeEnum.TypePressure, "psig", FlowUnit))
+        YY = CSng(ucTargetFlow.Convert(minY + (maxY - minY) / 5, UnitTypeEnum.TypePressure, "psig", PressureUnit) - ucTargetFlow.Convert(minY, UnitTypeEnum.TypePressure, "psig", PressureUnit))
+        XX = CSng(ucTargetFlow.Convert(minY, UnitTypeEnum.TypePressure, "psig", PressureUnit))
         ' Y labels are filled top-down: lblYAxis0 holds maxY. This matches the maxY, minY order
         ' passed to ApplyPlotScale.
         lblYAxis5.Text = Format(XX, "######0.00")
@@ -98,7 +98,7 @@ Public Class FlowMapForm
         lblYAxis3.Text = Format(XX + 2 * YY, "######0.00")
         lblYAxis2.Text = Format(XX + 3 * YY, "######0.00")
         lblYAxis1.Text = Format(XX + 4 * YY, "######0.00")
-        XX = CSng(ucTargetFlow.Convert(maxY, UnitTypeEnum.TypePressure, "psig", FlowUnit))
+        XX = CSng(ucTargetFlow.Convert(maxY, UnitTypeEnum.TypePressure, "psig", PressureUnit))
         lblYAxis0.Text = Format(XX, "######0.00")
 
         'Initialize/Setup the Form
@@ -617,11 +617,11 @@ Public Class FlowMapForm
 
             ' The bounds are parsed back from the axis label text, so hover pressures carry the
             ' labels' two-decimal rounding.
-            xmin = ucTargetFlow.Convert(ParseFloatOrZero(lblXAxis5.Text), UnitTypeEnum.TypePressure, FlowUnit, "psiG")
-            xmax = ucTargetFlow.Convert(ParseFloatOrZero(lblXAxis0.Text), UnitTypeEnum.TypePressure, FlowUnit, "psiG")
+            xmin = ucTargetFlow.Convert(ParseFloatOrZero(lblXAxis5.Text), UnitTypeEnum.TypePressure, PressureUnit, "psiG")
+            xmax = ucTargetFlow.Convert(ParseFloatOrZero(lblXAxis0.Text), UnitTypeEnum.TypePressure, PressureUnit, "psiG")
 
-            ymin = ucTargetFlow.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitTypeEnum.TypePressure, FlowUnit, "psiG")
-            ymax = ucTargetFlow.Convert(ParseFloatOrZero(lblYAxis5.Text), UnitTypeEnum.TypePressure, FlowUnit, "psiG")
+            ymin = ucTargetFlow.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitTypeEnum.TypePressure, PressureUnit, "psiG")
+            ymax = ucTargetFlow.Convert(ParseFloatOrZero(lblYAxis5.Text), UnitTypeEnum.TypePressure, PressureUnit, "psiG")
 
             'Check to see if the mouse is stationary or is it moving
             If (mx = 0 And my = 0) Then
@@ -646,14 +646,14 @@ Public Class FlowMapForm
                 szTmp1 = "Desired Flow not achievable! "
             End If
             ' The point is evaluated in psiG and converted back only for display.
-            DesiredFlowPt.X = ucTargetFlow.Convert(DesiredFlowPt.X, UnitTypeEnum.TypePressure, "psiG", FlowUnit)
-            DesiredFlowPt.Y = ucTargetFlow.Convert(DesiredFlowPt.Y, UnitTypeEnum.TypePressure, "psiG", FlowUnit)
+            DesiredFlowPt.X = ucTargetFlow.Convert(DesiredFlowPt.X, UnitTypeEnum.TypePressure, "psiG", PressureUnit)
+            DesiredFlowPt.Y = ucTargetFlow.Convert(DesiredFlowPt.Y, UnitTypeEnum.TypePressure, "psiG", PressureUnit)
             szTmp1 = " Ps=" _
                             & Format(DesiredFlowPt.X, "####0.0") _
-                            & FlowUnit _
+                            & PressureUnit _
                             & ", Pd=" _
                             & Format(DesiredFlowPt.Y, "####0.0") _
-                            & FlowUnit _
+                            & PressureUnit _
                             & ", " _
                             & szTmp1
 

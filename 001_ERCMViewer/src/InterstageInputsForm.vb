@@ -54,8 +54,8 @@ Public Class InterstageInputsForm
 
 
             'Add Units Information for the compressor
-            .Item(1, 0).Value = PlotHelpers.FlowUnit
-            .Item(1, 1).Value = PlotHelpers.FlowUnit
+            .Item(1, 0).Value = PlotHelpers.PressureUnit
+            .Item(1, 1).Value = PlotHelpers.PressureUnit
             .Item(1, 2).Value = PlotHelpers.TemperatureLabel
             .Item(1, 3).Value = PlotHelpers.TemperatureLabel
             .Item(1, 4).Value = ""
@@ -63,8 +63,8 @@ Public Class InterstageInputsForm
             .Item(1, 6).Value = ""
             .Item(1, 7).Value = ""
 
-            .Item(1, 8).Value = PlotHelpers.FlowUnit
-            .Item(1, 9).Value = PlotHelpers.FlowUnit
+            .Item(1, 8).Value = PlotHelpers.PressureUnit
+            .Item(1, 9).Value = PlotHelpers.PressureUnit
 
             .Item(1, 10).Value = PlotHelpers.PowerUnit
             .Item(1, 11).Value = PlotHelpers.FlowRateUnit
@@ -118,9 +118,9 @@ Public Class InterstageInputsForm
 
                 ' Gage pressures are converted from the display unit to psiG before they go to the
                 ' kernel.
-                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 0).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 0).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
                 PlotHelpers.Kernel.ACI_ChangeSuctPressG(CDbl(inputValue), stage, True)
-                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 1).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG")
+                inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 1).Value), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
                 PlotHelpers.Kernel.ACI_ChangeDischPressG(CDbl(inputValue), stage, True)
                 inputValue = MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(.Item(stage + 1, 2).Value), UnitConversion.UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel, "deg F")
                 PlotHelpers.Kernel.ACI_ChangeSuctTempF(CDbl(inputValue), stage, False)
@@ -144,10 +144,10 @@ Public Class InterstageInputsForm
                 ' Subtracting AtmPress gives the gage value the "psig" conversion expects, e.g.
                 ' 114.7 with AtmPress 14.7 gives 100.
                 tempValue = CSng(PlotHelpers.Kernel.StageInfo(stage, MW_StageInfo.iPsFlange) - PlotHelpers.Kernel.AtmPress)
-                tempValue = CSng(converter.Convert(tempValue, UnitConversion.UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit))
+                tempValue = CSng(converter.Convert(tempValue, UnitConversion.UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit))
                 .Item(stage + 1, 8).Value = Format(tempValue, "#####0.00")
                 tempValue = CSng(PlotHelpers.Kernel.StageInfo(stage, MW_StageInfo.iPdFlange) - PlotHelpers.Kernel.AtmPress)
-                tempValue = CSng(converter.Convert(tempValue, UnitConversion.UnitTypeEnum.TypePressure, "psig", PlotHelpers.FlowUnit))
+                tempValue = CSng(converter.Convert(tempValue, UnitConversion.UnitTypeEnum.TypePressure, "psig", PlotHelpers.PressureUnit))
                 .Item(stage + 1, 9).Value = Format(tempValue, "#####0.00")
 
                 tempValue = CSng(PlotHelpers.Kernel.StageInfo(stage, MW_StageInfo.iPower))

@@ -28,13 +28,13 @@ Public Class LivePressureForm
         ' atmospheric pressure instead of the designer value of 14.696.
         PlotHelpers.SetAtmPressureRecursive(Me, PlotHelpers.Kernel.AtmPress)
 
-        ucStgPs1.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
-        ucStgPd1.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
-        ucStgPd2.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
-        ucStgPd3.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
-        ucStgPd4.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
-        ucStgPd5.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
-        ucStgPd6.DisplayUnit = PlotHelpers.FlowUnit               ' sets up and runs Units Convert
+        ucStgPs1.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
+        ucStgPd1.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
+        ucStgPd2.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
+        ucStgPd3.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
+        ucStgPd4.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
+        ucStgPd5.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
+        ucStgPd6.DisplayUnit = PlotHelpers.PressureUnit               ' sets up and runs Units Convert
 
 
     End Sub

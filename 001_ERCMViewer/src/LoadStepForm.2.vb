@@ -141,7 +141,7 @@ Partial Public Class LoadStepForm
 
     Private Sub OnUseViewerUnitsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkUseViewerUnits.CheckedChanged
         If chkUseViewerUnits.Checked Then
-            _pressureUnit = PlotHelpers.FlowUnit
+            _pressureUnit = PlotHelpers.PressureUnit
             _flowUnit = PlotHelpers.FlowRateUnit
             _powerUnit = PlotHelpers.PowerUnit
         Else

@@ -70,8 +70,8 @@ Partial Public Class MainForm
                 stageGasHp = 0
 
                 col = i
-                gridStages(col, 0).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
-                gridStages(col, 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "####0.00")
+                gridStages(col, 0).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
+                gridStages(col, 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "####0.00")
                 gridStages(col, 2).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 3), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", PlotHelpers.TemperatureLabel), "##0.00")
 
                 ' StageInfo 142 is in Rankine. After subtracting 459.67, anything over 300 °F
@@ -131,8 +131,8 @@ Partial Public Class MainForm
 
                 ' Only these two rows subtract atmPress before converting from psiG; rows 0
                 ' and 1 are passed in as they are.
-                gridStages(col, 8).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 26) - atmPress, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
-                gridStages(col, 9).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 22) - atmPress, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
+                gridStages(col, 8).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 26) - atmPress, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
+                gridStages(col, 9).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.StageInfo(i, 22) - atmPress, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
 
                 value = 0
                 value2 = 0
@@ -340,7 +340,7 @@ Partial Public Class MainForm
                 decimals = ".0"
             Else
                 factor = 1
-                unitText = " " & PlotHelpers.VolumeUnit
+                unitText = " " & PlotHelpers.ForceUnit
                 decimals = ""
             End If
 
@@ -375,8 +375,8 @@ Partial Public Class MainForm
                             value = .ThrowInfo(i, 29) / factor
                             ' Loads come in lbf, so they are converted only when the display
                             ' unit is something else; percent values are never converted.
-                            If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                            If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                             End If
                             gridThrows(1, row).Value = Format(value, "###,##0.0" & decimals) & unitText
 
@@ -390,8 +390,8 @@ Partial Public Class MainForm
                                 gridThrows(col, row).Style.ForeColor = Color.Black
                             End If
                             value = .ThrowInfo(i, 30) / factor
-                            If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                            If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                             End If
                             gridThrows(2, row).Value = Format(value, "###,##0.0" & decimals) & unitText
                         Else
@@ -406,8 +406,8 @@ Partial Public Class MainForm
                                 gridThrows(col, row).Style.ForeColor = Color.Black
                             End If
                             value = .ThrowInfo(i, 24) / factor
-                            If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                            If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                             End If
                             gridThrows(1, row).Value = Format(value, "###,##0.0" & decimals) & unitText
 
@@ -421,8 +421,8 @@ Partial Public Class MainForm
                                 gridThrows(col, row).Style.ForeColor = Color.Black
                             End If
                             value = .ThrowInfo(i, 27) / factor
-                            If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                            If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                             End If
                             gridThrows(2, row).Value = Format(value, "###,##0.0" & decimals) & unitText
                         End If
@@ -443,8 +443,8 @@ Partial Public Class MainForm
                                     gridThrows(col, row).Style.ForeColor = Color.Black
                                 End If
                                 value = .ThrowInfo(i, 29) / factor
-                                If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                    value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                                If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                    value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                                 End If
                                 gridThrows(3, row).Value = Format(value, "###,##0.0" & decimals) & unitText
                             End If
@@ -458,8 +458,8 @@ Partial Public Class MainForm
                                 gridThrows(col, row).Style.ForeColor = Color.Black
                             End If
                             value = .ThrowInfo(i, 25) / factor
-                            If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                            If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                             End If
                             gridThrows(5, row).Value = Format(value, "###,##0.0" & decimals) & unitText
 
@@ -474,8 +474,8 @@ Partial Public Class MainForm
                                     gridThrows(col, row).Style.ForeColor = Color.Black
                                 End If
                                 value = .ThrowInfo(i, 30) / factor
-                                If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                    value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                                If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                    value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                                 End If
                                 gridThrows(4, row).Value = Format(value, "###,##0.0" & decimals) & unitText
                             End If
@@ -490,8 +490,8 @@ Partial Public Class MainForm
                                 gridThrows(col, row).Style.ForeColor = Color.Black
                             End If
                             value = .ThrowInfo(i, 26) / factor
-                            If PlotHelpers.VolumeUnit <> "lbf" And Not _percentForce Then
-                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit)
+                            If PlotHelpers.ForceUnit <> "lbf" And Not _percentForce Then
+                                value = ucOptCond0.Convert(value, UnitConversion.UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit)
                             End If
                             gridThrows(6, row).Value = Format(value, "###,##0.0" & decimals) & unitText
                         End If
@@ -578,7 +578,7 @@ Partial Public Class MainForm
                 ' An end exists only when column 18 is above 0; otherwise columns 1 to 16 are
                 ' blanked.
                 If PlotHelpers.Kernel.HECylinderInfo(cyl, 18) > 0 Then
-                    gridCylinders(1, row).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.HECylinderInfo(cyl, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
+                    gridCylinders(1, row).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.HECylinderInfo(cyl, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
                     'cw
                     If PlotHelpers.Kernel.HECylinderInfo(cyl, 2) > PlotHelpers.Kernel.HECylinderInfo(cyl, 24) Then
                         gridCylinders(2, row).Style.ForeColor = Color.Red
@@ -588,7 +588,7 @@ Partial Public Class MainForm
                     Else
                         gridCylinders(2, row).Style.ForeColor = Color.Black
                     End If
-                    gridCylinders(2, row).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.HECylinderInfo(cyl, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
+                    gridCylinders(2, row).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.HECylinderInfo(cyl, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
 
                     gridCylinders(3, row).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.HECylinderInfo(cyl, 3), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", PlotHelpers.TemperatureLabel), "###0.00")
 
@@ -749,7 +749,7 @@ Partial Public Class MainForm
 
                 'ce
                 If PlotHelpers.Kernel.CECylinderInfo(cyl, 18) > 0 Then
-                    gridCylinders(1, row + 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.CECylinderInfo(cyl, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
+                    gridCylinders(1, row + 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.CECylinderInfo(cyl, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
                     'cw
                     If PlotHelpers.Kernel.CECylinderInfo(cyl, 2) > PlotHelpers.Kernel.CECylinderInfo(cyl, 24) Then
                         gridCylinders(2, row + 1).Style.ForeColor = Color.Red
@@ -758,7 +758,7 @@ Partial Public Class MainForm
                     Else
                         gridCylinders(2, row + 1).Style.ForeColor = Color.Black
                     End If
-                    gridCylinders(2, row + 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.CECylinderInfo(cyl, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "###0.00")
+                    gridCylinders(2, row + 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.CECylinderInfo(cyl, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "###0.00")
                     gridCylinders(3, row + 1).Value = Format(ucOptCond0.Convert(PlotHelpers.Kernel.CECylinderInfo(cyl, 3), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", PlotHelpers.TemperatureLabel), "###0.00")
 
                     value = PlotHelpers.Kernel.CECylinderInfo(cyl, 137) - 459.67

@@ -33,13 +33,13 @@ Partial Public Class MainForm
 
         Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypePower, PlotHelpers.PowerUnit)
 
-        ucOptCond0.DisplayUnit = PlotHelpers.FlowUnit
-        ucOptCond1.DisplayUnit = PlotHelpers.FlowUnit
+        ucOptCond0.DisplayUnit = PlotHelpers.PressureUnit
+        ucOptCond1.DisplayUnit = PlotHelpers.PressureUnit
 
         ' Picks the absolute or vacuum form of the chosen pressure unit for the stage
         ' delta-pressure field. Matching is on upper-cased text, so "PSIG" gives "psiA". An
         ' unlisted unit leaves suff empty.
-        Select Case PlotHelpers.FlowUnit.ToUpper
+        Select Case PlotHelpers.PressureUnit.ToUpper
             Case "PSIG", "PSIA"
                 suff = "psiA"
 
@@ -71,13 +71,13 @@ Partial Public Class MainForm
                 suff = "cmHgVac"
         End Select
 
-        Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit)
+        Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit)
 
         ' The label drops the suffix: "psiA" becomes "psi". The vacuum branch cuts three
         ' characters, so "inHgVac" becomes "inHg".
         If Microsoft.VisualBasic.Right(suff, 1) = "A" Then
             lblMaxStgDeltaPress.Text = suff.Substring(0, suff.Length - 1)
-        ElseIf Microsoft.VisualBasic.Right(PlotHelpers.FlowUnit, 3).ToUpper = "VAC" Then
+        ElseIf Microsoft.VisualBasic.Right(PlotHelpers.PressureUnit, 3).ToUpper = "VAC" Then
             lblMaxStgDeltaPress.Text = suff.Substring(0, suff.Length - 3)
         End If
 
@@ -106,8 +106,8 @@ Partial Public Class MainForm
         ucMaxFlowAC.DisplayUnit = PlotHelpers.FlowRateUnit
         If ucMaxFlowAC.ReturnValue = 0.0F Then ucMaxFlowAC.ActualText = "N/A"
         Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit)
-        ucFuelRate.DisplayUnit = PlotHelpers.SpeedUnit
-        Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeFuelRate, PlotHelpers.SpeedUnit)
+        ucFuelRate.DisplayUnit = PlotHelpers.FuelRateUnit
+        Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeFuelRate, PlotHelpers.FuelRateUnit)
 
         ' ucOptCond3 to ucOptCond8 are temperature inputs, one per stage.
         For i As Integer = 3 To 8
@@ -123,17 +123,17 @@ Partial Public Class MainForm
         Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeTemperature, PlotHelpers.TemperatureLabel)
 
         ' Names run ucPerfVarDevice1 to ucPerfVarDevice10. Only controls whose Tag is "0" get
-        ' PressureUnit.
+        ' StrokeUnit.
         For i As Integer = 0 To 9
             ctlName = "ucPerfVarDevice" & i + 1
             Dim ctl As UnitConversion.UnitConvert = CType(PlotHelpers.FindControlByName(TabPage9, ctlName), UnitConversion.UnitConvert)
-            If Not ctl.Tag Is Nothing AndAlso ctl.Tag.ToString() = "0" Then ctl.DisplayUnit = PlotHelpers.PressureUnit
+            If Not ctl.Tag Is Nothing AndAlso ctl.Tag.ToString() = "0" Then ctl.DisplayUnit = PlotHelpers.StrokeUnit
         Next
 
-        Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeStroke, PlotHelpers.PressureUnit)
+        Call PlotHelpers.SetDisplayUnitRecursive(Me, UnitTypeEnum.TypeStroke, PlotHelpers.StrokeUnit)
 
-        lblStageUnits.Text = $"{PlotHelpers.FlowUnit}, {PlotHelpers.TemperatureLabel}, {PlotHelpers.PowerUnit}, {PlotHelpers.FlowRateUnit}"
-        lblCylinderUnits.Text = $"{PlotHelpers.FlowUnit}, {PlotHelpers.TemperatureLabel}, {PlotHelpers.PowerUnit}, {PlotHelpers.FlowRateUnit}"
+        lblStageUnits.Text = $"{PlotHelpers.PressureUnit}, {PlotHelpers.TemperatureLabel}, {PlotHelpers.PowerUnit}, {PlotHelpers.FlowRateUnit}"
+        lblCylinderUnits.Text = $"{PlotHelpers.PressureUnit}, {PlotHelpers.TemperatureLabel}, {PlotHelpers.PowerUnit}, {PlotHelpers.FlowRateUnit}"
 
         ' Only the volumetric flow units listed here show liquid dropout as volume %. Any other
         ' unit, including one with different letter case, shows mass %.
@@ -155,13 +155,13 @@ Partial Public Class MainForm
 
         ' Limits are held in psiG (temperatures in deg F) and converted for display. Speed and
         ' torque limits are shown as stored, in rpm and %.
-        min = CSng(ucFlow.Convert(ucOptCond0.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-        max = CSng(ucFlow.Convert(ucOptCond0.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-        ToolTip1.SetToolTip(lblOptPs, "Min = " & min & ", Max = " & max & " " & PlotHelpers.FlowUnit)
+        min = CSng(ucFlow.Convert(ucOptCond0.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+        max = CSng(ucFlow.Convert(ucOptCond0.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+        ToolTip1.SetToolTip(lblOptPs, "Min = " & min & ", Max = " & max & " " & PlotHelpers.PressureUnit)
 
-        min = CSng(ucFlow.Convert(ucOptCond1.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-        max = CSng(ucFlow.Convert(ucOptCond1.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-        ToolTip1.SetToolTip(lblOptPd, "Min = " & min & ", Max = " & max & " " & PlotHelpers.FlowUnit)
+        min = CSng(ucFlow.Convert(ucOptCond1.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+        max = CSng(ucFlow.Convert(ucOptCond1.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+        ToolTip1.SetToolTip(lblOptPd, "Min = " & min & ", Max = " & max & " " & PlotHelpers.PressureUnit)
 
         min = ucOptCond2.Min
         max = ucOptCond2.Max
@@ -201,15 +201,15 @@ Partial Public Class MainForm
         Call MarkVisibleOperatingConditions()
 
         ' Value names differ from the PlotHelpers property names, for example "ForceUnits" holds
-        ' VolumeUnit. The pairing written here is the stored one.
+        ' ForceUnit. The pairing written here is the stored one.
         With (Registry.CurrentUser.OpenSubKey("Software\ACI's eRCM Viewer\", True))
-            .SetValue("PressureUnits", PlotHelpers.FlowUnit)
+            .SetValue("PressureUnits", PlotHelpers.PressureUnit)
             .SetValue("TempUnits", PlotHelpers.TemperatureLabel)
             .SetValue("PowerUnits", PlotHelpers.PowerUnit)
-            .SetValue("StrokeUnits", PlotHelpers.PressureUnit)
+            .SetValue("StrokeUnits", PlotHelpers.StrokeUnit)
             .SetValue("FlowUnits", PlotHelpers.FlowRateUnit)
-            .SetValue("ForceUnits", PlotHelpers.VolumeUnit)
-            .SetValue("FuelrateUnits", PlotHelpers.SpeedUnit)
+            .SetValue("ForceUnits", PlotHelpers.ForceUnit)
+            .SetValue("FuelrateUnits", PlotHelpers.FuelRateUnit)
             .SetValue("LengthUnits", PlotHelpers.LengthUnit)
         End With
 

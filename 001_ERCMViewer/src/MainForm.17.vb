@@ -53,14 +53,14 @@ Partial Public Class MainForm
                     ypt0 = CSng(ucFlow.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
                     ypt5 = CSng(ucFlow.Convert(ParseFloatOrZero(lblYAxis5.Text), UnitConversion.UnitTypeEnum.TypeFlowRate, PlotHelpers.FlowRateUnit, "MMscfd"))
                 Case 4
-                    ypt0 = CSng(ucFlow.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
-                    ypt5 = CSng(ucFlow.Convert(ParseFloatOrZero(lblYAxis5.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+                    ypt0 = CSng(ucFlow.Convert(ParseFloatOrZero(lblYAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
+                    ypt5 = CSng(ucFlow.Convert(ParseFloatOrZero(lblYAxis5.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
             End Select
 
-            ' The X axis is always a pressure, converted with PlotHelpers.FlowUnit to psiG. c2
+            ' The X axis is always a pressure, converted with PlotHelpers.PressureUnit to psiG. c2
             ' is the value at label 0 and c the value at label 5.
-            c2 = CSng(ucOptCond0.Convert(ParseFloatOrZero(lblXAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
-            c = CSng(ucOptCond0.Convert(ParseFloatOrZero(lblXAxis5.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+            c2 = CSng(ucOptCond0.Convert(ParseFloatOrZero(lblXAxis0.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
+            c = CSng(ucOptCond0.Convert(ParseFloatOrZero(lblXAxis5.Text), UnitConversion.UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
 
 
             ' The Y bounds are passed as label 5 and then label 0, the reverse of the X
@@ -216,7 +216,7 @@ Partial Public Class MainForm
 
 #Region "   OnPressureUnitChanged"
     ''' <summary>
-    ''' Any of these controls changes the shared pressure unit. PlotHelpers.FlowUnit is what
+    ''' Any of these controls changes the shared pressure unit. PlotHelpers.PressureUnit is what
     ''' UpdateCurvePoint uses for every pressure conversion.
     ''' </summary>
     Private Sub OnPressureUnitChanged(ByVal sender As Object) Handles ucOptCond1.UnitsChanged, ucOptCond0.UnitsChanged, ucFieldPs.UnitsChanged
@@ -225,7 +225,7 @@ Partial Public Class MainForm
         ' Unit changes before reporting is enabled are ignored, so the shared PlotHelpers
         ' units stay untouched.
         If Not _isReportEnabled Then Exit Sub
-        PlotHelpers.FlowUnit = ucTemp.DisplayUnit
+        PlotHelpers.PressureUnit = ucTemp.DisplayUnit
 
         ApplyUnitSettings()
 
@@ -269,8 +269,8 @@ Partial Public Class MainForm
         Handles ucFuelRate.UnitsChanged
 
         If Not _isReportEnabled Then Exit Sub
-        ' The fuel-rate control's unit is kept in PlotHelpers.SpeedUnit.
-        PlotHelpers.SpeedUnit = ucFuelRate.DisplayUnit
+        ' The fuel-rate control's unit is kept in PlotHelpers.FuelRateUnit.
+        PlotHelpers.FuelRateUnit = ucFuelRate.DisplayUnit
         ApplyUnitSettings()
 
     End Sub
@@ -297,9 +297,9 @@ Partial Public Class MainForm
 
         If Not _isReportEnabled Then Exit Sub
 
-        ' PlotHelpers.PressureUnit is the unit that AutoSetVvps converts VVP openings into for
+        ' PlotHelpers.StrokeUnit is the unit that AutoSetVvps converts VVP openings into for
         ' display.
-        PlotHelpers.PressureUnit = CType(sender, UnitConversion.UnitConvert).DisplayUnit
+        PlotHelpers.StrokeUnit = CType(sender, UnitConversion.UnitConvert).DisplayUnit
 
         ApplyUnitSettings()
 
@@ -450,8 +450,8 @@ Partial Public Class MainForm
                     lockPerfVarBtn = CType(FindControlByName(TabPage9, "chkLockPerfVarDevice" & (thisVVPIdx + 1)), CheckBox)
                     If (perfVarUnit.Tag.ToString = "0") AndAlso Not lockPerfVarBtn.Checked Then
                         ' Example: 0.37 becomes 37 %, which is then converted into
-                        ' PlotHelpers.PressureUnit for display.
-                        perfVarUnit.ReturnValue = CSng(perfVarUnit.Convert(vvp_Min * 100, UnitConversion.UnitTypeEnum.TypeStroke, "%", PlotHelpers.PressureUnit))
+                        ' PlotHelpers.StrokeUnit for display.
+                        perfVarUnit.ReturnValue = CSng(perfVarUnit.Convert(vvp_Min * 100, UnitConversion.UnitTypeEnum.TypeStroke, "%", PlotHelpers.StrokeUnit))
                     End If
                 Next thisVVPIdx
                 _suppressDeviceUpdate = False

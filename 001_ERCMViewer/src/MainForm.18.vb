@@ -445,7 +445,7 @@ Partial Public Class MainForm
                 Next
             Else
                 deviceNumber = index
-                percent = CSng(uc.Convert(uc.DisplayValue, UnitTypeEnum.TypeStroke, PlotHelpers.PressureUnit, "%"))
+                percent = CSng(uc.Convert(uc.DisplayValue, UnitTypeEnum.TypeStroke, PlotHelpers.StrokeUnit, "%"))
                 PlotHelpers.Kernel.ACI_SetVVPPercentOpen(deviceNumber, percent / 100)
             End If
 

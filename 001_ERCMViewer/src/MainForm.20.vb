@@ -104,22 +104,22 @@ Partial Public Class MainForm
                     ' Five equal steps give six labels. For example, 100 to 600 psiG gives a step
                     ' of 100 and labels 100, 200, ... 600 before unit conversion.
                     nScaleInc = (nXScaleMax - nXScaleMin) / 5
-                    lblXAxis0.Text = Format(ucOptCond0.Convert(nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblXAxis1.Text = Format(ucOptCond0.Convert(nScaleInc + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblXAxis2.Text = Format(ucOptCond0.Convert(nScaleInc * 2 + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblXAxis3.Text = Format(ucOptCond0.Convert(nScaleInc * 3 + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblXAxis4.Text = Format(ucOptCond0.Convert(nScaleInc * 4 + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblXAxis5.Text = Format(ucOptCond0.Convert(nXScaleMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+                    lblXAxis0.Text = Format(ucOptCond0.Convert(nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblXAxis1.Text = Format(ucOptCond0.Convert(nScaleInc + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblXAxis2.Text = Format(ucOptCond0.Convert(nScaleInc * 2 + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblXAxis3.Text = Format(ucOptCond0.Convert(nScaleInc * 3 + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblXAxis4.Text = Format(ucOptCond0.Convert(nScaleInc * 4 + nXScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblXAxis5.Text = Format(ucOptCond0.Convert(nXScaleMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
 
                     nScaleInc = (nYScaleMax - nYScaleMin) / 5
                     ' The Y labels run in reverse: lblYAxis5 holds the minimum and lblYAxis0 the
                     ' maximum.
-                    lblYAxis5.Text = Format(ucOptCond0.Convert(nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblYAxis4.Text = Format(ucOptCond0.Convert(nScaleInc + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblYAxis3.Text = Format(ucOptCond0.Convert(nScaleInc * 2 + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblYAxis2.Text = Format(ucOptCond0.Convert(nScaleInc * 3 + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblYAxis1.Text = Format(ucOptCond0.Convert(nScaleInc * 4 + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                    lblYAxis0.Text = Format(ucOptCond0.Convert(nYScaleMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+                    lblYAxis5.Text = Format(ucOptCond0.Convert(nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblYAxis4.Text = Format(ucOptCond0.Convert(nScaleInc + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblYAxis3.Text = Format(ucOptCond0.Convert(nScaleInc * 2 + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblYAxis2.Text = Format(ucOptCond0.Convert(nScaleInc * 3 + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblYAxis1.Text = Format(ucOptCond0.Convert(nScaleInc * 4 + nYScaleMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                    lblYAxis0.Text = Format(ucOptCond0.Convert(nYScaleMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
                     ' The second Y axis repeats the first here, and its tooltips are cleared
                     ' because the "% Torque" text only applies to the power tabs.
                     lblY2Axis5.Text = lblYAxis5.Text
@@ -180,12 +180,12 @@ Partial Public Class MainForm
                 End If
 
                 nScaleInc = (nPressMax - nPressMin) / 5
-                lblXAxis0.Text = Format(ucOptCond0.Convert(nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                lblXAxis1.Text = Format(ucOptCond0.Convert(nScaleInc + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                lblXAxis2.Text = Format(ucOptCond0.Convert(nScaleInc * 2 + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                lblXAxis3.Text = Format(ucOptCond0.Convert(nScaleInc * 3 + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                lblXAxis4.Text = Format(ucOptCond0.Convert(nScaleInc * 4 + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
-                lblXAxis5.Text = Format(ucOptCond0.Convert(nPressMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+                lblXAxis0.Text = Format(ucOptCond0.Convert(nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                lblXAxis1.Text = Format(ucOptCond0.Convert(nScaleInc + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                lblXAxis2.Text = Format(ucOptCond0.Convert(nScaleInc * 2 + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                lblXAxis3.Text = Format(ucOptCond0.Convert(nScaleInc * 3 + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                lblXAxis4.Text = Format(ucOptCond0.Convert(nScaleInc * 4 + nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
+                lblXAxis5.Text = Format(ucOptCond0.Convert(nPressMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
 
                 ' The load limits are overwritten with the same two values as the flow limits.
                 If _fullMapActive Then
@@ -277,8 +277,8 @@ Partial Public Class MainForm
                 If nPressMin = nPressMax Or nLoadMin = nLoadMax Then Exit Sub
                 ' Converted to display units so the scale matches ucRatedLoad.DisplayValue, which
                 ' the line is drawn at.
-                nPressMax = CSng(ucOptCond0.Convert(nPressMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-                nPressMin = CSng(ucOptCond0.Convert(nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
+                nPressMax = CSng(ucOptCond0.Convert(nPressMax, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+                nPressMin = CSng(ucOptCond0.Convert(nPressMin, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
                 nLoadMax = CSng(ucLoad.Convert(nLoadMax, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
                 nLoadMin = CSng(ucLoad.Convert(nLoadMin, UnitConversion.UnitTypeEnum.TypePower, "HP", PlotHelpers.PowerUnit))
                 _axisPen.Color = Color.Red

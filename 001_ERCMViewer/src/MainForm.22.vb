@@ -53,15 +53,15 @@ Partial Public Class MainForm
 			Me.ucOptCond0.Max = CSng(.RangeInfo(1, 2))
 			' The tooltips show the limits converted from psiG to the display unit. Speed is shown
 			' in rpm without conversion.
-			valueMin = CSng(Me.ucOptCond0.Convert(ucOptCond0.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-			valueMax = CSng(Me.ucOptCond0.Convert(ucOptCond0.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-			ToolTip1.SetToolTip(lblOptPs, "Min = " & valueMin & ",Max = " & valueMax & " " & PlotHelpers.FlowUnit)
+			valueMin = CSng(Me.ucOptCond0.Convert(ucOptCond0.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+			valueMax = CSng(Me.ucOptCond0.Convert(ucOptCond0.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+			ToolTip1.SetToolTip(lblOptPs, "Min = " & valueMin & ",Max = " & valueMax & " " & PlotHelpers.PressureUnit)
 
 			Me.ucOptCond1.Min = CSng(.RangeInfo(1, 3))
 			Me.ucOptCond1.Max = CSng(.RangeInfo(1, 4))
-			valueMin = CSng(Me.ucOptCond1.Convert(ucOptCond1.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-			valueMax = CSng(Me.ucOptCond1.Convert(ucOptCond1.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit))
-			ToolTip1.SetToolTip(lblOptPd, "Min = " & valueMin & ",Max = " & valueMax & " " & PlotHelpers.FlowUnit)
+			valueMin = CSng(Me.ucOptCond1.Convert(ucOptCond1.Min, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+			valueMax = CSng(Me.ucOptCond1.Convert(ucOptCond1.Max, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit))
+			ToolTip1.SetToolTip(lblOptPd, "Min = " & valueMin & ",Max = " & valueMax & " " & PlotHelpers.PressureUnit)
 
 			Me.ucOptCond2.Min = CSng(.RangeInfo(1, 5))
 			Me.ucOptCond2.Max = CSng(.RangeInfo(1, 6))

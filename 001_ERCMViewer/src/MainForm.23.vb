@@ -294,7 +294,7 @@ Partial Public Class MainForm
 						If VVPValveN = 0 Then
 							VVPValveN = CInt(Strings.Right(icvpd.Name, 1))
 						End If
-						Dim stk As Single = icvpd.Convert(icvpd.DisplayValue, UnitTypeEnum.TypeStroke, PlotHelpers.PressureUnit, "%")
+						Dim stk As Single = icvpd.Convert(icvpd.DisplayValue, UnitTypeEnum.TypeStroke, PlotHelpers.StrokeUnit, "%")
 						If VVPValveN > 0 Then
 							PlotHelpers.Kernel.ACI_SetVVPPercentOpen(VVPValveN, CDbl(stk / 100))
 						End If

@@ -72,16 +72,16 @@ Partial Public Class MainForm
 					S = S & ", Which is the normal full unload load step."
 				End If
 			End If
-			StartingPressure = CSng(ucFlow.Convert(StartingPressure, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-			Pd = CSng(ucFlow.Convert(Pd, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit))
+			StartingPressure = CSng(ucFlow.Convert(StartingPressure, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PressureUnit))
+			Pd = CSng(ucFlow.Convert(Pd, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PressureUnit))
 			' ArgStep now holds the converted stage 1 suction temperature for the message.
 			ArgStep = CSng(ucFlow.Convert(CSng(.StageInfo(1, 21)), UnitConversion.UnitTypeEnum.TypeTemperature, "deg F", TemperatureLabel))
 
 			'Message Box
 			SResult = "To prevent safety concerns during Startup, unit needs to be started in Load Step # " & S & vbCrLf & vbCrLf
-			SResult = SResult & "Inlet Ps(" & FlowUnit & "): " & Format(StartingPressure, "####0.0") & vbCrLf
+			SResult = SResult & "Inlet Ps(" & PressureUnit & "): " & Format(StartingPressure, "####0.0") & vbCrLf
 			SResult = SResult & "Inlet Ts(" & TemperatureLabel & "): " & Format(ArgStep, "##0.0") & vbCrLf
-			SResult = SResult & "Header Pd(" & FlowUnit & "): " & Format(Pd, "####0.0") & vbCrLf
+			SResult = SResult & "Header Pd(" & PressureUnit & "): " & Format(Pd, "####0.0") & vbCrLf
 			SResult = SResult & "Idle Speed(rpm): " & Format(Speed, "####0") & vbCrLf & vbCrLf
 			SResult = SResult & "eRCM Express returned Load Step Index: " & Format(SafeLoadStep, "####0")
 			Dim ResultBox As New ACI_Message_Box.ACIMsgBox

@@ -205,9 +205,9 @@ Partial Public Class MainForm
         If minRating < 0.0 Then
             replacement = "N/A"
         Else
-            ' Ratings are held in lbf and converted into VolumeUnit, which this report uses as the
+            ' Ratings are held in lbf and converted into ForceUnit, which this report uses as the
             ' force unit.
-            replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", VolumeUnit), "#########0.0") & " " & VolumeUnit
+            replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", ForceUnit), "#########0.0") & " " & ForceUnit
         End If
         tag = "[RLCOMP]"
         tagIndex = report.IndexOf(tag, tagIndex)
@@ -227,7 +227,7 @@ Partial Public Class MainForm
         If minRating < 0.0 Then
             replacement = "N/A"
         Else
-            replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", VolumeUnit), "#########0.0") & " " & VolumeUnit
+            replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", ForceUnit), "#########0.0") & " " & ForceUnit
         End If
         tag = "[RLTENS]"
         tagIndex = report.IndexOf(tag, tagIndex)
@@ -244,7 +244,7 @@ Partial Public Class MainForm
                 minRating = kernelControl.ThrowInfo(throwNumber, 11)
             End If
         Next
-        replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", VolumeUnit), "#########0.0") & " " & VolumeUnit
+        replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", ForceUnit), "#########0.0") & " " & ForceUnit
         tag = "[GRLCOMP]"
         tagIndex = report.IndexOf(tag, tagIndex)
         If tagIndex > 0 Then
@@ -260,7 +260,7 @@ Partial Public Class MainForm
                 minRating = kernelControl.ThrowInfo(throwNumber, 12)
             End If
         Next
-        replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", VolumeUnit), "#########0.0") & " " & VolumeUnit
+        replacement = Format(ucFlow.Convert(minRating, UnitConversion.UnitTypeEnum.TypeForce, "lbf", ForceUnit), "#########0.0") & " " & ForceUnit
         tag = "[GRLTENS]"
         tagIndex = report.IndexOf(tag, tagIndex)
         If tagIndex > 0 Then
@@ -298,9 +298,9 @@ Partial Public Class MainForm
         End If
 
         'Replace the Atmospheric Pressure
-        If FlowUnit.ToUpper.Contains("PSI") Then
+        If PressureUnit.ToUpper.Contains("PSI") Then
             pressureAbbrev = "psiA"
-        ElseIf FlowUnit.ToUpper.Contains("BAR") Then
+        ElseIf PressureUnit.ToUpper.Contains("BAR") Then
             pressureAbbrev = "barA"
         Else
             pressureAbbrev = "kpaA"
@@ -442,7 +442,7 @@ Partial Public Class MainForm
         ' Modes 1 and 2 append the basis of the special two-stage calculation: a fixed inter-stage
         ' pressure or a side-stream flow, both taken from stage 1.
         Select Case Kernel.Special2StageMode
-            Case 1 : unitText &= " Based on a fixed n-stg pressure of " & Format(ucFlow.Convert(Kernel.StageInfo(1, 139), UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
+            Case 1 : unitText &= " Based on a fixed n-stg pressure of " & Format(ucFlow.Convert(Kernel.StageInfo(1, 139), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PressureUnit), "#######0.000") & " " & PressureUnit
             Case 2 : unitText &= " Based on a Side Stream Out of " & Format(ucFlow.Convert(Kernel.StageInfo(1, 130), UnitConversion.UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
         End Select
         tag = "[WARNING]"
@@ -498,7 +498,7 @@ Partial Public Class MainForm
         Next
 
         'Since text can not contain superscripts or subscripts, params should never have images, convert the superscripted values to text.
-        unitText = FlowUnit
+        unitText = PressureUnit
         If unitText.Contains("³") Or unitText.Contains("²") Then
             position = unitText.IndexOf("³")
             If position <> -1 Then
@@ -538,7 +538,7 @@ Partial Public Class MainForm
         If _percentForce Then
             report = report.Replace("[uFORCE]", "%")
         Else
-            report = report.Replace("[uFORCE]", VolumeUnit)
+            report = report.Replace("[uFORCE]", ForceUnit)
         End If
         'Replace the [FILELOC]
         unitText = ShortenPath(CurrentFileName, 50)

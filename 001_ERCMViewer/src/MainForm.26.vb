@@ -102,7 +102,7 @@ Partial Public Class MainForm
             Else
                 Start = 0
             End If
-            If ThrowIsBlank = True Then tmpStr = "" Else tmpStr = Format(ucFlow.Convert(.HECylinderInfo(HEcomparison, eRCM_Kernel.CEngine.CylinderInfo.CylMWP), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##########0.00")
+            If ThrowIsBlank = True Then tmpStr = "" Else tmpStr = Format(ucFlow.Convert(.HECylinderInfo(HEcomparison, eRCM_Kernel.CEngine.CylinderInfo.CylMWP), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##########0.00")
             Test = "[H" & ThrowNum & "MWP]"
             Start = WtStr.IndexOf(Test, FroIdx)
             If Start > 0 Then
@@ -297,7 +297,7 @@ Partial Public Class MainForm
             Else
                 Start = 0
             End If
-            If ThrowIsBlank = True Then tmpStr = "" Else tmpStr = Format(ucFlow.Convert(.CECylinderInfo(CEcomparison, eRCM_Kernel.CEngine.CylinderInfo.CylMWP), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "##########0.00")
+            If ThrowIsBlank = True Then tmpStr = "" Else tmpStr = Format(ucFlow.Convert(.CECylinderInfo(CEcomparison, eRCM_Kernel.CEngine.CylinderInfo.CylMWP), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "##########0.00")
             Test = "[C" & ThrowNum & "MWP]"
             Start = WtStr.IndexOf(Test, FroIdx)
             If Start > 0 Then
@@ -455,7 +455,7 @@ Partial Public Class MainForm
                 tmpStr = tmpStr.Replace("%", "")
                 ' Both the percent sign and the current volume unit text are stripped so that only
                 ' the number goes into the template.
-                tmpStr = tmpStr.Replace(PlotHelpers.VolumeUnit, "")
+                tmpStr = tmpStr.Replace(PlotHelpers.ForceUnit, "")
                 If gridThrows.Item(1, iHE).Style.ForeColor = Drawing.Color.Red Then tmpStr = "\b\ul\i\cf6 " & tmpStr & "\b0\ul0\i0\cf1"
             End If
             Test = "[" & ThrowNum & "GRLC]"
@@ -471,7 +471,7 @@ Partial Public Class MainForm
             Else
                 tmpStr = gridThrows.Item(2, iHE).Value
                 tmpStr = tmpStr.Replace("%", "")
-                tmpStr = tmpStr.Replace(PlotHelpers.VolumeUnit, "")
+                tmpStr = tmpStr.Replace(PlotHelpers.ForceUnit, "")
                 If gridThrows.Item(2, iHE).Style.ForeColor = Drawing.Color.Red Then tmpStr = "\b\ul\i\cf6 " & tmpStr & "\b0\ul0\i0\cf1"
             End If
             Test = "[" & ThrowNum & "GRLT]"
@@ -487,7 +487,7 @@ Partial Public Class MainForm
             Else
                 tmpStr = gridThrows.Item(5, iHE).Value
                 tmpStr = tmpStr.Replace("%", "")
-                tmpStr = tmpStr.Replace(PlotHelpers.VolumeUnit, "")
+                tmpStr = tmpStr.Replace(PlotHelpers.ForceUnit, "")
                 If gridThrows.Item(5, iHE).Style.ForeColor = Drawing.Color.Red Then tmpStr = "\b\ul\i\cf6 " & tmpStr & "\b0\ul0\i0\cf1"
             End If
             Test = "[" & ThrowNum & "NRLC]"
@@ -503,7 +503,7 @@ Partial Public Class MainForm
             Else
                 tmpStr = gridThrows.Item(6, iHE).Value
                 tmpStr = tmpStr.Replace("%", "")
-                tmpStr = tmpStr.Replace(PlotHelpers.VolumeUnit, "")
+                tmpStr = tmpStr.Replace(PlotHelpers.ForceUnit, "")
                 If gridThrows.Item(6, iHE).Style.ForeColor = Drawing.Color.Red Then tmpStr = "\b\ul\i\cf6 " & tmpStr & "\b0\ul0\i0\cf1"
             End If
             Test = "[" & ThrowNum & "NRLT]"

@@ -27,9 +27,9 @@ Partial Public Class MainForm
 
         With PlotHelpers.Kernel
             iPos = 0
-            ' Stored in psiG and converted to PlotHelpers.FlowUnit. The format always gives at
+            ' Stored in psiG and converted to PlotHelpers.PressureUnit. The format always gives at
             ' least one integer digit and two decimals, so 0.5 becomes "0.50".
-            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 1), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
             sSearchString = "[PSMIN]"
             ' The search starts where the previous token was found, so these tokens must appear in
             ' the template in the order they are filled here.
@@ -39,7 +39,7 @@ Partial Public Class MainForm
                 vBuffer = vBuffer.Insert(iPos, sTemp)
             End If
 
-            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 2), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
             sSearchString = "[PSMAX]"
             iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
@@ -47,7 +47,7 @@ Partial Public Class MainForm
                 vBuffer = vBuffer.Insert(iPos, sTemp)
             End If
 
-            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 3), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 3), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
             sSearchString = "[PDMIN]"
             iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
@@ -55,7 +55,7 @@ Partial Public Class MainForm
                 vBuffer = vBuffer.Insert(iPos, sTemp)
             End If
 
-            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 4), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#####0.00")
+            sTemp = Format(ucFlow.Convert(.RangeInfo(1, 4), UnitConversion.UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#####0.00")
             sSearchString = "[PDMAX]"
             iPos = vBuffer.IndexOf(sSearchString, Math.Max(iPos, 0))
             If iPos > 0 Then
@@ -238,7 +238,7 @@ Partial Public Class MainForm
             ' Picks the absolute pressure unit that matches the family of the chosen pressure
             ' unit. Gauge and absolute variants map to the same unit, and anything unlisted falls
             ' back to KPa. The comparison is done in upper case.
-            Dim units As String = PlotHelpers.FlowUnit.ToUpper
+            Dim units As String = PlotHelpers.PressureUnit.ToUpper
             Dim sTempPress As String = ""
             Select Case units
                 Case "PSIG", "PSIA", "INH2OG", "INH2OA", "INHGG", "INHGA", "OZ/IN²G", "OZ/IN²A"
@@ -409,7 +409,7 @@ Partial Public Class MainForm
             vBuffer = vBuffer.Replace("[LSDEF]", sSearchString)
 
             ' *** UNITS ***
-            Dim sTempy As String = PlotHelpers.FlowUnit
+            Dim sTempy As String = PlotHelpers.PressureUnit
             ' RTF needs the superscript written as control words, so ³ takes precedence. ² is
             ' converted only when no ³ is present.
             If sTempy.Contains("³") Or sTempy.Contains("²") Then

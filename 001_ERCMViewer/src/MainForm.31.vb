@@ -50,16 +50,16 @@ Partial Public Class MainForm
         Dim I As Integer
         ' Validation below overwrites these shared PlotHelpers fields, so the originals are kept
         ' here and put back at the end; other code reading them afterwards sees the user's units.
-        Dim SavedPressUnit As String = PlotHelpers.FlowUnit
+        Dim SavedPressUnit As String = PlotHelpers.PressureUnit
         Dim SavedTempUnit As String = PlotHelpers.TemperatureLabel
         Dim SavedPowerUnit As String = PlotHelpers.PowerUnit
-        Dim SavedForceUnit As String = PlotHelpers.VolumeUnit
+        Dim SavedForceUnit As String = PlotHelpers.ForceUnit
         Dim SavedLengthUnit As String = PlotHelpers.LengthUnit
         'Make sure all units are valid strings
-        Select Case PlotHelpers.FlowUnit.ToUpper
+        Select Case PlotHelpers.PressureUnit.ToUpper
             Case "PSIG", "BARG", "KPAG"
             Case Else
-                PlotHelpers.FlowUnit = "psiG"
+                PlotHelpers.PressureUnit = "psiG"
         End Select
 
         Select Case PlotHelpers.TemperatureLabel.ToUpper
@@ -76,10 +76,10 @@ Partial Public Class MainForm
                 PlotHelpers.PowerUnit = "HP"
         End Select
 
-        Select Case PlotHelpers.VolumeUnit.ToUpper
+        Select Case PlotHelpers.ForceUnit.ToUpper
             Case "LBF", "KG"
             Case Else
-                PlotHelpers.VolumeUnit = "lbf"
+                PlotHelpers.ForceUnit = "lbf"
         End Select
 
         Select Case PlotHelpers.LengthUnit.ToUpper
@@ -94,17 +94,17 @@ Partial Public Class MainForm
 
             .WriteStartElement("Compressor")
             '<Units></Units>
-            If PlotHelpers.VolumeUnit.ToUpper = "LBF" Then
+            If PlotHelpers.ForceUnit.ToUpper = "LBF" Then
                 MassUnits = "lbm"
             Else
                 MassUnits = "kg"
             End If
             CompressorReportsXML.WriteStartElement("Units")
-            CompressorReportsXML.WriteAttributeString("Pressure", PlotHelpers.FlowUnit)
+            CompressorReportsXML.WriteAttributeString("Pressure", PlotHelpers.PressureUnit)
             CompressorReportsXML.WriteAttributeString("Temperature", PlotHelpers.TemperatureLabel)
             CompressorReportsXML.WriteAttributeString("Power", PlotHelpers.PowerUnit)
             CompressorReportsXML.WriteAttributeString("Mass", MassUnits)
-            CompressorReportsXML.WriteAttributeString("Force", PlotHelpers.VolumeUnit)
+            CompressorReportsXML.WriteAttributeString("Force", PlotHelpers.ForceUnit)
             CompressorReportsXML.WriteAttributeString("Length", PlotHelpers.LengthUnit)
             CompressorReportsXML.WriteEndElement()
 
@@ -129,10 +129,10 @@ Partial Public Class MainForm
             .WriteEndElement()
         End With
 
-        PlotHelpers.FlowUnit = SavedPressUnit
+        PlotHelpers.PressureUnit = SavedPressUnit
         PlotHelpers.TemperatureLabel = SavedTempUnit
         PlotHelpers.PowerUnit = SavedPowerUnit
-        PlotHelpers.VolumeUnit = SavedForceUnit
+        PlotHelpers.ForceUnit = SavedForceUnit
         PlotHelpers.LengthUnit = SavedLengthUnit
 
     End Sub
@@ -161,7 +161,7 @@ Partial Public Class MainForm
         Dim HE_CylinderNum As Integer
         Dim MassUnits As String
 
-        If PlotHelpers.VolumeUnit.ToUpper = "LBF" Then
+        If PlotHelpers.ForceUnit.ToUpper = "LBF" Then
             MassUnits = "lbm"
         Else
             MassUnits = "Kg"
@@ -194,11 +194,11 @@ Partial Public Class MainForm
             ' fall back to indexes 12 and 11, so tension and compression always come from the same
             ' pair.
             If .ThrowInfo([Throw], 15) > 0 And .ThrowInfo([Throw], 16) > 0 Then
-                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 16), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
-                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 15), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 16), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 15), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit), "#########0.0"))
             Else
-                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 12), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
-                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 11), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.VolumeUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLTensLimit", Format(convert.Convert(.ThrowInfo([Throw], 12), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit), "#########0.0"))
+                CompressorReportsXML.WriteAttributeString("RLCompLimit", Format(convert.Convert(.ThrowInfo([Throw], 11), UnitTypeEnum.TypeForce, "lbf", PlotHelpers.ForceUnit), "#########0.0"))
             End If
 
 
@@ -209,8 +209,8 @@ Partial Public Class MainForm
             CompressorReportsXML.WriteAttributeString("CE_Bore", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 18), UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
             CompressorReportsXML.WriteAttributeString("HE_Bore", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 18), UnitTypeEnum.TypeDistance, "in", PlotHelpers.LengthUnit), "#######0.000"))
             ' Working pressures are gauge values, converted from psiG to the selected gauge unit.
-            CompressorReportsXML.WriteAttributeString("CE_MWP", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 24), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#########0.0"))
-            CompressorReportsXML.WriteAttributeString("HE_MWP", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 24), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#########0.0"))
+            CompressorReportsXML.WriteAttributeString("CE_MWP", Format(convert.Convert(.CECylinderInfo(CE_CylinderNum, 24), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#########0.0"))
+            CompressorReportsXML.WriteAttributeString("HE_MWP", Format(convert.Convert(.HECylinderInfo(HE_CylinderNum, 24), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#########0.0"))
             ' Stage is written raw, with no unit conversion.
             CompressorReportsXML.WriteAttributeString("CE_Stage", .CECylinderInfo(CE_CylinderNum, 17))
             CompressorReportsXML.WriteAttributeString("HE_Stage", .HECylinderInfo(HE_CylinderNum, 17))
@@ -230,9 +230,9 @@ Partial Public Class MainForm
         With PlotHelpers.Kernel
             ' Unit_Data pressures are absolute, so the gauge unit is swapped for its absolute
             ' counterpart. After the earlier normalization only psiG, barG or kPaG can reach here.
-            If PlotHelpers.FlowUnit.ToUpper.Contains("PSI") Then
+            If PlotHelpers.PressureUnit.ToUpper.Contains("PSI") Then
                 TempPressUnit = "psiA"
-            ElseIf PlotHelpers.FlowUnit.ToUpper.Contains("BAR") Then
+            ElseIf PlotHelpers.PressureUnit.ToUpper.Contains("BAR") Then
                 TempPressUnit = "barA"
             Else
                 TempPressUnit = "kpaA"

@@ -209,20 +209,20 @@ Partial Public Class MainForm
         unitsKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ACI's eRCM Viewer\")
 
         'Load last used units of measure
-        FlowUnit = unitsKey.GetValue("PressureUnits", "psiG")
+        PressureUnit = unitsKey.GetValue("PressureUnits", "psiG")
         TemperatureLabel = unitsKey.GetValue("TempUnits", "° F")
         PowerUnit = unitsKey.GetValue("PowerUnits", "HP")
-        PressureUnit = unitsKey.GetValue("StrokeUnits", "%")
+        StrokeUnit = unitsKey.GetValue("StrokeUnits", "%")
         FlowRateUnit = unitsKey.GetValue("FlowUnits", "MMscfd")
-        VolumeUnit = unitsKey.GetValue("ForceUnits", "lbf")
-        SpeedUnit = unitsKey.GetValue("FuelrateUnits", "scf/hr")
+        ForceUnit = unitsKey.GetValue("ForceUnits", "lbf")
+        FuelRateUnit = unitsKey.GetValue("FuelrateUnits", "scf/hr")
         LengthUnit = unitsKey.GetValue("LengthUnits", "in")
         unitsKey.Close()
 
         'Optimization Condition Pressures
-        ucOptCond0.QuickSet(0.0F, UnitTypeEnum.TypePressure, FlowUnit, "psig", "#####0.00", Color.PeachPuff)
+        ucOptCond0.QuickSet(0.0F, UnitTypeEnum.TypePressure, PressureUnit, "psig", "#####0.00", Color.PeachPuff)
         ' Both pressure fields use the stored pressure unit.
-        ucOptCond1.QuickSet(0.0F, UnitTypeEnum.TypePressure, FlowUnit, "psig", "#####0.00", Color.PeachPuff)
+        ucOptCond1.QuickSet(0.0F, UnitTypeEnum.TypePressure, PressureUnit, "psig", "#####0.00", Color.PeachPuff)
 
         'Optimization Condition Speeds
         ucOptCond2.QuickSet(0.0F, UnitTypeEnum.TypeSpeed, "rpm", "rpm", "######0.0", Color.PeachPuff)
@@ -259,7 +259,7 @@ Partial Public Class MainForm
         ucTorque2.QuickSet(0.0F, UnitTypeEnum.TypePercent, "%", "%", "###0.0", Color.PeachPuff)
 
         'FuelRate
-        ucFuelRate.QuickSet(0.0F, UnitTypeEnum.TypeFuelRate, SpeedUnit, "scf/hr", "#####0.00", Color.PeachPuff)
+        ucFuelRate.QuickSet(0.0F, UnitTypeEnum.TypeFuelRate, FuelRateUnit, "scf/hr", "#####0.00", Color.PeachPuff)
 
         'IsenEff
         ucIsenEff.QuickSet(0.0F, UnitTypeEnum.TypePercent, "%", "%", "###0.0", Color.PeachPuff)

@@ -93,7 +93,7 @@ Partial Public Class MainForm
                     ucV = CType(PlotHelpers.FindControlByName(TabPage9, "ucPerfVarDevice" & i), UnitConvert)
                     ucV.Tag = 0
                     ucV.DisplayUnitType = UnitTypeEnum.TypeStroke
-                    ucV.DisplayUnit = PlotHelpers.PressureUnit
+                    ucV.DisplayUnit = PlotHelpers.StrokeUnit
                     ucV.ReturnUnit = "in"
                     ucV.Min = 0
                     ucV.Max = PlotHelpers.Kernel.HECylinderInfo(i, 38)
@@ -268,16 +268,16 @@ Partial Public Class MainForm
 
         ' RangeInfo pressure limits are in psiG and are converted only for the tooltip. The
         ' control limits stay as given.
-        lowFlow = ucFlow.Convert(ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-        highFlow = ucFlow.Convert(ucOptCond0.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-        ToolTip1.SetToolTip(lblOptPs, "Min = " & lowFlow & ", Max = " & highFlow & " " & PlotHelpers.FlowUnit)
+        lowFlow = ucFlow.Convert(ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+        highFlow = ucFlow.Convert(ucOptCond0.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+        ToolTip1.SetToolTip(lblOptPs, "Min = " & lowFlow & ", Max = " & highFlow & " " & PlotHelpers.PressureUnit)
 
         ucOptCond1.Min = objEng.RangeInfo(1, 3)
         ucOptCond1.Max = objEng.RangeInfo(1, 4)
 
-        lowFlow = ucFlow.Convert(ucOptCond1.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-        highFlow = ucFlow.Convert(ucOptCond1.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
-        ToolTip1.SetToolTip(lblOptPd, "Min = " & lowFlow & ", Max = " & highFlow & " " & PlotHelpers.FlowUnit)
+        lowFlow = ucFlow.Convert(ucOptCond1.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+        highFlow = ucFlow.Convert(ucOptCond1.Max, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+        ToolTip1.SetToolTip(lblOptPd, "Min = " & lowFlow & ", Max = " & highFlow & " " & PlotHelpers.PressureUnit)
 
         ucOptCond2.Min = objEng.RangeInfo(1, 5)
         ucOptCond2.Max = objEng.RangeInfo(1, 6)

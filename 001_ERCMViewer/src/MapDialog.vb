@@ -151,8 +151,8 @@ Public Class MapDialog
                 Case UnitConversion.UnitTypeEnum.TypePower : Return PowerUnit
                 Case UnitConversion.UnitTypeEnum.TypeFlowRate : Return FlowRateUnit
                 Case UnitConversion.UnitTypeEnum.TypeTemperature : Return TemperatureLabel
-                Case UnitConversion.UnitTypeEnum.TypeFuelRate : Return SpeedUnit
-                Case Else : Return FlowUnit
+                Case UnitConversion.UnitTypeEnum.TypeFuelRate : Return FuelRateUnit
+                Case Else : Return PressureUnit
             End Select
         End Get
         Set(value As String)
@@ -160,8 +160,8 @@ Public Class MapDialog
                 Case UnitConversion.UnitTypeEnum.TypePower : PowerUnit = value
                 Case UnitConversion.UnitTypeEnum.TypeFlowRate : FlowRateUnit = value
                 Case UnitConversion.UnitTypeEnum.TypeTemperature : TemperatureLabel = value
-                Case UnitConversion.UnitTypeEnum.TypeFuelRate : SpeedUnit = value
-                Case Else : FlowUnit = value
+                Case UnitConversion.UnitTypeEnum.TypeFuelRate : FuelRateUnit = value
+                Case Else : PressureUnit = value
             End Select
         End Set
     End Property
@@ -180,7 +180,7 @@ Public Class MapDialog
     End Function
 
     Protected Function DisplayP(p As Single) As Single
-        Return ucUnits.Convert(p, UnitConversion.UnitTypeEnum.TypePressure, "psiG", FlowUnit)
+        Return ucUnits.Convert(p, UnitConversion.UnitTypeEnum.TypePressure, "psiG", PressureUnit)
     End Function
 
     Private Function UnitText() As String
@@ -211,7 +211,7 @@ Public Class MapDialog
         Text = m.Title & BuildSuctionTempText()
         quiet = True
         If UnitsType = UnitConversion.UnitTypeEnum.TypePressure Then
-            ucUnits.QuickSet(0.0, UnitsType, FlowUnit, "psiG", "#####0.00", Color.PeachPuff)
+            ucUnits.QuickSet(0.0, UnitsType, PressureUnit, "psiG", "#####0.00", Color.PeachPuff)
         Else
             ucUnits.QuickSet(0.0, UnitsType, UnitOf(UnitsType), m.BaseUnit, "#####0.00", Color.PeachPuff)
         End If
@@ -520,7 +520,7 @@ Public Class MapDialog
 
 #Region "Read-out, copy, close"
     Protected Function ToPsig(p As Single) As Single
-        Return ucUnits.Convert(p, UnitConversion.UnitTypeEnum.TypePressure, FlowUnit, "psiG")
+        Return ucUnits.Convert(p, UnitConversion.UnitTypeEnum.TypePressure, PressureUnit, "psiG")
     End Function
 
     Private Sub grid_CellMouseEnter(sender As Object, e As DataGridViewCellEventArgs) Handles grid.CellMouseEnter
@@ -529,7 +529,7 @@ Public Class MapDialog
     End Sub
 
     Protected Sub ReadOut(c As Integer, r As Integer)
-        lblReadout.Text = "Ps=" & Format(DisplayP(PsAt(c)), "####0.0") & " " & FlowUnit & ", Pd=" & Format(DisplayP(PdAt(r)), "####0.0") & " " & FlowUnit &
+        lblReadout.Text = "Ps=" & Format(DisplayP(PsAt(c)), "####0.0") & " " & PressureUnit & ", Pd=" & Format(DisplayP(PdAt(r)), "####0.0") & " " & PressureUnit &
             ", " & Metric.Title & "=" & grid(c + 1, r).Value & If(Metric.IsStep, "", " " & UnitText()) &
             If(steps(c, r) > 0, ", LS " & StepNames(steps(c, r)), "") & ", " & Format(speeds(c, r), "####0") & " rpm"
     End Sub

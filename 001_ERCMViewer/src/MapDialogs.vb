@@ -312,7 +312,7 @@ Public Class BearingDialog
         RestoreState()
         Dim f As New CellDetailsForm With {._cellData = String.Join(vbTab, data), ._columnCount = n, ._rowCount = 5, ._rowStart = 0, ._rowEnd = 4,
             ._startValue = t0, ._stepFactor = 5, ._tsModeText = "Columns: stage 1 Ts (deg F)",
-            ._psText = "Ps = " & Format(DisplayP(ps), "####0.0") & " " & FlowUnit, ._pdText = "Pd = " & Format(DisplayP(pd), "####0.0") & " " & FlowUnit}
+            ._psText = "Ps = " & Format(DisplayP(ps), "####0.0") & " " & PressureUnit, ._pdText = "Pd = " & Format(DisplayP(pd), "####0.0") & " " & PressureUnit}
         f.ShowDialog(Me)
     End Sub
 End Class

@@ -294,8 +294,8 @@ all_done:               sw.WriteLine("")
             Case 1
                 lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & _
                              Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), _
-                                                         UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#######0.000") & _
-                             " " & PlotHelpers.FlowUnit
+                                                         UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#######0.000") & _
+                             " " & PlotHelpers.PressureUnit
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & _

@@ -341,7 +341,7 @@ Public Class MultipointLoadStepForm
         Select Case PlotHelpers.Kernel.Special2StageMode
             Case 1
                 'Typically this would be 50 psiG, but display unit may be different. 
-                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit), "#######0.000") & " " & PlotHelpers.FlowUnit
+                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit), "#######0.000") & " " & PlotHelpers.PressureUnit
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(MainForm.ucFlow.Convert(PlotHelpers.Kernel.StageInfo(1, 130), UnitTypeEnum.TypeFlowRate, "MMscfd", PlotHelpers.FlowRateUnit), "#######0.000") & " " & PlotHelpers.FlowRateUnit

@@ -186,15 +186,15 @@ Module PlotHelpers
     Public TemperatureUnit As String
 
     Public UseAltUnits As Boolean
-    Public FlowUnit As String
+    Public PressureUnit As String
 
     Public TemperatureLabel As String
-    Public PressureUnit As String
+    Public StrokeUnit As String
     Public FlowRateUnit As String
     Public PowerUnit As String
     Public LengthUnit As String
-    Public VolumeUnit As String
-    Public SpeedUnit As String
+    Public ForceUnit As String
+    Public FuelRateUnit As String
 
     Public BasePressurePsia As Single
     Public BaseTemperatureR As Single

@@ -41,31 +41,31 @@ Public Class PrintPreviewForm
 		Select Case MainForm.tabCurves.SelectedIndex
 			Case 0
 				Me.lblYAxisTitle.Text = "Load (" & PowerUnit & ")"
-				Me.lblXAxisTitle.Text = "Suction Pressure (" & FlowUnit & ")"
+				Me.lblXAxisTitle.Text = "Suction Pressure (" & PressureUnit & ")"
 				Me.lblTitle.Text = "Suction vs Load"
-				Me.lblOptCond.Text = "Pd=" & CStr(MainForm.ucOptCond1.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Pd=" & CStr(MainForm.ucOptCond1.DisplayValue) & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 1
 				Me.lblYAxisTitle.Text = "Flow (" & FlowRateUnit & ")"
-				Me.lblXAxisTitle.Text = "Suction Pressure (" & FlowUnit & ")"
+				Me.lblXAxisTitle.Text = "Suction Pressure (" & PressureUnit & ")"
 				Me.lblTitle.Text = "Suction vs Flow"
-				Me.lblOptCond.Text = "Pd=" & CStr(MainForm.ucOptCond1.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Pd=" & CStr(MainForm.ucOptCond1.DisplayValue) & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 2
 				Me.lblYAxisTitle.Text = "Load (" & PowerUnit & ")"
-				Me.lblXAxisTitle.Text = "Discharge Pressure (" & FlowUnit & ")"
+				Me.lblXAxisTitle.Text = "Discharge Pressure (" & PressureUnit & ")"
 				Me.lblTitle.Text = "Discharge vs Load"
-				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 3
 				Me.lblYAxisTitle.Text = "Flow (" & PowerUnit & ")"
-				Me.lblXAxisTitle.Text = "Discharge Pressure (" & FlowUnit & ")"
+				Me.lblXAxisTitle.Text = "Discharge Pressure (" & PressureUnit & ")"
 				Me.lblTitle.Text = "Discharge vs Flow"
-				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 4
-				Me.lblYAxisTitle.Text = "Discharge Pressure (" & FlowUnit & ")"
-				Me.lblXAxisTitle.Text = "Suction Pressure (" & FlowUnit & ")"
+				Me.lblYAxisTitle.Text = "Discharge Pressure (" & PressureUnit & ")"
+				Me.lblXAxisTitle.Text = "Suction Pressure (" & PressureUnit & ")"
 				Me.lblTitle.Text = "Load Curves for Load Step " & MainForm.lstLoadSteps.SelectedItem.ToString
 				Me.lblOptCond.Text = "Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
@@ -460,13 +460,13 @@ Public Class PrintPreviewForm
 						Dim dDischPressureMax As Single = CSng(Kernel.RangeInfo(1, 4))
 						' RangeInfo holds pressures in psiG. They are converted to the display
 						' unit so they match the axis labels.
-						PressureMin = CSng(convertU.Convert(PressureMin, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-						PressureMax = CSng(convertU.Convert(PressureMax, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-						dDischPressureMin = CSng(convertU.Convert(dDischPressureMin, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-						dDischPressureMax = CSng(convertU.Convert(dDischPressureMax, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
+						PressureMin = CSng(convertU.Convert(PressureMin, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
+						PressureMax = CSng(convertU.Convert(PressureMax, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
+						dDischPressureMin = CSng(convertU.Convert(dDischPressureMin, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
+						dDischPressureMax = CSng(convertU.Convert(dDischPressureMax, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
 
 						writer.WriteLine()
-						writer.WriteLine("Rows = Discharge Pressure (" & FlowUnit & "): Columns = Suction Pressures.")
+						writer.WriteLine("Rows = Discharge Pressure (" & PressureUnit & "): Columns = Suction Pressures.")
 						writer.WriteLine()
 
 						'build the header line
@@ -518,24 +518,24 @@ Public Class PrintPreviewForm
 
 							Case 0, 1
 								stemp3 = "Suction"
-								writer.WriteLine("Pd (" & FlowUnit & ")" & TabChar & CStr(MainForm.ucOptCond1.DisplayValue))
+								writer.WriteLine("Pd (" & PressureUnit & ")" & TabChar & CStr(MainForm.ucOptCond1.DisplayValue))
 								'determine how big the x axis is - use max/mins and convert
 								PressureMin = CSng(Kernel.RangeInfo(1, 1))
 								PressureMax = CSng(Kernel.RangeInfo(1, 2))
 
-								PressureMin = CSng(convertU.Convert(PressureMin, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-								PressureMax = CSng(convertU.Convert(PressureMax, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
+								PressureMin = CSng(convertU.Convert(PressureMin, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
+								PressureMax = CSng(convertU.Convert(PressureMax, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
 
 							Case 2, 3
 								stemp3 = "Discharge"
 
-								writer.WriteLine("Ps (" & FlowUnit & ")" & TabChar & CStr(MainForm.ucOptCond0.DisplayValue))
+								writer.WriteLine("Ps (" & PressureUnit & ")" & TabChar & CStr(MainForm.ucOptCond0.DisplayValue))
 								'determine how big the x axis is - use max/mins and convert
 								PressureMin = CSng(Kernel.RangeInfo(1, 3))
 								PressureMax = CSng(Kernel.RangeInfo(1, 4))
 
-								PressureMin = CSng(convertU.Convert(PressureMin, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
-								PressureMax = CSng(convertU.Convert(PressureMax, UnitTypeEnum.TypePressure, "psiG", FlowUnit))
+								PressureMin = CSng(convertU.Convert(PressureMin, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
+								PressureMax = CSng(convertU.Convert(PressureMax, UnitTypeEnum.TypePressure, "psiG", PressureUnit))
 
 						End Select
 
@@ -671,7 +671,7 @@ Public Class PrintPreviewForm
 				If MainForm.tabCurves.SelectedIndex < 2 Then
 					'suction pressure curves
 					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), Kernel.RangeInfo(1, 4)), Kernel.RangeInfo(1, 3)))
-					lblOptCond.Text = "Pd=" & value & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+					lblOptCond.Text = "Pd=" & value & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 					MainForm.ucOptCond1.DisplayValue = value
 					' The kernel and the graph panel keep the last pressure in the list after this
 					' loop ends. ACI_CalcWholeMap must run before showPicture, or the capture
@@ -680,7 +680,7 @@ Public Class PrintPreviewForm
 				Else
 					'pd curves
 					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), Kernel.RangeInfo(1, 12)), Kernel.RangeInfo(1, 1)))
-					lblOptCond.Text = "Ps=" & value & " " & FlowUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
+					lblOptCond.Text = "Ps=" & value & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 					MainForm.ucOptCond0.DisplayValue = value
 					Kernel.ACI_ChangeSuctPressG(CDbl(value), 1, False)
 				End If
@@ -776,7 +776,7 @@ Public Class PrintPreviewForm
 		If Strings.Right(sDefault, 1) <> ";" Then
 			sDefault = sDefault & ";"
 		End If
-		sMessage = "Enter series of " & sCurve & " pressures (" & FlowUnit & ") for these curves:" & vbCrLf & "(Seperate items by semicolons. Example: 100; 200; 300;)"
+		sMessage = "Enter series of " & sCurve & " pressures (" & PressureUnit & ") for these curves:" & vbCrLf & "(Seperate items by semicolons. Example: 100; 200; 300;)"
 		Dim sVal1 As String = msgInput.Display(sMessage, "eRCM Viewer", LocalizedText.GetString("sOk"), sDefault, Nothing, Nothing, False)
 		If Trim(sVal1) <> "" Then
 			Dim iHot As Integer = Len(sVal1)

@@ -38,7 +38,7 @@ Public Class PrintPreviewOptionsForm
                 lblYUnits2.Text = PlotHelpers.FlowRateUnit
                 lblYUnits3.Text = PlotHelpers.FlowRateUnit
         End Select
-        lblPressUnits.Text = PlotHelpers.FlowUnit
+        lblPressUnits.Text = PlotHelpers.PressureUnit
 
         'load current settings
         With PlotHelpers.Options
@@ -119,14 +119,14 @@ Public Class PrintPreviewOptionsForm
                     If .XValues(i) = -999999 Then
                         Grid1.Item(1, i).Value = ""
                     Else
-                        ' Polygon points are stored in psiG and shown in FlowUnit. cmdOk_Click
+                        ' Polygon points are stored in psiG and shown in PressureUnit. cmdOk_Click
                         ' converts them back.
-                        Grid1.Item(1, i).Value = MainForm.ucFlow.Convert(.XValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                        Grid1.Item(1, i).Value = MainForm.ucFlow.Convert(.XValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
                     End If
                     If .YValues(i) = -999999 Then
                         Grid1.Item(2, i).Value = ""
                     Else
-                        Grid1.Item(2, i).Value = MainForm.ucFlow.Convert(.YValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.FlowUnit)
+                        Grid1.Item(2, i).Value = MainForm.ucFlow.Convert(.YValues(i), UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
                     End If
                 Next i
             Else
@@ -406,12 +406,12 @@ Public Class PrintPreviewOptionsForm
                 If CStr(Grid1.Item(1, i).Value) = "" Then
                     .XValues(i) = -999999
                 Else
-                    .XValues(i) = CSng(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(1, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+                    .XValues(i) = CSng(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(1, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
                 End If
                 If CStr(Grid1.Item(2, i).Value) = "" Then
                     .YValues(i) = -999999
                 Else
-                    .YValues(i) = CSng(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(2, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.FlowUnit, "psiG"))
+                    .YValues(i) = CSng(MainForm.ucFlow.Convert(PlotHelpers.ParseFloatOrZero(CStr(Grid1.Item(2, i).Value)), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG"))
                 End If
             Next i
         End With

@@ -6,7 +6,7 @@ Partial Public Class SensitivityCheckForm
         ' Only modes 1 and 2 show the note; any other value leaves it hidden.
         Select Case Kernel.Special2StageMode
             Case 1
-                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", FlowUnit), "#######0.000") & " " & FlowUnit
+                lblSpecial2StgText.Text = "Based on a fixed n-stg pressure of " & Format(MainForm.ucFlow.Convert(Kernel.StageInfo(1, 139), UnitTypeEnum.TypePressure, "psiG", PressureUnit), "#######0.000") & " " & PressureUnit
                 lblSpecial2StgText.Visible = True
             Case 2
                 lblSpecial2StgText.Text = "Based on a Side Stream Out of " & Format(MainForm.ucFlow.Convert(Kernel.StageInfo(1, 130), UnitTypeEnum.TypeFlowRate, "MMscfd", FlowRateUnit), "#######0.000") & " " & FlowRateUnit
@@ -34,8 +34,8 @@ Partial Public Class SensitivityCheckForm
         Grid1(0, 7).Value = "Ts5:"
         Grid1(0, 8).Value = "Ts6:"
 
-        Grid1(3, 0).Value = FlowUnit
-        Grid1(3, 1).Value = FlowUnit
+        Grid1(3, 0).Value = PressureUnit
+        Grid1(3, 1).Value = PressureUnit
         Grid1(3, 2).Value = "rpm"
         ' There are six fixed temperature rows (Ts1 to Ts6), and Ts_Min/Ts_Max hold six entries,
         ' so at most six stages fit.
@@ -100,7 +100,7 @@ Partial Public Class SensitivityCheckForm
             Select Case TestCounter
                 Case 0, 1 ' Mean Value of Ps or Pd
                     ' Add the atmospheric pressure unless absolute pressures are used.
-                    If Strings.Right(FlowUnit, 1) <> "A" Then
+                    If Strings.Right(PressureUnit, 1) <> "A" Then
                         MeanVal = (ParseFloatOrZero(TempMaxVal1) + ParseFloatOrZero(TempMinVal1)) / 2 + Kernel.AtmPress
                     Else
                         MeanVal = (ParseFloatOrZero(TempMaxVal1) + ParseFloatOrZero(TempMinVal1)) / 2

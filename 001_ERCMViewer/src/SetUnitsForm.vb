@@ -18,13 +18,13 @@ Public Class SetUnitsForm
     Private Sub SetUnitsForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         'Load the current units
         ucFlowUnits.DisplayUnit = PlotHelpers.FlowRateUnit
-        ucPressureUnits.DisplayUnit = PlotHelpers.FlowUnit
+        ucPressureUnits.DisplayUnit = PlotHelpers.PressureUnit
         ucTemperatureUnits.DisplayUnit = PlotHelpers.TemperatureLabel
-        ucFuelRateUnits.DisplayUnit = PlotHelpers.SpeedUnit
+        ucFuelRateUnits.DisplayUnit = PlotHelpers.FuelRateUnit
         ucLoadUnits.DisplayUnit = PlotHelpers.PowerUnit
-        ucStrokeUnits.DisplayUnit = PlotHelpers.PressureUnit
+        ucStrokeUnits.DisplayUnit = PlotHelpers.StrokeUnit
         ucDistanceUnits.DisplayUnit = PlotHelpers.LengthUnit
-        ucForceUnits.DisplayUnit = PlotHelpers.VolumeUnit
+        ucForceUnits.DisplayUnit = PlotHelpers.ForceUnit
 
     End Sub
 
@@ -40,8 +40,8 @@ Public Class SetUnitsForm
             PlotHelpers.HasData = True
         End If
 
-        If ucPressureUnits.DisplayUnit <> PlotHelpers.FlowUnit Then
-            PlotHelpers.FlowUnit = ucPressureUnits.DisplayUnit
+        If ucPressureUnits.DisplayUnit <> PlotHelpers.PressureUnit Then
+            PlotHelpers.PressureUnit = ucPressureUnits.DisplayUnit
             PlotHelpers.HasData = True
         End If
 
@@ -50,8 +50,8 @@ Public Class SetUnitsForm
             PlotHelpers.HasData = True
         End If
 
-        If ucFuelRateUnits.DisplayUnit <> PlotHelpers.SpeedUnit Then
-            PlotHelpers.SpeedUnit = ucFuelRateUnits.DisplayUnit
+        If ucFuelRateUnits.DisplayUnit <> PlotHelpers.FuelRateUnit Then
+            PlotHelpers.FuelRateUnit = ucFuelRateUnits.DisplayUnit
             PlotHelpers.HasData = True
         End If
 
@@ -60,8 +60,8 @@ Public Class SetUnitsForm
             PlotHelpers.HasData = True
         End If
 
-        If ucStrokeUnits.DisplayUnit <> PlotHelpers.PressureUnit Then
-            PlotHelpers.PressureUnit = ucStrokeUnits.DisplayUnit
+        If ucStrokeUnits.DisplayUnit <> PlotHelpers.StrokeUnit Then
+            PlotHelpers.StrokeUnit = ucStrokeUnits.DisplayUnit
             PlotHelpers.HasData = True
         End If
 
@@ -71,8 +71,8 @@ Public Class SetUnitsForm
             PlotHelpers.HasData = True
         End If
 
-        If ucForceUnits.DisplayUnit <> PlotHelpers.VolumeUnit Then
-            PlotHelpers.VolumeUnit = ucForceUnits.DisplayUnit
+        If ucForceUnits.DisplayUnit <> PlotHelpers.ForceUnit Then
+            PlotHelpers.ForceUnit = ucForceUnits.DisplayUnit
             PlotHelpers.HasData = True
         End If
 
@@ -98,25 +98,25 @@ Public Class SetUnitsForm
         PlotHelpers.FlowRateUnit = "MMscfd"
         PlotHelpers.HasData = True
 
-        PlotHelpers.FlowUnit = "psiG"
+        PlotHelpers.PressureUnit = "psiG"
         PlotHelpers.HasData = True
 
         PlotHelpers.TemperatureLabel = "deg F"
         PlotHelpers.HasData = True
 
-        PlotHelpers.SpeedUnit = "scf/hr"
+        PlotHelpers.FuelRateUnit = "scf/hr"
         PlotHelpers.HasData = True
 
         PlotHelpers.PowerUnit = "hp"
         PlotHelpers.HasData = True
 
-        PlotHelpers.PressureUnit = "%"
+        PlotHelpers.StrokeUnit = "%"
         PlotHelpers.HasData = True
 
         PlotHelpers.LengthUnit = "in"
         PlotHelpers.HasData = True
 
-        PlotHelpers.VolumeUnit = "lbf"
+        PlotHelpers.ForceUnit = "lbf"
         PlotHelpers.HasData = True
 
         Me.Close()
@@ -126,25 +126,25 @@ Public Class SetUnitsForm
         PlotHelpers.FlowRateUnit = "Mscmd"
         PlotHelpers.HasData = True
 
-        PlotHelpers.FlowUnit = "kpag"
+        PlotHelpers.PressureUnit = "kpag"
         PlotHelpers.HasData = True
 
         PlotHelpers.TemperatureLabel = "deg C"
         PlotHelpers.HasData = True
 
-        PlotHelpers.SpeedUnit = "scm/hr"
+        PlotHelpers.FuelRateUnit = "scm/hr"
         PlotHelpers.HasData = True
 
         PlotHelpers.PowerUnit = "KW"
         PlotHelpers.HasData = True
 
-        PlotHelpers.PressureUnit = "%"
+        PlotHelpers.StrokeUnit = "%"
         PlotHelpers.HasData = True
 
         PlotHelpers.LengthUnit = "mm"
         PlotHelpers.HasData = True
 
-        PlotHelpers.VolumeUnit = "kg"
+        PlotHelpers.ForceUnit = "kg"
         PlotHelpers.HasData = True
 
         Me.Close()
@@ -153,25 +153,25 @@ Public Class SetUnitsForm
         PlotHelpers.FlowRateUnit = "MMscmd"
         PlotHelpers.HasData = True
 
-        PlotHelpers.FlowUnit = "barg"
+        PlotHelpers.PressureUnit = "barg"
         PlotHelpers.HasData = True
 
         PlotHelpers.TemperatureLabel = "deg C"
         PlotHelpers.HasData = True
 
-        PlotHelpers.SpeedUnit = "scm/hr"
+        PlotHelpers.FuelRateUnit = "scm/hr"
         PlotHelpers.HasData = True
 
         PlotHelpers.PowerUnit = "KW"
         PlotHelpers.HasData = True
 
-        PlotHelpers.PressureUnit = "%"
+        PlotHelpers.StrokeUnit = "%"
         PlotHelpers.HasData = True
 
         PlotHelpers.LengthUnit = "mm"
         PlotHelpers.HasData = True
 
-        PlotHelpers.VolumeUnit = "kg"
+        PlotHelpers.ForceUnit = "kg"
         PlotHelpers.HasData = True
 
         Me.Close()
@@ -181,25 +181,25 @@ Public Class SetUnitsForm
         PlotHelpers.FlowRateUnit = "Mscmd"
         PlotHelpers.HasData = True
 
-        PlotHelpers.FlowUnit = "kpag"
+        PlotHelpers.PressureUnit = "kpag"
         PlotHelpers.HasData = True
 
         PlotHelpers.TemperatureLabel = "deg C"
         PlotHelpers.HasData = True
 
-        PlotHelpers.SpeedUnit = "scm/hr"
+        PlotHelpers.FuelRateUnit = "scm/hr"
         PlotHelpers.HasData = True
 
         PlotHelpers.PowerUnit = "HP"
         PlotHelpers.HasData = True
 
-        PlotHelpers.PressureUnit = "%"
+        PlotHelpers.StrokeUnit = "%"
         PlotHelpers.HasData = True
 
         PlotHelpers.LengthUnit = "in"
         PlotHelpers.HasData = True
 
-        PlotHelpers.VolumeUnit = "kg"
+        PlotHelpers.ForceUnit = "kg"
         PlotHelpers.HasData = True
 
         Me.Close()

@@ -101,7 +101,7 @@ Public Class TablesCopyForm
 
         Dim objMsg As New ACIMsgBox()
 
-        strCB = "Ps-" & PlotHelpers.FlowUnit & vbTab & "Pd-" & PlotHelpers.FlowUnit & vbTab & ReportLabel & vbNewLine
+        strCB = "Ps-" & PlotHelpers.PressureUnit & vbTab & "Pd-" & PlotHelpers.PressureUnit & vbTab & ReportLabel & vbNewLine
         ' The column count is fixed at 21, so the grid needs at least 22 columns. Each data cell
         ' becomes one line; for example, 21 columns by 10 data rows gives 210 lines after the
         ' title line.

@@ -35,7 +35,7 @@ Public Class AutomationTabTests
                 applyUnits.Invoke(form, Nothing)
             End Try
             ' Quick Sets > Metric (kPa) gives pressures in kPa.
-            Dim names As String() = {"FlowUnit", "TemperatureLabel", "PressureUnit", "FlowRateUnit", "PowerUnit", "LengthUnit", "VolumeUnit", "SpeedUnit"}
+            Dim names As String() = {"PressureUnit", "TemperatureLabel", "StrokeUnit", "FlowRateUnit", "PowerUnit", "LengthUnit", "ForceUnit", "FuelRateUnit"}
             Dim stored As Object() = names.Select(Function(n) GetType(ERCMViewer.PlotHelpers).GetField(n).GetValue(Nothing)).ToArray()
             Try
                 Using units As New ERCMViewer.SetUnitsForm()
@@ -43,7 +43,7 @@ Public Class AutomationTabTests
                 End Using
                 applyUnits.Invoke(form, Nothing)
                 Assert.Equal(413.69, form.ucOptCond0.DisplayValue, 2) ' 60 psig
-                Assert.Equal("kg", ERCMViewer.PlotHelpers.VolumeUnit)
+                Assert.Equal("kg", ERCMViewer.PlotHelpers.ForceUnit)
             Finally
                 For i As Integer = 0 To names.Length - 1
                     GetType(ERCMViewer.PlotHelpers).GetField(names(i)).SetValue(Nothing, stored(i))
