@@ -182,7 +182,7 @@ Public Class AutomationControlForm
     End Sub
 
     Private Sub AutomationControlForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        PlotHelpers.IsMetric = False
+        PlotHelpers.AutomationPanelOpen = False
     End Sub
 
     Private Sub cmdNdxHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNdxHelp.Click

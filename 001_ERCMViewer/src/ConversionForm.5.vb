@@ -235,7 +235,7 @@ Partial Public Class ConversionForm
     Private Sub OnFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Closing counts as a cancel, the same as pressing Escape.
         _cancelRequested = True
-        PlotHelpers.IsSmoothed = False
+        PlotHelpers.AutomationItemsOn = False
 
         ' This runs on every close, so a resolution set by OpenViewerFile never outlasts the
         ' dialog.

@@ -19,14 +19,14 @@ Partial Public Class ConversionForm
 
         'only true when item was checked and user indicates continue
         Dim loUserMsg As New ACIMsgBox
-        ' Checking the box needs IsMetric to be True and a Yes from the user. In every other case
-        ' it ends up unchecked with IsSmoothed False.
+        ' Checking the box needs AutomationPanelOpen to be True and a Yes from the user. In every other
+        ' case it ends up unchecked with AutomationItemsOn False.
         If chkAutomationItems.Checked = True Then
-            If PlotHelpers.IsMetric = False Then
+            If PlotHelpers.AutomationPanelOpen = False Then
                 loUserMsg.Display(PlotHelpers.LocalizedText.GetString("sTurnOnAutomationWatch"),
                                   0, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
                 chkAutomationItems.Checked = False
-                PlotHelpers.IsSmoothed = False
+                PlotHelpers.AutomationItemsOn = False
             Else
                 Dim loRetMsg As MsgBoxResult
 
@@ -34,13 +34,13 @@ Partial Public Class ConversionForm
                                              4, "eRCM Viewer", PlotHelpers.LocalizedText.GetString("sYes"), PlotHelpers.LocalizedText.GetString("sNo"), "", Nothing, Nothing)
                 If loRetMsg = MsgBoxResult.No Then
                     chkAutomationItems.Checked = False
-                    PlotHelpers.IsSmoothed = False
+                    PlotHelpers.AutomationItemsOn = False
                 Else
-                    PlotHelpers.IsSmoothed = True
+                    PlotHelpers.AutomationItemsOn = True
                 End If
             End If
         Else
-            PlotHelpers.IsSmoothed = False
+            PlotHelpers.AutomationItemsOn = False
         End If
     End Sub
 
@@ -65,7 +65,7 @@ Partial Public Class ConversionForm
             End If
 
             'can't use automation panel when using beta format at same time.
-            If PlotHelpers.IsMetric = True Then
+            If PlotHelpers.AutomationPanelOpen = True Then
                 loUserMsg.Display("Automation Panel needs to be disabled prior to using this feature.",
                                   0, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
                 chkBetaFormat.Checked = False

@@ -26,8 +26,8 @@ Partial Public Class CurvePrintForm
 
         Dim FinalOutput As Image
 
-        If File.Exists(PlotHelpers.TemperatureUnit & "LSRptTemplate.rtf") = False Then
-            Result.Display(PlotHelpers.LocalizedText.GetString("sMissingRptTemplate") & vbNewLine & PlotHelpers.TemperatureUnit & "LSRptTemplate.rtf",
+        If File.Exists(PlotHelpers.ProgramFolder & "LSRptTemplate.rtf") = False Then
+            Result.Display(PlotHelpers.LocalizedText.GetString("sMissingRptTemplate") & vbNewLine & PlotHelpers.ProgramFolder & "LSRptTemplate.rtf",
                            MsgBoxStyle.OkOnly,
                            "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", FinalOutput, Nothing)
 
@@ -36,11 +36,11 @@ Partial Public Class CurvePrintForm
         ' Every exit path below resets the cursor to Default.
         Cursor = Cursors.WaitCursor
         Try
-            Using sr As New StreamReader(File.Open(PlotHelpers.TemperatureUnit & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+            Using sr As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
                 sReturn = sr.ReadToEnd()
             End Using
         Catch ex As Exception
-            Result.Display("Cannot find or open the file " & PlotHelpers.TemperatureUnit & "LSRptTemplate.rtf",
+            Result.Display("Cannot find or open the file " & PlotHelpers.ProgramFolder & "LSRptTemplate.rtf",
                            MsgBoxStyle.OkOnly,
                            "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", FinalOutput, Nothing)
             Cursor = Cursors.Default

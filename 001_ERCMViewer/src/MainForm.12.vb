@@ -387,13 +387,13 @@ Partial Public Class MainForm
 
         'Save LSList and LSSettings status
         Dim iFileNumToSave As Integer
-        ' YAxisTitle holds the path of the LSSettings file here. It writes one Boolean per load
+        ' LoadStepSettingsFile holds the path of the LSSettings file here. It writes one Boolean per load
         ' step, in list order. This has to happen before lstLoadSteps is cleared and before
-        ' YAxisTitle is emptied further down.
-        If PlotHelpers.YAxisTitle <> "" Then
-            PlotHelpers.YAxisTitle = PlotHelpers.Kernel.ACI_SafeDir(PlotHelpers.YAxisTitle, 0)
+        ' LoadStepSettingsFile is emptied further down.
+        If PlotHelpers.LoadStepSettingsFile <> "" Then
+            PlotHelpers.LoadStepSettingsFile = PlotHelpers.Kernel.ACI_SafeDir(PlotHelpers.LoadStepSettingsFile, 0)
             Try
-                Using binWriter As New System.IO.BinaryWriter(File.Open(PlotHelpers.YAxisTitle, FileMode.Create, FileAccess.Write))
+                Using binWriter As New System.IO.BinaryWriter(File.Open(PlotHelpers.LoadStepSettingsFile, FileMode.Create, FileAccess.Write))
                     For iFileNumToSave = 0 To lstLoadSteps.Items.Count - 1
                         binWriter.Write(lstLoadSteps.GetItemChecked(iFileNumToSave))
                     Next
@@ -434,7 +434,7 @@ Partial Public Class MainForm
         _dragStep = -1
 
         PlotHelpers.CurrentFileName = ""
-        PlotHelpers.YAxisTitle = ""
+        PlotHelpers.LoadStepSettingsFile = ""
         _fullMapActive = False
         mnuPrintGraph.Enabled = False
         mnuPrintPointReport.Enabled = False
@@ -462,7 +462,7 @@ Partial Public Class MainForm
             PlotHelpers.StepNames(iStep) = ""
         Next
 
-        PlotHelpers.IsSmoothed = False
+        PlotHelpers.AutomationItemsOn = False
 
         VarChanged = False
         TabPage11grdChanged = False

@@ -343,14 +343,14 @@ Partial Class MainForm
                         sval._maxValue = CSng(lblYAxis0.Text)
                         sval._minValue = CSng(lblYAxis5.Text)
 
-                        ' ShowCurveLabels is cleared before the dialog and is true afterwards only
+                        ' DialogAccepted is cleared before the dialog and is true afterwards only
                         ' if it was set while the dialog was open, so it acts as the accept
                         ' signal.
-                        PlotHelpers.ShowCurveLabels = False
+                        PlotHelpers.DialogAccepted = False
 
                         sval.ShowDialog(Me)
 
-                        If PlotHelpers.ShowCurveLabels Then
+                        If PlotHelpers.DialogAccepted Then
 
                             Dim dy As Single
 
@@ -452,11 +452,11 @@ Partial Class MainForm
                     Case 4
                         With New SuctionDischargePlotDialog
                             .lblLSNum.Text = PlotHelpers.StepNames(PlotHelpers.RowIndex)
-                            PlotHelpers.ShowCurveLabels = False
+                            PlotHelpers.DialogAccepted = False
 
                             .ShowDialog(Me)
 
-                            If PlotHelpers.ShowCurveLabels Then
+                            If PlotHelpers.DialogAccepted Then
                                 lblYAxis0.Visible = True
                                 SetConditionsEnabled(False)
                                 RenderCurves(True, False)

@@ -331,7 +331,7 @@ Partial Public Class MainForm
     Private Sub LoadAd()
         Dim ds As New DataSet
         Dim sSQL As String
-        _database = New SQLiteConnection("Data Source=" & PlotHelpers.TemperatureUnit & "AdsDb.db;Version=3;")  '3.23
+        _database = New SQLiteConnection("Data Source=" & PlotHelpers.ProgramFolder & "AdsDb.db;Version=3;")  '3.23
         Try
             _database.SetPassword(BuildPasswordFromEncodedText())
             _database.Open()

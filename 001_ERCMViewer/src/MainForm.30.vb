@@ -43,7 +43,7 @@ Partial Public Class MainForm
 
         Try
             'open the help file
-            ShellOpen(PlotHelpers.TemperatureUnit & "eRCM Viewer Manual.pdf")
+            ShellOpen(PlotHelpers.ProgramFolder & "eRCM Viewer Manual.pdf")
 
         Catch ex As Exception
             MsgBox("Missing eRCM Viewer Manual.")

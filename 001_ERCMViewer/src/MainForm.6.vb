@@ -332,7 +332,7 @@ Public Partial Class MainForm
         Dim sql As String
         Dim ds As New DataSet
 
-        PlotHelpers.TemperatureUnit = My.Application.Info.DirectoryPath & "\"
+        PlotHelpers.ProgramFolder = My.Application.Info.DirectoryPath & "\"
         Dim srtCommonAppPathAci As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\ACI\eRCM Viewer\"
 
         ' With the picture box as parent, Transparent shows the ad image behind the buttons,
@@ -346,7 +346,7 @@ Public Partial Class MainForm
         Try
             ' Any failure here, such as a missing file, wrong password or bad table, leaves
             ' the ad timer off and the ad buttons disabled.
-            _database = New SQLiteConnection("Data Source=" & PlotHelpers.TemperatureUnit & "AdsDb.db;Version=3;")
+            _database = New SQLiteConnection("Data Source=" & PlotHelpers.ProgramFolder & "AdsDb.db;Version=3;")
             _database.SetPassword(BuildPasswordFromEncodedText())
             _database.Open()
 
@@ -655,16 +655,16 @@ Public Partial Class MainForm
     Private Sub LoadReportTemplates()
 
         Try
-            Using reader As New StreamReader(File.Open(PlotHelpers.TemperatureUnit & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+            Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
                 PlotHelpers.Arguments(0) = reader.ReadToEnd()
             End Using
-            Using reader As New StreamReader(File.Open(PlotHelpers.TemperatureUnit & "PointRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+            Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "PointRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
                 PlotHelpers.Arguments(1) = reader.ReadToEnd()
             End Using
-            Using reader As New StreamReader(File.Open(PlotHelpers.TemperatureUnit & "ThumbnailRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+            Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "ThumbnailRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
                 PlotHelpers.Arguments(2) = reader.ReadToEnd()
             End Using
-            Using reader As New StreamReader(File.Open(PlotHelpers.TemperatureUnit & "AutomationRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+            Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "AutomationRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
                 PlotHelpers.Arguments(3) = reader.ReadToEnd()
             End Using
         Catch ex As Exception

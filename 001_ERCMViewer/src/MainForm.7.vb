@@ -148,22 +148,22 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Points PlotHelpers.YAxisTitle at the unit's LSSettings file in the application data folder, where
+    ''' Points PlotHelpers.LoadStepSettingsFile at the unit's LSSettings file in the application data folder, where
     ''' ResetForm keeps each load step's check state, and gives the kernel the states kept there. ResetForm
     ''' writes only into an existing file, so an absent one is created empty.
     ''' </summary>
     Private Sub RestoreLoadStepStates(ByVal filePath As String)
-        PlotHelpers.YAxisTitle = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & Path.GetFileName(filePath) & ".lss"
+        PlotHelpers.LoadStepSettingsFile = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\" & Path.GetFileName(filePath) & ".lss"
         Try
-            If Not File.Exists(PlotHelpers.YAxisTitle) Then File.Create(PlotHelpers.YAxisTitle).Dispose()
-            Using reader As New BinaryReader(File.OpenRead(PlotHelpers.YAxisTitle))
+            If Not File.Exists(PlotHelpers.LoadStepSettingsFile) Then File.Create(PlotHelpers.LoadStepSettingsFile).Dispose()
+            Using reader As New BinaryReader(File.OpenRead(PlotHelpers.LoadStepSettingsFile))
                 For i As Integer = 1 To Math.Min(Kernel.NumberOfLoadSteps, reader.BaseStream.Length)
                     Kernel.ACI_SetLoadStepActive(i, reader.ReadBoolean())
                 Next
             End Using
         Catch ex As Exception
             ' Where the folder can't be written, no states are kept.
-            PlotHelpers.YAxisTitle = ""
+            PlotHelpers.LoadStepSettingsFile = ""
         End Try
     End Sub
 
@@ -179,7 +179,7 @@ Partial Public Class MainForm
             Dim rtfText As String
             ' The file is opened read-only with FileShare.Read, so other readers are not blocked
             ' while it is read.
-            Using reader As New StreamReader(File.Open(TemperatureUnit & "ACIRptLogo.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+            Using reader As New StreamReader(File.Open(ProgramFolder & "ACIRptLogo.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
                 rtfText = reader.ReadToEnd
             End Using
 

@@ -47,7 +47,7 @@ Partial Public Class MainForm
         If PlotHelpers.Helpers.IsDisposed Then PlotHelpers.Helpers = New AutomationControlForm()
         ' Label3 is the designer's note that the panel is also on the main screen.
         PlotHelpers.Helpers.Label3.Visible = False
-        PlotHelpers.IsMetric = True
+        PlotHelpers.AutomationPanelOpen = True
         PlotHelpers.Helpers.Show(Me)
         PlotHelpers.Helpers.Activate()
     End Sub

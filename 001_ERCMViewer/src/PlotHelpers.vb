@@ -171,19 +171,19 @@ Module PlotHelpers
     Public ShowGrid As Boolean
     Public ShowLabels As Boolean
     Public XAxisTitle As String
-    Public YAxisTitle As String
+    Public LoadStepSettingsFile As String
     Public MinX As Single
     Public MaxX As Single
     Public LoadStepCount As Integer
-    Public IsSmoothed As Boolean
+    Public AutomationItemsOn As Boolean
     Public OffsetX As Single
     Public OffsetY As Single
     Public ScaleX As Single
     Public ScaleY As Single
     Public PaddingX As Single
     Public PaddingY As Single
-    Public IsMetric As Boolean
-    Public TemperatureUnit As String
+    Public AutomationPanelOpen As Boolean
+    Public ProgramFolder As String
 
     Public UseAltUnits As Boolean
     Public PressureUnit As String
@@ -223,7 +223,7 @@ Module PlotHelpers
 
     Public ReportMode As Single
     Public FixedBhp As Single
-    Public ShowCurveLabels As Boolean
+    Public DialogAccepted As Boolean
 
     Public Options As CurveOptions
     Public ExportFileName As String

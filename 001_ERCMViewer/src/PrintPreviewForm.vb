@@ -864,8 +864,8 @@ Public Class PrintPreviewForm
 
 		' The template name is prefixed with the temperature unit and looked up relative to the
 		' current directory.
-		If Not File.Exists(TemperatureUnit & "LSRptTemplate.rtf") Then
-			acimsgBox.Display(LocalizedText.GetString("sMissingRptTemplate") & vbCrLf & TemperatureUnit & "LSRptTemplate.rtf", MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+		If Not File.Exists(ProgramFolder & "LSRptTemplate.rtf") Then
+			acimsgBox.Display(LocalizedText.GetString("sMissingRptTemplate") & vbCrLf & ProgramFolder & "LSRptTemplate.rtf", MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
 			Exit Sub
 		End If
 
@@ -873,11 +873,11 @@ Public Class PrintPreviewForm
 
 		Try
 			Using reader As StreamReader = New StreamReader(
-			  File.Open(TemperatureUnit & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
+			  File.Open(ProgramFolder & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
 				sLSTemplate = reader.ReadToEnd
 			End Using
 		Catch ex As Exception
-			acimsgBox.Display("Cannot find or open the file " & TemperatureUnit & "LSRptTemplate.rtf", MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
+			acimsgBox.Display("Cannot find or open the file " & ProgramFolder & "LSRptTemplate.rtf", MsgBoxStyle.OkOnly, "eRCM Viewer", "", LocalizedText.GetString("sOk"), "", Nothing, Nothing)
 			Me.Cursor = Cursors.Default
 			Exit Sub
 		End Try

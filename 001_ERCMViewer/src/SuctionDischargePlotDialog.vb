@@ -40,13 +40,13 @@ Public Class SuctionDischargePlotDialog
             End If
         End If
         ' Only Continue sets this true, so it tells callers the user confirmed the dialog.
-        PlotHelpers.ShowCurveLabels = True
+        PlotHelpers.DialogAccepted = True
         Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles cmdCancel.Click
-        PlotHelpers.ShowCurveLabels = False
+        PlotHelpers.DialogAccepted = False
         Me.Close()
     End Sub
 
@@ -55,7 +55,7 @@ Public Class SuctionDischargePlotDialog
     ''' </summary>
     Private Sub frmPsVsPd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) _
             Handles MyBase.Load
-        PlotHelpers.ShowCurveLabels = False
+        PlotHelpers.DialogAccepted = False
         PlotHelpers.ReportMode = 0
         PlotHelpers.FixedBhp = 0
     End Sub

@@ -59,8 +59,8 @@ Public Class YAxisLimitsDialog
     End Sub
     '
     Private Sub cmdCancelYAxisChange_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancelYAxisChange.Click
-        ' Cancel turns curve labels off, and Continue turns them on.
-        PlotHelpers.ShowCurveLabels = False
+        ' Cancel clears DialogAccepted, and Continue sets it.
+        PlotHelpers.DialogAccepted = False
         Me.Close()
     End Sub
     '
@@ -107,7 +107,7 @@ Public Class YAxisLimitsDialog
             MainForm.sngYAxisMax = newMax
             MainForm.sngYAxisMin = newMin
         End With
-        PlotHelpers.ShowCurveLabels = True
+        PlotHelpers.DialogAccepted = True
         Me.Close()
     End Sub
     '

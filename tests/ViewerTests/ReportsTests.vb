@@ -31,7 +31,7 @@ Public Class ReportsTests
         File.Delete(pdf)
         Using form As New ERCMViewer.MainForm()
             OpenInMainForm(form, ExampleUnit())
-            ERCMViewer.PlotHelpers.TemperatureUnit = AppDomain.CurrentDomain.BaseDirectory & Path.DirectorySeparatorChar
+            ERCMViewer.PlotHelpers.ProgramFolder = AppDomain.CurrentDomain.BaseDirectory & Path.DirectorySeparatorChar
             ERCMViewer.PlotHelpers.RpnEngine = New SubSystems.RP.Rpn()
             GetType(ERCMViewer.MainForm).GetMethod("LoadReportLogo", Flags).Invoke(form, Nothing)
             GetType(ERCMViewer.MainForm).GetMethod("LoadReportTemplates", Flags).Invoke(form, Nothing)
