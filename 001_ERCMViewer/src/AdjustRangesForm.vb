@@ -27,24 +27,23 @@ Public Class AdjustRangesForm
       .Item(0, 1).Value = "Discharge:"
       .Item(0, 2).Value = "Speed:"
 
-      ' OffsetX/OffsetY are the suction limits, ScaleX/ScaleY the discharge limits, and
-      ' PaddingX/PaddingY the speed limits in RPM.
-      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      ' The pressure limits are kept in psiG and the speed limits in RPM.
+      value = unitConv.Convert(PlotHelpers.MinSuctionPressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MinDischargePressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 1).Value = value
 
-      .Item(1, 2).Value = PlotHelpers.PaddingX
+      .Item(1, 2).Value = PlotHelpers.MinUnitSpeed
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MaxSuctionPressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MaxDischargePressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 1).Value = value
 
-      .Item(2, 2).Value = PlotHelpers.PaddingY
+      .Item(2, 2).Value = PlotHelpers.MaxUnitSpeed
 
 
       value = unitConv.Convert(MainForm.ucOptCond0.Min, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
@@ -87,40 +86,40 @@ Public Class AdjustRangesForm
 
     With Grid
       'Set min/max values to absolutes because we can measure pressure to full vacuum.....
-      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MinSuctionPressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MinDischargePressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(1, 1).Value = value
 
-      .Item(1, 2).Value = PlotHelpers.PaddingX
+      .Item(1, 2).Value = PlotHelpers.MinUnitSpeed
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MaxSuctionPressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MaxDischargePressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(2, 1).Value = value
 
-      .Item(2, 2).Value = PlotHelpers.PaddingY
+      .Item(2, 2).Value = PlotHelpers.MaxUnitSpeed
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MinSuctionPressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(3, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleX, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MinDischargePressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(3, 1).Value = value
 
-      .Item(3, 2).Value = PlotHelpers.PaddingX
+      .Item(3, 2).Value = PlotHelpers.MinUnitSpeed
 
 
-      value = unitConv.Convert(PlotHelpers.OffsetY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MaxSuctionPressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(4, 0).Value = value
 
-      value = unitConv.Convert(PlotHelpers.ScaleY, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
+      value = unitConv.Convert(PlotHelpers.MaxDischargePressure, UnitTypeEnum.TypePressure, "psiG", PlotHelpers.PressureUnit)
       .Item(4, 1).Value = value
 
-      .Item(4, 2).Value = PlotHelpers.PaddingY
+      .Item(4, 2).Value = PlotHelpers.MaxUnitSpeed
 
     End With
 
@@ -140,32 +139,32 @@ Public Class AdjustRangesForm
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
       ' A user min may equal the absolute min but must stay below the absolute max. A user max,
       ' further down, must be above the min and may equal the max.
-      If value >= PlotHelpers.OffsetX And value < PlotHelpers.OffsetY Then
+      If value >= PlotHelpers.MinSuctionPressure And value < PlotHelpers.MaxSuctionPressure Then
         PlotHelpers.Kernel.ACI_SetRangesSuctPressG(1, value)
       End If
 
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(3, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
-      If value >= PlotHelpers.ScaleX And value < PlotHelpers.ScaleY Then
+      If value >= PlotHelpers.MinDischargePressure And value < PlotHelpers.MaxDischargePressure Then
         PlotHelpers.Kernel.ACI_SetRangesDischPressG(1, value)
       End If
 
       value = PlotHelpers.ParseFloatOrZero(.Item(3, 2).Value)
-      If value >= PlotHelpers.PaddingX And value < PlotHelpers.PaddingY Then
+      If value >= PlotHelpers.MinUnitSpeed And value < PlotHelpers.MaxUnitSpeed Then
         PlotHelpers.Kernel.ACI_SetRangesSpeed(1, value)
       End If
 
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 0).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
-      If value > PlotHelpers.OffsetX And value <= PlotHelpers.OffsetY Then
+      If value > PlotHelpers.MinSuctionPressure And value <= PlotHelpers.MaxSuctionPressure Then
         PlotHelpers.Kernel.ACI_SetRangesSuctPressG(2, value)
       End If
 
       value = unitConv.Convert(PlotHelpers.ParseFloatOrZero(.Item(4, 1).Value), UnitTypeEnum.TypePressure, PlotHelpers.PressureUnit, "psiG")
-      If value > PlotHelpers.ScaleX And value <= PlotHelpers.ScaleY Then
+      If value > PlotHelpers.MinDischargePressure And value <= PlotHelpers.MaxDischargePressure Then
         PlotHelpers.Kernel.ACI_SetRangesDischPressG(2, value)
       End If
 
       value = PlotHelpers.ParseFloatOrZero(.Item(4, 2).Value)
-      If value > PlotHelpers.PaddingX And value <= PlotHelpers.PaddingY Then
+      If value > PlotHelpers.MinUnitSpeed And value <= PlotHelpers.MaxUnitSpeed Then
         PlotHelpers.Kernel.ACI_SetRangesSpeed(2, value)
       End If
 

@@ -25,11 +25,11 @@ Partial Public Class ConversionForm
         ' settings file has changed it.
         _savedResolution = PlotHelpers.Kernel.ACI_NRL_Resolution
 
-        ucSpeed1.BaseZ = PlotHelpers.MinPlotValue
+        ucSpeed1.BaseZ = PlotHelpers.GasBaseZ
         ucSpeed1.BasePressurePSIA = PlotHelpers.BasePressurePsia
         ucSpeed1.BaseTemperatureR = PlotHelpers.BaseTemperatureR
-        ucSpeed1.SpecificGravity = PlotHelpers.MaxPlotValue
-        ucSpeed1.MoleWeight = PlotHelpers.GridStep
+        ucSpeed1.SpecificGravity = PlotHelpers.GasSpecificGravity
+        ucSpeed1.MoleWeight = PlotHelpers.GasMoleWeight
 
         MainForm.tabPointPerf.SelectedIndex = 0
 

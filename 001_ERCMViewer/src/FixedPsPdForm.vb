@@ -56,15 +56,15 @@ Public Class FixedPsPdForm
         ' Both flow controls get the same base values so min and max convert alike.
         ucMaxFlow.BasePressurePSIA = PlotHelpers.BasePressurePsia
         ucMaxFlow.BaseTemperatureR = PlotHelpers.BaseTemperatureR
-        ucMaxFlow.BaseZ = PlotHelpers.MinPlotValue
-        ucMaxFlow.SpecificGravity = PlotHelpers.MaxPlotValue
-        ucMaxFlow.MoleWeight = PlotHelpers.GridStep
+        ucMaxFlow.BaseZ = PlotHelpers.GasBaseZ
+        ucMaxFlow.SpecificGravity = PlotHelpers.GasSpecificGravity
+        ucMaxFlow.MoleWeight = PlotHelpers.GasMoleWeight
 
         ucMinFlow.BasePressurePSIA = PlotHelpers.BasePressurePsia
         ucMinFlow.BaseTemperatureR = PlotHelpers.BaseTemperatureR
-        ucMinFlow.BaseZ = PlotHelpers.MinPlotValue
-        ucMinFlow.SpecificGravity = PlotHelpers.MaxPlotValue
-        ucMinFlow.MoleWeight = PlotHelpers.GridStep
+        ucMinFlow.BaseZ = PlotHelpers.GasBaseZ
+        ucMinFlow.SpecificGravity = PlotHelpers.GasSpecificGravity
+        ucMinFlow.MoleWeight = PlotHelpers.GasMoleWeight
 
         ' The designer item sits at index 0, so combo index n is load step n and index 0 means
         ' every load step.

@@ -121,9 +121,9 @@ Public Class FlowMapForm
         ucTargetFlow.QuickSet(0.0, UnitTypeEnum.TypeFlowRate, FlowRateUnit, "MMscfd", "#######0.00", Color.PeachPuff)
         ucTargetFlow.BasePressurePSIA = BasePressurePsia
         ucTargetFlow.BaseTemperatureR = BaseTemperatureR
-        ucTargetFlow.BaseZ = MinPlotValue
-        ucTargetFlow.SpecificGravity = MaxPlotValue
-        ucTargetFlow.MoleWeight = GridStep
+        ucTargetFlow.BaseZ = GasBaseZ
+        ucTargetFlow.SpecificGravity = GasSpecificGravity
+        ucTargetFlow.MoleWeight = GasMoleWeight
 
         'Draw the axis on the plotting picturebox
         plotBitmap = New Bitmap(pbGraph.Width, pbGraph.Height)

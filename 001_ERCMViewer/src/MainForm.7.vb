@@ -92,14 +92,14 @@ Partial Public Class MainForm
 
         PlotHelpers.CurrentFileName = filePath
         Me.Text = _defaultCaption & " - " & Path.GetFileName(filePath)
-        OffsetX = Kernel.RangeInfo(1, 1) : OffsetY = Kernel.RangeInfo(1, 2)
-        ScaleX = Kernel.RangeInfo(1, 3) : ScaleY = Kernel.RangeInfo(1, 4)
-        PaddingX = Kernel.RangeInfo(1, 5) : PaddingY = Kernel.RangeInfo(1, 6)
+        MinSuctionPressure = Kernel.RangeInfo(1, 1) : MaxSuctionPressure = Kernel.RangeInfo(1, 2)
+        MinDischargePressure = Kernel.RangeInfo(1, 3) : MaxDischargePressure = Kernel.RangeInfo(1, 4)
+        MinUnitSpeed = Kernel.RangeInfo(1, 5) : MaxUnitSpeed = Kernel.RangeInfo(1, 6)
         BasePressurePsia = Kernel.ACI_FrameBasePressAbsForFlow
         BaseTemperatureR = Kernel.ACI_FrameBaseTempRForFlow
-        MinPlotValue = Kernel.StageInfo(1, 15)
-        MaxPlotValue = Kernel.StageInfo(1, 16)
-        GridStep = Kernel.StageInfo(1, 17)
+        GasBaseZ = Kernel.StageInfo(1, 15)
+        GasSpecificGravity = Kernel.StageInfo(1, 16)
+        GasMoleWeight = Kernel.StageInfo(1, 17)
         _relativeHumidity = Val(Kernel.RelativeHumidity)
         _wetCompoundAmounts = New Single() {}
         If Kernel.GetGasInfo(0) = 7 Then

@@ -92,9 +92,9 @@ Public Class MapDialog
         Controls.Add(pnlBottom)
         ucUnits.BasePressurePSIA = BasePressurePsia
         ucUnits.BaseTemperatureR = BaseTemperatureR
-        ucUnits.BaseZ = MinPlotValue
-        ucUnits.SpecificGravity = MaxPlotValue
-        ucUnits.MoleWeight = GridStep
+        ucUnits.BaseZ = GasBaseZ
+        ucUnits.SpecificGravity = GasSpecificGravity
+        ucUnits.MoleWeight = GasMoleWeight
         ucUnits.AtmPressure = CSng(Kernel.AtmPress)
         rpm0 = Kernel.ACI_CurrentRPM
         maxLoad0 = Kernel.ACI_FrameMaxAllowedBHP

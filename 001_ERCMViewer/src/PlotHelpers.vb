@@ -176,12 +176,12 @@ Module PlotHelpers
     Public MaxX As Single
     Public LoadStepCount As Integer
     Public AutomationItemsOn As Boolean
-    Public OffsetX As Single
-    Public OffsetY As Single
-    Public ScaleX As Single
-    Public ScaleY As Single
-    Public PaddingX As Single
-    Public PaddingY As Single
+    Public MinSuctionPressure As Single
+    Public MaxSuctionPressure As Single
+    Public MinDischargePressure As Single
+    Public MaxDischargePressure As Single
+    Public MinUnitSpeed As Single
+    Public MaxUnitSpeed As Single
     Public AutomationPanelOpen As Boolean
     Public ProgramFolder As String
 
@@ -198,9 +198,9 @@ Module PlotHelpers
 
     Public BasePressurePsia As Single
     Public BaseTemperatureR As Single
-    Public MinPlotValue As Single
-    Public MaxPlotValue As Single
-    Public GridStep As Single
+    Public GasBaseZ As Single
+    Public GasSpecificGravity As Single
+    Public GasMoleWeight As Single
 
     Public TotalFlow As Double
     Public TotalPower As Double

@@ -12,7 +12,7 @@ Public Class OpenFileTests
             Assert.Equal(ERCMViewer.PlotHelpers.Kernel.LoadStepName(2), ERCMViewer.PlotHelpers.StepNames(2))
             Assert.True(form.ucLoad.ReturnValue > 0)
             Assert.Equal(CSng(ERCMViewer.PlotHelpers.Kernel.ACI_SinglePointUnitBHP), form.ucLoad.ReturnValue, 1)
-            Assert.Equal(ERCMViewer.PlotHelpers.Kernel.RangeInfo(1, 2), ERCMViewer.PlotHelpers.OffsetY)
+            Assert.Equal(ERCMViewer.PlotHelpers.Kernel.RangeInfo(1, 2), ERCMViewer.PlotHelpers.MaxSuctionPressure)
             Assert.True(form.mnuPrintPointReport.Enabled)
         End Using
     End Sub
