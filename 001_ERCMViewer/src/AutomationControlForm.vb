@@ -67,7 +67,7 @@ Public Class AutomationControlForm
 
         kernelControl = PlotHelpers.Kernel
 
-        tempLoadStep = PlotHelpers.RowIndex
+        tempLoadStep = PlotHelpers.SelectedLoadStep
 
         ' Read before any kernel call, so every reset block restores the same speed and pressure.
         Dim tempRPM As Single = kernelControl.ACI_CurrentRPM

@@ -137,7 +137,7 @@ Public Class InterstageInputsForm
 
                 ' Recalculates after this stage's inputs are set, so the results read below
                 ' include them.
-                PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+                PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, True, True)
 
                 'Make the stuff to be displayed....readable...
                 .Item(stage + 1, 7).Value = Format(PlotHelpers.Kernel.StageInfo(stage, MW_StageInfo.iRp), "#0.0000")

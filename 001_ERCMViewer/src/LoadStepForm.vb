@@ -311,7 +311,7 @@ Partial Public Class LoadStepForm
         Dim mfltMaxLoadChng As Single
 
         fUnitConversion.AtmPressure = PlotHelpers.Kernel.AtmPress
-        C_LSInit = PlotHelpers.RowIndex
+        C_LSInit = PlotHelpers.SelectedLoadStep
 
         With PlotHelpers.Kernel
 

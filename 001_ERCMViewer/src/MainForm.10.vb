@@ -72,7 +72,7 @@ Partial Public Class MainForm
             ' selects the first list entry and returns without refreshing.
             If iLS >= 1 Then
                 'set the current load step, with its clearances when a search above found it
-                RowIndex = iLS
+                SelectedLoadStep = iLS
                 .ACI_ImplementLoadStepClrs(iLS)
 
                 'rebalance flows

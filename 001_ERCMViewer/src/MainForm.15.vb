@@ -59,7 +59,7 @@ Partial Public Class MainForm
         End If
 
         If LSNum < 1 Then LSNum = 1
-        PlotHelpers.RowIndex = LSNum
+        PlotHelpers.SelectedLoadStep = LSNum
 
         If tabPointPerf.SelectedIndex = 1 Then RenderCurves(False, False)
 
@@ -95,7 +95,7 @@ Partial Public Class MainForm
         If LSNum < 1 Then LSNum = 1
         PlotHelpers.Kernel.ACI_LoadStepActive(LSNum)
         PlotHelpers.Kernel.ACI_SetLoadStepActive(LSNum, newvalueisochecked)
-        PlotHelpers.RowIndex = LSNum
+        PlotHelpers.SelectedLoadStep = LSNum
 
         If tabPointPerf.SelectedIndex = 1 Then RenderCurves(True, False)
 
@@ -113,7 +113,7 @@ Partial Public Class MainForm
 
         ' Step 1 uses the base diagram file; later steps insert "_N" before a four-character
         ' extension. For example, unit.bmp with step 3 gives unit_3.bmp.
-        If PlotHelpers.RowIndex > 1 Then sname = Strings.Left(sname, Len(sname) - 4) & "_" & PlotHelpers.RowIndex & Strings.Right(sname, 4)
+        If PlotHelpers.SelectedLoadStep > 1 Then sname = Strings.Left(sname, Len(sname) - 4) & "_" & PlotHelpers.SelectedLoadStep & Strings.Right(sname, 4)
 
         ' If no file exists for the step, the picture box keeps its previous image.
         If System.IO.File.Exists(sname) Then
@@ -279,18 +279,18 @@ Partial Public Class MainForm
                     If mnuLSSelectionBestLoad.Checked Then
                         ' Criterion 1 is used for best load and 2 for best flow. Criterion 3
                         ' applies when neither menu item is checked.
-                        PlotHelpers.RowIndex = .FindOptimalLoadStep(1, 0, -1)
+                        PlotHelpers.SelectedLoadStep = .FindOptimalLoadStep(1, 0, -1)
                     ElseIf mnuLSSelectionBestFlow.Checked Then
-                        PlotHelpers.RowIndex = .FindOptimalLoadStep(2, 0, -1)
+                        PlotHelpers.SelectedLoadStep = .FindOptimalLoadStep(2, 0, -1)
                     Else
-                        PlotHelpers.RowIndex = .FindOptimalLoadStep(3, 0, -1)
+                        PlotHelpers.SelectedLoadStep = .FindOptimalLoadStep(3, 0, -1)
                     End If
 
                     ' The control name is built as "ucPerfVarDevice" & (_dragStep + 2), because +
                     ' binds tighter than &. For example, _dragStep 1 gives "ucPerfVarDevice3". A
                     ' negative _dragStep skips this update.
                     If _dragStep >= 0 Then
-                        Dim copval As Single = .ACI_FindCOPACClr(PlotHelpers.RowIndex, .ACI_FrameMaxAllowedBHP())
+                        Dim copval As Single = .ACI_FindCOPACClr(PlotHelpers.SelectedLoadStep, .ACI_FrameMaxAllowedBHP())
                         If copval <= 0 Then copval = 0
                         Dim ctlName As String = "ucPerfVarDevice" & _dragStep + 2
                         Dim uc As UnitConversion.UnitConvert = PlotHelpers.FindControlByName(TabPage9, ctlName)

@@ -105,7 +105,7 @@ Partial Public Class MainForm
                     ' set interstage temperatures, then apply load-step pressures.
                     ' ApplyOperatingConditions uses the same order.
                     .ACI_SetErrorsFound(0)
-                    .ACI_ImplementLoadStepClrs(PlotHelpers.RowIndex)
+                    .ACI_ImplementLoadStepClrs(PlotHelpers.SelectedLoadStep)
                     .ACI_ChangeOperatingConditionsTs1Ps1PdN(ucOptCond3.ReturnValue, ucOptCond0.ReturnValue, ucOptCond1.ReturnValue)
 
                     ' Stage 1 suction temperature goes in through Ts1. Stages 2 to 6 are set
@@ -116,7 +116,7 @@ Partial Public Class MainForm
                     If .NumberOfStages > 4 Then .ACI_ChangeSuctTempF(ucOptCond7.ReturnValue, 5, True)
                     If .NumberOfStages > 5 Then .ACI_ChangeSuctTempF(ucOptCond8.ReturnValue, 6, True)
 
-                    .ACI_ImplementLoadStepPressures(PlotHelpers.RowIndex)
+                    .ACI_ImplementLoadStepPressures(PlotHelpers.SelectedLoadStep)
 
                     ' Only gas type 7 carries wet compounds and humidity. They are reapplied
                     ' at the current Ts1 and Ps1. The detailed mode decides which kernel call
@@ -130,7 +130,7 @@ Partial Public Class MainForm
                         End If
                     End If
 
-                    .ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+                    .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, True, True)
                     LoadWarning = ""
 
                     ' Above max allowed load gives "Over Allowed", with "Over Rated" added
@@ -201,7 +201,7 @@ Partial Public Class MainForm
             ' Tab 4 already rebuilt the kernel point above, so the load step is not reapplied
             ' there.
             If Not tabCurves.SelectedIndex = 4 Then
-                If Not _skipLoadStepRefresh Then Call ApplyLoadStep(PlotHelpers.RowIndex)
+                If Not _skipLoadStepRefresh Then Call ApplyLoadStep(PlotHelpers.SelectedLoadStep)
             End If
 
             ' With smearing on, no crosshair is drawn.
@@ -378,7 +378,7 @@ Partial Public Class MainForm
                 ' cannot reject this one.
                 .ACI_SetErrorsFound(0)
                 Call ApplyOperatingConditions()
-                .ACI_CalcSinglePoint(PlotHelpers.RowIndex, False, True)
+                .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, False, True)
                 ' Load is rounded to 2 decimals before the limit test. Unlike
                 ' UpdateCurvePoint, any nonzero error rejects the step. Steps run upward, so
                 ' the first match is the smallest opening.
@@ -401,7 +401,7 @@ Partial Public Class MainForm
                         .ACI_SetVVPPercentOpen(cylIdx, vvpPercentOpenUnits(cylIdx))
                     Next cylIdx
                     Call ApplyOperatingConditions()
-                    .ACI_CalcSinglePoint(PlotHelpers.RowIndex, False, True)
+                    .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, False, True)
                 Else
                     For cylIdx = 1 To .NumberOfCylinders
                         [throw] = .ACI_CylindersThrowNum(cylIdx)
@@ -426,7 +426,7 @@ Partial Public Class MainForm
                     If tabPointPerf.SelectedIndex = 1 Then Call RenderCurves(True, False)
                     .ACI_SetErrorsFound(0)
                     Call ApplyOperatingConditions()
-                    .ACI_CalcSinglePoint(PlotHelpers.RowIndex, False, True)
+                    .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, False, True)
                     Call OnCurveMouseMove()
                 End If
 
@@ -461,7 +461,7 @@ Partial Public Class MainForm
                 If tabPointPerf.SelectedIndex = 1 Then Call RenderCurves(True, False)
                 .ACI_SetErrorsFound(0)
                 Call ApplyOperatingConditions()
-                .ACI_CalcSinglePoint(PlotHelpers.RowIndex, False, True)
+                .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, False, True)
                 Call OnCurveMouseMove()
             End If
 
@@ -480,7 +480,7 @@ Partial Public Class MainForm
 
         With PlotHelpers.Kernel
 
-            .ACI_ImplementLoadStepClrs(PlotHelpers.RowIndex)
+            .ACI_ImplementLoadStepClrs(PlotHelpers.SelectedLoadStep)
             .ACI_ChangeOperatingConditionsTs1Ps1PdN(CDbl(ucOptCond3.ReturnValue), CDbl(ucOptCond0.ReturnValue), CDbl(ucOptCond1.ReturnValue))
 
             If .NumberOfStages > 1 Then .ACI_ChangeSuctTempF(ucOptCond4.ReturnValue, 2, True)
@@ -489,7 +489,7 @@ Partial Public Class MainForm
             If .NumberOfStages > 4 Then .ACI_ChangeSuctTempF(ucOptCond7.ReturnValue, 5, True)
             If .NumberOfStages > 5 Then .ACI_ChangeSuctTempF(ucOptCond8.ReturnValue, 6, True)
 
-            .ACI_ImplementLoadStepPressures(PlotHelpers.RowIndex)
+            .ACI_ImplementLoadStepPressures(PlotHelpers.SelectedLoadStep)
 
             If PlotHelpers.Kernel.GetGasInfo(0) = 7 Then
                 PlotHelpers.Kernel.ProSim_SetWetCompoundAmounts(0, _wetCompoundAmounts)

@@ -373,7 +373,7 @@ Partial Public Class MainForm
                 ' search, so the optimal step is found for those values.
                 PlotHelpers.Kernel.ACI_ChangeOperatingConditionsTs1Ps1PdN(ucOptCond3.ReturnValue, ucOptCond0.ReturnValue, ucOptCond1.ReturnValue)
                 PlotHelpers.Kernel.ACI_ImplementLoadStepPressures(1)
-                PlotHelpers.RowIndex = PlotHelpers.Kernel.FindOptimalLoadStep(_loadSearchMode, 0, -1)
+                PlotHelpers.SelectedLoadStep = PlotHelpers.Kernel.FindOptimalLoadStep(_loadSearchMode, 0, -1)
                 RenderCurves(True, False)
                 OnCurveMouseMove()
             End If

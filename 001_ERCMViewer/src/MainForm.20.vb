@@ -265,7 +265,7 @@ Partial Public Class MainForm
 
             ' CInt(True) is -1 in Visual Basic, so this flag is -1 on the flow tabs and 0
             ' otherwise.
-            PlotHelpers.DrawCurves(_curveGraphics, _axisPen, pbCurves, CInt(tabCurves.SelectedIndex = 1 Or tabCurves.SelectedIndex = 3), PlotHelpers.RowIndex, MinimumTorque, PlotHelpers.LoadStepCount)
+            PlotHelpers.DrawCurves(_curveGraphics, _axisPen, pbCurves, CInt(tabCurves.SelectedIndex = 1 Or tabCurves.SelectedIndex = 3), PlotHelpers.SelectedLoadStep, MinimumTorque, PlotHelpers.LoadStepCount)
 
             nPressMax = SFA.ACI_FullMap(3, 0)
             nPressMin = SFA.ACI_FullMap(2, 0)

@@ -209,7 +209,7 @@ Partial Class MainForm
             ' The graph target must be set before CalcSinglePoint so the point is calculated with
             ' cylinder data, and cleared with -1 after the dialog closes.
             PlotHelpers.Kernel.ACI_SetCylinderToGraph(1)
-            PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+            PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, True, True)
             ' The list index is 0-based and step numbers are 1-based, so index 0 is step 1.
             frm.loadStepId = lstLoadSteps.SelectedIndex + 1
             frm.ShowDialog(Me)
@@ -230,7 +230,7 @@ Partial Class MainForm
             Dim frm As RawDataSettings = New RawDataSettings
             PlotHelpers.Kernel.ACI_SetNRL_Resolution(1)  ' single points are always calculated at 1 degree
             PlotHelpers.Kernel.ACI_SetThrowToGraph(1)   ' forces the kernel to analyze and store load and dAP at each degree
-            PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+            PlotHelpers.Kernel.ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, True, True)
             frm.StepNum = lstLoadSteps.SelectedIndex + 1
             frm.CurrentCurvePoint = 1&
             frm.ShowDialog(Me)
@@ -451,7 +451,7 @@ Partial Class MainForm
                         End If
                     Case 4
                         With New SuctionDischargePlotDialog
-                            .lblLSNum.Text = PlotHelpers.StepNames(PlotHelpers.RowIndex)
+                            .lblLSNum.Text = PlotHelpers.StepNames(PlotHelpers.SelectedLoadStep)
                             PlotHelpers.DialogAccepted = False
 
                             .ShowDialog(Me)

@@ -56,7 +56,7 @@ Partial Public Class MainForm
 				spds(8) = .ACI_CurrentRPM
 
 				Dim percRPM As Single = .ACI_CurrentRPM
-				Dim ACI_LoadSet As Integer = PlotHelpers.RowIndex
+				Dim ACI_LoadSet As Integer = PlotHelpers.SelectedLoadStep
 
 				Dim rpmOffset As Single = -2 ' to start with
 				Do

@@ -518,12 +518,12 @@ Partial Public Class MainForm
             Grid1(1, 8).Value = Format(.NextLSDownPercentChange, "####0.0")
             ' The sequences (Express mode only) follow the next step up or down from the current
             ' step as far as it goes.
-            Dim ls As Integer = PlotHelpers.RowIndex
+            Dim ls As Integer = PlotHelpers.SelectedLoadStep
             Grid1(1, 10).Value = If(IsExpressMode, NextStepSequence(ls, True).TrimEnd(","c, " "c), "")
-            ls = PlotHelpers.RowIndex
+            ls = PlotHelpers.SelectedLoadStep
             Grid1(1, 11).Value = If(IsExpressMode, NextStepSequence(ls, False).TrimEnd(","c, " "c), "")
             ' Marks the next steps of the current step to be found again.
-            .CurrentLoadStep = PlotHelpers.RowIndex
+            .CurrentLoadStep = PlotHelpers.SelectedLoadStep
             .FieldPs_psiG(ucFieldPs.ReturnValue)
             .ShutDownAvoidanceOptions(Val(cmbShutDownAvoidOpt.Text))
             .ShutDownAvoidanceCalcs()

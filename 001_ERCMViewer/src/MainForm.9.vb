@@ -357,7 +357,7 @@ Partial Public Class MainForm
         If tabPointPerf.SelectedIndex <> 1 Then
             ' Outside the curve tab, the load step for the current row is applied and no curve
             ' point is tracked.
-            ApplyLoadStep(PlotHelpers.RowIndex)
+            ApplyLoadStep(PlotHelpers.SelectedLoadStep)
             Exit Sub
         End If
         Dim dragX, TempDragToPerfYPoint As Single

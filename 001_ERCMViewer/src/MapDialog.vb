@@ -231,7 +231,7 @@ Public Class MapDialog
             Case 1 : Return "best load"
             Case 2 : Return "best flow"
             Case 3 : Return "best load per flow"
-            Case Else : Return "current (" & Math.Max(RowIndex, 1) & ")"
+            Case Else : Return "current (" & Math.Max(SelectedLoadStep, 1) & ")"
         End Select
     End Function
 
@@ -280,7 +280,7 @@ Public Class MapDialog
 
     ''' <summary>Load step chosen as the main window's selection mode chooses it (0 = the current step).</summary>
     Protected Function PickStep(ps As Single, pd As Single, mode As Integer) As Integer
-        If mode = 0 Then Return Math.Max(RowIndex, 1)
+        If mode = 0 Then Return Math.Max(SelectedLoadStep, 1)
         With Kernel
             .ACI_ImplementLoadStepClrs(1)
             .ACI_ChangeOperatingConditionsTs1Ps1PdN(ts(1), ps, pd)

@@ -121,13 +121,13 @@ next_pt:                iLine += 1
 
                         ' These -1 placeholders keep each row aligned with the header: one each
                         ' for load, flow and step, plus one per stage.
-                        If PlotHelpers.RowIndex < 1 Or Not Ok Then
+                        If PlotHelpers.SelectedLoadStep < 1 Or Not Ok Then
                             sw.Write("-1;" & "-1;" & "-1;")
                             For iStage = 1 To .NumberOfStages
                                 sw.Write("-1;")
                             Next iStage
                         Else
-                            sw.Write(MainForm.ucLoad.DisplayValue & ";" & MainForm.ucFlow.DisplayValue & ";" & PlotHelpers.StepNames(PlotHelpers.RowIndex) & ";")
+                            sw.Write(MainForm.ucLoad.DisplayValue & ";" & MainForm.ucFlow.DisplayValue & ";" & PlotHelpers.StepNames(PlotHelpers.SelectedLoadStep) & ";")
 
                             For iStage = 1 To .NumberOfStages
                                 ' StageInfo(iStage, 23) is read as Rankine and written in the

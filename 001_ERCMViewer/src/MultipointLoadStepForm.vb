@@ -133,7 +133,7 @@ Public Class MultipointLoadStepForm
 
                         ' Without a valid result, -1 placeholders keep the columns aligned with
                         ' the header.
-                        If PlotHelpers.RowIndex < 1 Then
+                        If PlotHelpers.SelectedLoadStep < 1 Then
                             sw.Write("-1;-1;")
                             For iStage = 1 To PlotHelpers.Kernel.NumberOfStages
                                 sw.Write("-1;")
@@ -156,7 +156,7 @@ Public Class MultipointLoadStepForm
                             sIn = Trim(FormatErrorMessages(MainForm.LoadWarning))
                         End If
                         If chkOutputAdditional.Checked Then
-                            If PlotHelpers.RowIndex < 1 Then
+                            If PlotHelpers.SelectedLoadStep < 1 Then
                                 sw.Write("-1;")
                                 sw.Write("-1;")
                                 sw.Write("-1;")

@@ -146,7 +146,7 @@ Module PlotHelpers
 
     Public Const AirMolarMass As Single = 28.96499F
 
-    Public RowIndex As Integer
+    Public SelectedLoadStep As Integer
 
     Public CurrentFileName As String = ""
 

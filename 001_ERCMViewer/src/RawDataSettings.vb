@@ -80,14 +80,14 @@ Public Class RawDataSettings
 
             .ACI_SetThrowToGraph(t)
             .ACI_SetCylinderToGraph(heCyl)
-            .ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+            .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, True, True)
             For n As Integer = 0 To 360
                 .RetrievePVData(n, pHE, pCE)
                 gasLoad(n) = CSng(pHE * areaHE - If(ceCyl = heCyl, pCE * areaCE, 0))
             Next
             If ceCyl <> heCyl Then
                 .ACI_SetCylinderToGraph(ceCyl)
-                .ACI_CalcSinglePoint(PlotHelpers.RowIndex, True, True)
+                .ACI_CalcSinglePoint(PlotHelpers.SelectedLoadStep, True, True)
                 For n As Integer = 0 To 360
                     .RetrievePVData(n, pHE, pCE)
                     gasLoad(n) -= CSng(pCE * areaCE)

@@ -6,7 +6,7 @@ Public Class MapDialogTests
     Public Sub CompressorLoadMapCellEqualsSinglePoint()
         Dim k As eRCM_KernelControl = ERCMViewer.PlotHelpers.Kernel
         Assert.Equal("", k.LoadViewerFile(ExampleUnit()))
-        ERCMViewer.PlotHelpers.RowIndex = 1
+        ERCMViewer.PlotHelpers.SelectedLoadStep = 1
         Using dlg As New ERCMViewer.ConfigurationDialog()
             dlg.Generate()
             Dim c As Integer = 10, r As Integer = dlg.nRows \ 2
@@ -30,7 +30,7 @@ Public Class MapDialogTests
     <Fact>
     Public Sub ReadOutsNameTheSpeedsAndStepsTheCellsUse()
         Assert.Equal("", ERCMViewer.PlotHelpers.Kernel.LoadViewerFile(ExampleUnit()))
-        ERCMViewer.PlotHelpers.RowIndex = 1
+        ERCMViewer.PlotHelpers.SelectedLoadStep = 1
         Dim readOut = Function(dlg As ERCMViewer.MapDialog)
                           GetType(ERCMViewer.MapDialog).GetMethod("ShowMetric", Flags).Invoke(dlg, Nothing)
                           Return CType(GetType(ERCMViewer.MapDialog).GetField("lblReadout", Flags).GetValue(dlg), Label).Text
