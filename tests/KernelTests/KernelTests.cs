@@ -11,7 +11,7 @@ namespace KernelTests
         {
             for (var d = new DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory); d != null; d = d.Parent)
             {
-                string p = Path.Combine(d.FullName, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf");
+                string p = Path.Combine(d.FullName, "ERCMViewer", "src", "Examples", "ExampleUnit.rvf");
                 if (File.Exists(p)) return p;
             }
             throw new FileNotFoundException("ExampleUnit.rvf");

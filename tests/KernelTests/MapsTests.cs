@@ -10,9 +10,9 @@ namespace KernelTests
         internal static eRCM_KernelControl LoadExample()
         {
             var d = new DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory);
-            while (d != null && !File.Exists(Path.Combine(d.FullName, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf"))) d = d.Parent;
+            while (d != null && !File.Exists(Path.Combine(d.FullName, "ERCMViewer", "src", "Examples", "ExampleUnit.rvf"))) d = d.Parent;
             var k = new eRCM_KernelControl();
-            Assert.Equal("", k.LoadViewerFile(Path.Combine(d.FullName, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf")));
+            Assert.Equal("", k.LoadViewerFile(Path.Combine(d.FullName, "ERCMViewer", "src", "Examples", "ExampleUnit.rvf")));
             k.ACI_ChangeOperatingConditionsTs1Ps1PdN(80, 60, 600);
             return k;
         }

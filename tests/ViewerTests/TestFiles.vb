@@ -10,10 +10,10 @@ Friend Module TestFiles
     ''' <summary>The example unit shipped with the program, found from the test's folder upwards.</summary>
     Friend Function ExampleUnit() As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(dir, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf"))
+        Do Until File.Exists(Path.Combine(dir, "ERCMViewer", "src", "Examples", "ExampleUnit.rvf"))
             dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
         Loop
-        Return Path.Combine(dir, "001_ERCMViewer", "src", "Examples", "ExampleUnit.rvf")
+        Return Path.Combine(dir, "ERCMViewer", "src", "Examples", "ExampleUnit.rvf")
     End Function
 
     ''' <summary>Sets the main window up as the start and its Load do (registry key, units, grids), then opens the file as File ▸ Load Viewer File does.</summary>
