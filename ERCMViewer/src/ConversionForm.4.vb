@@ -495,23 +495,23 @@ Partial Public Class ConversionForm
 
             ' Grid row 1, columns 0, 2 and 7, are trimmed, and -1 is mapped to the same -999999
             ' placeholder used above.
-            sB = Trim(PlotHelpers.Helpers.Grid1(1, 0).Value)
+            sB = Trim(PlotHelpers.AutomationPanel.Grid1(1, 0).Value)
             If sB = "-1" Then sB = "-999999"
 
             sRet = sRet & sB & vbTab
 
-            sB = Trim(PlotHelpers.Helpers.Grid1(1, 2).Value)
+            sB = Trim(PlotHelpers.AutomationPanel.Grid1(1, 2).Value)
             If sB = "-1" Then sB = "-999999"
 
             sRet = sRet & sB & vbTab 'npsh req
 
             ' Columns 3 to 6 are copied as they are, without trimming or placeholder mapping.
-            sRet = sRet & PlotHelpers.Helpers.Grid1(1, 3).Value & vbTab 'deltap
-            sRet = sRet & PlotHelpers.Helpers.Grid1(1, 4).Value & vbTab
-            sRet = sRet & PlotHelpers.Helpers.Grid1(1, 5).Value & vbTab
-            sRet = sRet & PlotHelpers.Helpers.Grid1(1, 6).Value & vbTab
+            sRet = sRet & PlotHelpers.AutomationPanel.Grid1(1, 3).Value & vbTab 'deltap
+            sRet = sRet & PlotHelpers.AutomationPanel.Grid1(1, 4).Value & vbTab
+            sRet = sRet & PlotHelpers.AutomationPanel.Grid1(1, 5).Value & vbTab
+            sRet = sRet & PlotHelpers.AutomationPanel.Grid1(1, 6).Value & vbTab
 
-            sB = Trim(PlotHelpers.Helpers.Grid1(1, 7).Value)
+            sB = Trim(PlotHelpers.AutomationPanel.Grid1(1, 7).Value)
             If sB = "-1" Then sB = "-999999"
 
             sRet = sRet & sB & vbTab

@@ -65,7 +65,7 @@ Partial Public Class CurvePrintForm
         Next
         sReturn = sReturn.Replace("[LSDEF]", sLoadSteps)
 
-        sReturn = sReturn.Replace("[ACILOGO]", PlotHelpers.OutputText)
+        sReturn = sReturn.Replace("[ACILOGO]", PlotHelpers.ReportLogo)
 
 
         Try

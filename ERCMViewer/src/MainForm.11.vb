@@ -4,7 +4,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Rebuilds the stage, throw and cylinder grids and the error list from PlotHelpers.Kernel.
     ''' suppressViewerRefresh skips only the final RefreshViewer call;
-    ''' PlotHelpers.Helpers.RefreshViewer still runs while the automation panel is open.
+    ''' PlotHelpers.AutomationPanel.RefreshViewer still runs while the automation panel is open.
     ''' </summary>
     Public Sub RefreshResults(Optional ByVal suppressViewerRefresh As Boolean = False)
 
@@ -933,7 +933,7 @@ Partial Public Class MainForm
 
             If mnuDisplaySafetyCushion.Checked Then CalculateCurves()
             If tabPointPerf.SelectedIndex = 8 Then UpdateStatusBarLabels()
-            If PlotHelpers.AutomationPanelOpen = True Then PlotHelpers.Helpers.RunLoadStepCalculation()
+            If PlotHelpers.AutomationPanelOpen = True Then PlotHelpers.AutomationPanel.RunLoadStepCalculation()
             If suppressViewerRefresh = False Then RefreshViewer()
             For i = 1 To PlotHelpers.Kernel.NumberOfStages
                 lbl = PlotHelpers.FindControlByName(Panel8, "lblOptTs" & i)

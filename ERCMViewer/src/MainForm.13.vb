@@ -418,17 +418,17 @@ Partial Public Class MainForm
                     Dim sfa As New MonitorSetupDialog()
                     sfa.ShowDialog(Me)
                     If Me.mnuActivateMonitoring.Checked = True Then
-                        ' The timer stays off while Converter may be replaced, and StartMonitoring
+                        ' The timer stays off while LiveMonitor may be replaced, and StartMonitoring
                         ' decides its new state. If either dialog or the converter throws, the
                         ' message box shows the error and StartMonitoring is not reached.
                         Me.timerOPC.Enabled = False     'timer off while setting up
                         ' Only the healthy converter has StartReadingOPC called here. After an
                         ' error the old one is dropped and a fresh OpcMonitor takes its place.
-                        If PlotHelpers.Converter.OPC_ThreadsError Then         'host or device error detected
-                            PlotHelpers.Converter = Nothing
-                            PlotHelpers.Converter = New OpcMonitor()
+                        If PlotHelpers.LiveMonitor.OPC_ThreadsError Then         'host or device error detected
+                            PlotHelpers.LiveMonitor = Nothing
+                            PlotHelpers.LiveMonitor = New OpcMonitor()
                         Else
-                            PlotHelpers.Converter.StartReadingOPC()
+                            PlotHelpers.LiveMonitor.StartReadingOPC()
                         End If
                         StartMonitoring()
                     End If

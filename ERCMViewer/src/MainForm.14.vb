@@ -92,32 +92,32 @@ Partial Public Class MainForm
                     Exit Sub 'Nothing to live monitor
                 End If
 
-                PlotHelpers.Converter.bDebugging = False
-                PlotHelpers.Converter.iActiveGroup = 0
-                PlotHelpers.Converter.sGroupName = "Group1"
-                PlotHelpers.Converter.iActiveItem = iOpcItemCount  'The Number of tags we want to check
+                PlotHelpers.LiveMonitor.bDebugging = False
+                PlotHelpers.LiveMonitor.iActiveGroup = 0
+                PlotHelpers.LiveMonitor.sGroupName = "Group1"
+                PlotHelpers.LiveMonitor.iActiveItem = iOpcItemCount  'The Number of tags we want to check
 
                 For j = 1 To iOpcItemCount
                     'Populate the tag list to monitor
-                    PlotHelpers.Converter.sOPCItem(j) = sOPCItem(j)
+                    PlotHelpers.LiveMonitor.sOPCItem(j) = sOPCItem(j)
                 Next
 
-                PlotHelpers.Converter.sServerName = PlotHelpers.Report.Name
-                PlotHelpers.Converter.bActive = True
+                PlotHelpers.LiveMonitor.sServerName = PlotHelpers.Report.Name
+                PlotHelpers.LiveMonitor.bActive = True
                 ' CInt throws on a non-numeric FooterText, and the Catch below then unchecks the
                 ' menu.
-                PlotHelpers.Converter.tUpdateRate = CInt(PlotHelpers.Report.Labels.FooterText)
+                PlotHelpers.LiveMonitor.tUpdateRate = CInt(PlotHelpers.Report.Labels.FooterText)
 
-                If Not (PlotHelpers.Converter.bInitializeOpc()) Then 'Try to connect to the server 
+                If Not (PlotHelpers.LiveMonitor.bInitializeOpc()) Then 'Try to connect to the server 
                     ' A non-zero iOPCDFire is the item position that failed. It is matched back
                     ' through _sectorCounts to name the tag the operator must correct.
-                    If PlotHelpers.Converter.iOPCDFire <> 0 Then
+                    If PlotHelpers.LiveMonitor.iOPCDFire <> 0 Then
                         'Failed to open a group of tag values
                         'Indicates that the tag name is not correct. Now lets find out which is not correct  
                         s = "Unable to connect to OPC Server. This usally indicates that you have incorrectly entered the Tag names." & vbNewLine & vbNewLine
                         s = s & "Please check the input for the tag: "
                         For i As Integer = 1 To ColumnPadding
-                            If _sectorCounts(i) = PlotHelpers.Converter.iOPCDFire Then
+                            If _sectorCounts(i) = PlotHelpers.LiveMonitor.iOPCDFire Then
                                 Select Case i
                                     Case 1 : s = s & "Ps"
                                     Case 2 : s = s & "Pd"
@@ -155,7 +155,7 @@ Partial Public Class MainForm
                 ' The timer is stopped before the connection is closed so no tick reads from a
                 ' closed connection.
                 timerOPC.Enabled = False
-                PlotHelpers.Converter.CloseOpcConnection()
+                PlotHelpers.LiveMonitor.CloseOpcConnection()
                 _saveOnClose = False
                 lblOffline.Visible = False
                 txtOPCItemValue.Visible = False
@@ -178,33 +178,33 @@ Partial Public Class MainForm
         Dim iCount As Integer
         Dim sData As String = ""
 
-        PlotHelpers.Converter.GetOpcData()
+        PlotHelpers.LiveMonitor.GetOpcData()
 
         For iCount = 1 To ColumnPadding
             'This tag has been set and its OPC tag value is set - a value that is not set typically indicates that the value cannot be queried because the variant type is incorrect (text in most cases) 
-            If _sectorCounts(iCount) <> 0 And PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)) <> Nothing Then
+            If _sectorCounts(iCount) <> 0 And PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)) <> Nothing Then
 
                 Select Case iCount
                     ' Formatting before CSng rounds the value to the shown precision, so 12.345
                     ' becomes 12.3 and the load step rounds to a whole number.
-                    Case 1 : PlotHelpers.Bounds.Left = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 2 : PlotHelpers.Bounds.Top = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 3 : PlotHelpers.Bounds.Right = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 4 : PlotHelpers.Bounds.Bottom = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 5 : PlotHelpers.Bounds.Width = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0"))
-                    Case 6 : PlotHelpers.Bounds.[Step] = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "##0"))
-                    Case 7 : PlotHelpers.Bounds.Scale = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#####0.0"))
-                    Case 8 : PlotHelpers.Bounds.AxisOffset = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "####0.000"))
+                    Case 1 : PlotHelpers.Bounds.Left = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 2 : PlotHelpers.Bounds.Top = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 3 : PlotHelpers.Bounds.Right = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 4 : PlotHelpers.Bounds.Bottom = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 5 : PlotHelpers.Bounds.Width = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#####0"))
+                    Case 6 : PlotHelpers.Bounds.[Step] = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "##0"))
+                    Case 7 : PlotHelpers.Bounds.Scale = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#####0.0"))
+                    Case 8 : PlotHelpers.Bounds.AxisOffset = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "####0.000"))
                     Case 9
                         Dim bOffline As Boolean = False
                         ' The unit counts as offline when the value is numeric 4 or when it
                         ' converts to True.
-                        If IsNumeric(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount))) Then
-                            bOffline = (CInt(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount))) = 4)
+                        If IsNumeric(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount))) Then
+                            bOffline = (CInt(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount))) = 4)
                         End If
-                        bOffline = bOffline Or CBool(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)))
+                        bOffline = bOffline Or CBool(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)))
                         PlotHelpers.Bounds.IsAuto = bOffline
-                    Case 10 : PlotHelpers.Bounds.Padding = CSng(Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#0.000"))
+                    Case 10 : PlotHelpers.Bounds.Padding = CSng(Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#0.000"))
                 End Select
                 'Update the conditon grid
                 ucOptCond0.DisplayValue = PlotHelpers.Bounds.Left
@@ -239,7 +239,7 @@ Partial Public Class MainForm
                 If txtOPCItemValue.Visible Then
                     ' Each value is right-aligned in 8 characters. Wider text keeps only its last
                     ' 8 characters, so 1,234.5000 shows as 234.5000.
-                    sData = sData & CStr(PlotHelpers.Converter.sOPCItem(_sectorCounts(iCount))) & ": " & Strings.Right(Space(8) & Format(PlotHelpers.Converter.ItemValue(_sectorCounts(iCount)), "#,##0.0000"), 8) & vbNewLine
+                    sData = sData & CStr(PlotHelpers.LiveMonitor.sOPCItem(_sectorCounts(iCount))) & ": " & Strings.Right(Space(8) & Format(PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)), "#,##0.0000"), 8) & vbNewLine
                 End If
                 ' The label is shown while bOfflineStatus is False.
                 lblOffline.Visible = Not PlotHelpers.Bounds.IsAuto

@@ -245,9 +245,9 @@ Partial Public Class MainForm
 		Dim lstRow As Integer
 
 		' A blank template produces no report at all.
-		If Trim(CStr(Arguments(0))) <> "" Then
+		If Trim(CStr(ReportTemplates(0))) <> "" Then
 			Me.Cursor = Cursors.WaitCursor
-			sHtml = CStr(Arguments(0))
+			sHtml = CStr(ReportTemplates(0))
 			' The viewer file name is cut to 24 characters for the report header.
 			sHtml = sHtml.Replace("[VIEWERFILE]", Strings.Left(System.IO.Path.GetFileName(CurrentFileName), 24))
 			sHtml = sHtml.Replace("[DATE]", DateTime.Now.ToString("yyyy-MMM-dd"))
@@ -259,7 +259,7 @@ Partial Public Class MainForm
 				lstLoadSteps_items = lstLoadSteps_items & lstLoadSteps.Items(lstRow).ToString & "\line "
 			Next
 			sHtml = sHtml.Replace("[LSDEF]", lstLoadSteps_items)
-			sHtml = sHtml.Replace("[ACILOGO]", OutputText)
+			sHtml = sHtml.Replace("[ACILOGO]", ReportLogo)
 
 			Try
 				rpData = RpnEngine.RpsConvertBuffer(sHtml)

@@ -4,7 +4,7 @@ Partial Public Class MainForm
     Private _percentForce As Boolean
 
     ''' <summary>
-    ''' Fills each bracketed tag in the rich-text template held in Arguments(1) with a value from
+    ''' Fills each bracketed tag in the rich-text template held in ReportTemplates(1) with a value from
     ''' the kernel or the unit controls, converts the result and writes it to OutputFilePath. Most
     ''' tags are searched from the position of the previous one, so the template must list them in
     ''' the order used here.
@@ -26,14 +26,14 @@ Partial Public Class MainForm
         Dim placeholderNumber As Integer
 
         ' A blank template ends the call before the cursor changes, so nothing is written.
-        If Trim(Arguments(1)) = "" Then
+        If Trim(ReportTemplates(1)) = "" Then
             Exit Sub
         End If
 
         Me.Cursor = Cursors.WaitCursor
 
         Dim report As String
-        report = Arguments(1)
+        report = ReportTemplates(1)
 
         kernelControl = Kernel
 
@@ -551,7 +551,7 @@ Partial Public Class MainForm
         position = report.IndexOf("[ACILOGO]", 0)
         If position <> -1 Then
             report = report.Remove(position, "[ACILOGO]".Length)
-            report = report.Insert(position, OutputText)
+            report = report.Insert(position, ReportLogo)
         End If
 
         Try

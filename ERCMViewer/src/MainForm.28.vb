@@ -14,13 +14,13 @@ Partial Public Class MainForm
         Dim sSearchString As String
 
         ' With no template text there is nothing to fill, so no file is written.
-        If Trim(PlotHelpers.Arguments(3)) = "" Then Exit Sub
+        If Trim(PlotHelpers.ReportTemplates(3)) = "" Then Exit Sub
 
 
         ' ******************** Fills in the 1st-3rd page *******************
         Me.Cursor = Cursors.WaitCursor
         '   *** RTF File-Info portion ***
-        Dim vBuffer As String = PlotHelpers.Arguments(3)
+        Dim vBuffer As String = PlotHelpers.ReportTemplates(3)
         ' The file name is cut to its first 24 characters to fit the template field.
         vBuffer = vBuffer.Replace("[VIEWERFILE1]", Strings.Left(System.IO.Path.GetFileName(PlotHelpers.CurrentFileName), 24))
         vBuffer = vBuffer.Replace("[DATE1]", DateTime.Now.ToString("yyyy-MMM-dd"))
@@ -455,7 +455,7 @@ Partial Public Class MainForm
 
             ' *** ACI LOGO ***
 
-            vBuffer = vBuffer.Replace("[ACILOGO1]", PlotHelpers.OutputText)
+            vBuffer = vBuffer.Replace("[ACILOGO1]", PlotHelpers.ReportLogo)
 
         End With
 

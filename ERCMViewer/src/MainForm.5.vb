@@ -53,7 +53,7 @@ Partial Public Class MainForm
         _database.Close()
         ' The converter connection is dropped only when _saveOnClose is True.
         If _saveOnClose = True Then
-            PlotHelpers.Converter.Disconnect()
+            PlotHelpers.LiveMonitor.Disconnect()
         End If
         'close any forms open on the panel
         Dim formnum As Integer

@@ -648,7 +648,7 @@ Public Partial Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Templates go into Arguments by fixed slot: 0 load-step, 1 point, 2 thumbnail, 3
+    ''' Templates go into ReportTemplates by fixed slot: 0 load-step, 1 point, 2 thumbnail, 3
     ''' automation. If any one file fails, all four slots are reset to "", even ones already
     ''' read, so the slots are either all loaded or all empty.
     ''' </summary>
@@ -656,23 +656,23 @@ Public Partial Class MainForm
 
         Try
             Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "LSRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
-                PlotHelpers.Arguments(0) = reader.ReadToEnd()
+                PlotHelpers.ReportTemplates(0) = reader.ReadToEnd()
             End Using
             Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "PointRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
-                PlotHelpers.Arguments(1) = reader.ReadToEnd()
+                PlotHelpers.ReportTemplates(1) = reader.ReadToEnd()
             End Using
             Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "ThumbnailRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
-                PlotHelpers.Arguments(2) = reader.ReadToEnd()
+                PlotHelpers.ReportTemplates(2) = reader.ReadToEnd()
             End Using
             Using reader As New StreamReader(File.Open(PlotHelpers.ProgramFolder & "AutomationRptTemplate.rtf", FileMode.Open, FileAccess.Read, FileShare.Read))
-                PlotHelpers.Arguments(3) = reader.ReadToEnd()
+                PlotHelpers.ReportTemplates(3) = reader.ReadToEnd()
             End Using
         Catch ex As Exception
             Dim msg As New ACI_Message_Box.ACIMsgBox()
-            PlotHelpers.Arguments(0) = ""
-            PlotHelpers.Arguments(1) = ""
-            PlotHelpers.Arguments(2) = ""
-            PlotHelpers.Arguments(3) = ""
+            PlotHelpers.ReportTemplates(0) = ""
+            PlotHelpers.ReportTemplates(1) = ""
+            PlotHelpers.ReportTemplates(2) = ""
+            PlotHelpers.ReportTemplates(3) = ""
             msg.Display("Cannot find or open report template files.", MsgBoxStyle.OkOnly, "eRCM Viewer", "",
                         PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
         End Try

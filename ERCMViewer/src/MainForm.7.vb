@@ -184,10 +184,10 @@ Partial Public Class MainForm
             End Using
 
             ' If the file has no "{\pict" group, IndexOf returns -1 and Substring throws. The
-            ' Catch then shows the cannot-open message and OutputText is left unchanged.
+            ' Catch then shows the cannot-open message and ReportLogo is left unchanged.
             Dim pictStart As Integer = rtfText.IndexOf("{\pict")
             ' Keeps everything from "{\pict" to the end of the file, with every "\par}" removed.
-            OutputText = rtfText.Substring(pictStart).Replace("\par}", "")
+            ReportLogo = rtfText.Substring(pictStart).Replace("\par}", "")
 
         Catch ex As Exception
             Dim msgBox As New ACIMsgBox

@@ -44,12 +44,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ShowAutomationPanel(sender As Object, e As EventArgs) Handles mnuAutomation.Click
-        If PlotHelpers.Helpers.IsDisposed Then PlotHelpers.Helpers = New AutomationControlForm()
+        If PlotHelpers.AutomationPanel.IsDisposed Then PlotHelpers.AutomationPanel = New AutomationControlForm()
         ' Label3 is the designer's note that the panel is also on the main screen.
-        PlotHelpers.Helpers.Label3.Visible = False
+        PlotHelpers.AutomationPanel.Label3.Visible = False
         PlotHelpers.AutomationPanelOpen = True
-        PlotHelpers.Helpers.Show(Me)
-        PlotHelpers.Helpers.Activate()
+        PlotHelpers.AutomationPanel.Show(Me)
+        PlotHelpers.AutomationPanel.Activate()
     End Sub
 
     Private Sub CheckForUpdate(sender As Object, e As EventArgs) Handles mnuUpdate.Click

@@ -22,7 +22,7 @@ Public Class OpcServerListForm
     Private Sub frmOPCServers_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             Dim iLoop As Integer
-            Dim sOPCServers() As String = PlotHelpers.Converter.GetOpcServers()
+            Dim sOPCServers() As String = PlotHelpers.LiveMonitor.GetOpcServers()
             ' Starts at index 1, so element 0 of the returned array is never listed.
             For iLoop = 1 To sOPCServers.GetUpperBound(0)
                 lstOPCServers.Items.Add(sOPCServers(iLoop))

@@ -230,7 +230,7 @@ Module PlotHelpers
 
     Public RpnEngine As SubSystems.RP.Rpn
 
-    Public OutputText As String
+    Public ReportLogo As String
     Public LocalizedText As _
         Global.System.Resources.ResourceManager = _
             New Global.System.Resources.ResourceManager( _
@@ -240,16 +240,16 @@ Module PlotHelpers
 
     Public PdfDocument As PDFTech.PDFDocument
 
-    Public Helpers As New AutomationControlForm
+    Public AutomationPanel As New AutomationControlForm
 
     ''' <summary>
     ''' Load steps are numbered from 1, so the array reaches one past the kernel's maximum.
     ''' </summary>
     Public StepNames(Kernel.MaxNumberOfLoadSteps + 1) As String
 
-    Public Arguments(4) As Object
+    Public ReportTemplates(4) As Object
 
-    Public Converter As New OpcMonitor
+    Public LiveMonitor As New OpcMonitor
 
 
     ''' <summary>

@@ -895,7 +895,7 @@ Public Class PrintPreviewForm
 		Next
 		sLSTemplate = sLSTemplate.Replace("[LSDEF]", sLSDef)
 		'This is the logo needed for reports
-		sLSTemplate = sLSTemplate.Replace("[ACILOGO]", OutputText)
+		sLSTemplate = sLSTemplate.Replace("[ACILOGO]", ReportLogo)
 
 		'Make a temp file with the RTF data.
 		Try

@@ -551,7 +551,7 @@ Public Class PrintPreviewOptionsForm
         Dim MsgBox As New ACIMsgBox
 
         Static firstpass As Boolean = True
-        If Trim(CStr(PlotHelpers.Arguments(2))) <> "" Then            'make sure template is not blank
+        If Trim(CStr(PlotHelpers.ReportTemplates(2))) <> "" Then            'make sure template is not blank
             SaveFileDialog1.FileName = "eRCM_Viewer_Thumbnails_ID"                              'Configure Save Dialog Box
             SaveFileDialog1.Filter = "PDF File (*.pdf)|*.pdf"
             ' The static flag points the dialog at My Documents only on the first print in a
@@ -572,7 +572,7 @@ Public Class PrintPreviewOptionsForm
                 End If
                 Me.Cursor = Cursors.WaitCursor
 
-                sBuffer = CStr(PlotHelpers.Arguments(2))
+                sBuffer = CStr(PlotHelpers.ReportTemplates(2))
 
                 ' The file name is cut to 24 characters before it goes into the template.
                 sBuffer = sBuffer.Replace("[VIEWERFILE]", Microsoft.VisualBasic.Left(IO.Path.GetFileName(PlotHelpers.CurrentFileName), 24))
@@ -589,7 +589,7 @@ Public Class PrintPreviewOptionsForm
                     sBuffer = sBuffer.Replace("[L" & scale & "]", sRes)
                 Next
 
-                sBuffer = sBuffer.Replace("[ACILOGO]", PlotHelpers.OutputText)
+                sBuffer = sBuffer.Replace("[ACILOGO]", PlotHelpers.ReportLogo)
 
                 Try
 
