@@ -366,10 +366,7 @@ Partial Public Class MainForm
                     Dim da2 As New SQLiteDataAdapter(sSQL, _database)
                     da2.SelectCommand.Parameters.AddWithValue("@id", nTemp)
                     ds.Tables.Clear()
-                    If da2.Fill(ds) < 1 Then
-                        _database.Close()
-                        Exit Sub
-                    End If
+                    If da2.Fill(ds) < 1 Then Exit Sub
                     Dim myImage() As Byte
                     Dim myBitmap As Bitmap
                     myImage = DirectCast(ds.Tables(0).Rows(0).Item("Img"), Byte())
@@ -388,10 +385,7 @@ Partial Public Class MainForm
                 da2.SelectCommand.Parameters.AddWithValue("@id", nTemp)
                 ds.Tables.Clear()
                 ' When no FreeAds row matches, the current picture and link stay as they are.
-                If da2.Fill(ds) < 1 Then
-                    _database.Close()
-                    Exit Sub
-                End If
+                If da2.Fill(ds) < 1 Then Exit Sub
                 Dim myImage() As Byte
                 Dim myBitmap As Bitmap
                 myImage = DirectCast(ds.Tables(0).Rows(0).Item("Img"), Byte())
@@ -437,18 +431,16 @@ Partial Public Class MainForm
     cmdNextAd.MouseLeave, _
     cmdPrevAd.MouseLeave
         Dim mousePos As Point
-        Dim ptScreenRect As Point
 
         ' MouseLeave also fires when moving onto the overlaid buttons. The panel is hidden only
         ' when the cursor is outside the picture box area.
-        ptScreenRect = Point.Empty
         mousePos = AdsPictureBox.PointToClient(Cursor.Position)
-        If mousePos.X >= (AdsPictureBox.Width) Or (mousePos.X <= ptScreenRect.X) Then
+        If mousePos.X >= (AdsPictureBox.Width) Or (mousePos.X <= 0) Then
             pnlAdButtons.Visible = False
             Exit Sub
         End If
 
-        If mousePos.Y >= (AdsPictureBox.Height) Or (mousePos.Y <= ptScreenRect.Y) Then
+        If mousePos.Y >= (AdsPictureBox.Height) Or (mousePos.Y <= 0) Then
             pnlAdButtons.Visible = False
             Exit Sub
         End If
