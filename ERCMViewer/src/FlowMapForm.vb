@@ -185,13 +185,7 @@ Public Class FlowMapForm
         lblLegendText2.Visible = lblLegend2.Visible
         lblLegend4.Visible = Label0.Visible
         lblLegendText4.Visible = lblLegend4.Visible
-        plotGraphics.Clear(Color.White)
-        ' Clears any transform left on plotGraphics so the grid is drawn in pixel units.
-        plotGraphics.ResetTransform()
-        Using gridPen As New Pen(Brushes.LightGray)
-            DrawScaledGrid(pbGraph, plotGraphics, gridPen, 5, 5, 25, 25)
-        End Using
-        pbGraph.Refresh()
+        ClearPlot()
         ToolTip1.SetToolTip(pbGraph, "")
         If Label0.Visible Then
             lblLegendText0.Text = LocalizedText.GetString("sTargetFlow")
@@ -208,6 +202,16 @@ Public Class FlowMapForm
             lblFlowText.Text = LocalizedText.GetString("sFlowCloseness")
             cmbFlowCloseness.Visible = True
         End If
+    End Sub
+
+    Private Sub ClearPlot()
+        plotGraphics.Clear(Color.White)
+        ' Clears any transform left on plotGraphics so the grid is drawn in pixel units.
+        plotGraphics.ResetTransform()
+        Using gridPen As New Pen(Brushes.LightGray)
+            DrawScaledGrid(pbGraph, plotGraphics, gridPen, 5, 5, 25, 25)
+        End Using
+        pbGraph.Refresh()
     End Sub
 
     Private Sub cmbFlowCloseness_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -490,12 +494,7 @@ Public Class FlowMapForm
         stopPlot = False
 
         'Clear the drawing area
-        plotGraphics.Clear(Color.White)
-        plotGraphics.ResetTransform()
-        Using gridPen As New Pen(Brushes.LightGray)
-            DrawScaledGrid(pbGraph, plotGraphics, gridPen, 5, 5, 25, 25)
-        End Using
-        pbGraph.Refresh()
+        ClearPlot()
 
         'Set up the scaling parameters for an essentially direct plot point evaluating function
         ApplyPlotScale(pbGraph.Width, pbGraph.Height, minX, maxX, maxY, minY, plotGraphics, MyOutlinePen)
