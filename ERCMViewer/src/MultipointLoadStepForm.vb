@@ -91,7 +91,7 @@ Public Class MultipointLoadStepForm
                         MainForm.lstLoadSteps.SelectedIndex = rLS - 1
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(1))
                         sw.Write(rLS & ";")
-                        bToCont = bValidForImplementation(1, rLS)
+                        bToCont = bToCont And bValidForImplementation(1, rLS)
                         MainForm.ucOptCond0.DisplayValue = rLS
                         rLS = PlotHelpers.ParseFloatOrZero(sArr(2))
                         sw.Write(rLS & ";")
@@ -212,13 +212,13 @@ Public Class MultipointLoadStepForm
                     sw.WriteLine("Associated eRCM Viewer File: " & PlotHelpers.CurrentFileName)
                 End Using
             End Using
-            PlotHelpers.EnableRedraw(Me, True)
+            PlotHelpers.EnableRedraw(MainForm, True)
             pbCancelProcess = True
         Catch cException As System.Exception
             Dim oMsgBox As New ACI_Message_Box.ACIMsgBox
             oMsgBox.Display("Failed to create the report. Message: " & cException.Message, vbOKOnly, "eRCM Viewer", "", PlotHelpers.LocalizedText.GetString("sOk"), "", Nothing, Nothing)
             pbCancelProcess = True
-            PlotHelpers.EnableRedraw(Me, True)
+            PlotHelpers.EnableRedraw(MainForm, True)
             Exit Sub
         End Try
 

@@ -42,4 +42,21 @@ Public Class ReportsTests
         Assert.Equal("%PDF", File.ReadAllText(pdf).Substring(0, 4))
     End Sub
 
+    <Fact>
+    Public Sub LoadStepReportMarksARowWithAnUnknownLoadStepAndLeavesTheMainWindowLaidOut()
+        Dim input As String = Path.Combine(Path.GetTempPath(), "LoadStepRows.txt")
+        File.WriteAllLines(input, {"LS;Ps;Pd;RPM;Torque;Ts1;Ts2", "0;60;600;1000;90;80;110"})
+        Dim main As ERCMViewer.MainForm = ERCMViewer.My.MyProject.Forms.MainForm
+        OpenInMainForm(main, ExampleUnit())
+        Using report As New ERCMViewer.MultipointLoadStepForm()
+            report.TextBox1.Text = input
+            GetType(ERCMViewer.MultipointLoadStepForm).GetMethod("MakeReport", Flags).Invoke(report, Nothing)
+        End Using
+        Dim rows As String() = File.ReadAllLines(Path.Combine(Path.GetTempPath(), "LoadStepRowsX.txt"))
+        Assert.EndsWith("SUPPLIED DATA OUT OF OPERATING RANGE(S) FOR THIS MODEL.", rows(1))
+        Dim menuWidth As Integer = main.MenuStrip1.Width
+        main.Width += 40
+        Assert.Equal(menuWidth + 40, main.MenuStrip1.Width)
+    End Sub
+
 End Class
