@@ -213,9 +213,11 @@ Partial Public Class SensitivityCheckForm
                 ' A value equal to the previous one is skipped, so min = max runs that input only
                 ' once. OldPs starts at -2000000000, which makes the first value always run.
                 If NewPs <> OldPs Then    ' only in the case that the next input pressure is different than the last one.
+                    OldPd = -2000000000
                     For m = 0 To 4
                         NewPd = OldPd_Min + m / 4 * (OldPd_Max - OldPd_Min)
                         If NewPd <> OldPd Then
+                            OldSpd = -2000000000
                             For v = 0 To 4 ' cycle through speed variations.
                                 ' Speed is rounded to whole rpm. For example, 900 to 1000 gives
                                 ' 900, 925, 950, 975 and 1000. Steps that round to the same rpm as

@@ -70,6 +70,7 @@ Public Class FormsTests
             f.Show()
             Assert.Equal({24.0F, 2.0F, 137.0F, 40.0F, 5.0F, 63.0F}, {f.ucStg1PsMin.ReturnValue, f.ucStg1DeltaP.ReturnValue, f.ucStg1Rows.ReturnValue, f.ucStg1TsMin.ReturnValue, f.ucStg1DeltaT.ReturnValue, f.ucStg1Cols.ReturnValue})
             Assert.Equal(885.0F, f.ucStg2PdMax.ReturnValue)
+            Assert.Equal(f.ucStg1PdMax.ReturnValue, f.ucStg2PsMax.ReturnValue) ' stage 2 takes in what stage 1 gives out
         End Using
     End Sub
 
@@ -90,4 +91,20 @@ Public Class FormsTests
         End Using
     End Sub
 
+
+    <Fact>
+    Public Sub SensitivityCheckAtOneSpeedRunsEveryPressurePair()
+        Dim main As ERCMViewer.MainForm = ERCMViewer.My.MyProject.Forms.MainForm
+        OpenInMainForm(main, ExampleUnit())
+        Using check As New ERCMViewer.SensitivityCheckForm()
+            check.Show()
+            Dim ranges As String(,) = {{"50", "70"}, {"500", "700"}, {"1000", "1000"}, {"70", "90"}, {"100", "120"}}
+            For row As Integer = 0 To 4
+                check.Grid1(1, row).Value = ranges(row, 0)
+                check.Grid1(2, row).Value = ranges(row, 1)
+            Next
+            check.cmdProceed.PerformClick()
+            Assert.Equal("100", check.lblNumPoints.Text) ' 5 Ps x 5 Pd x 1 speed x 4 temperature corners
+        End Using
+    End Sub
 End Class
