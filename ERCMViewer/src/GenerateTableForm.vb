@@ -114,24 +114,24 @@ Partial Public Class GenerateTableForm
         PlotHelpers.Kernel.ACI_ChangeSpeed(PlotHelpers.Kernel.RangeInfo(1, 6))
         For rows = 0 To 20  'each row
             If rows = 0 Then
-                psi = PlotHelpers.Kernel.RangeInfo(MegaStage, 4)
+                psi = PlotHelpers.Kernel.RangeInfo(1, 4)
             ElseIf rows = 20 Then
-                psi = PlotHelpers.Kernel.RangeInfo(MegaStage, 3)
+                psi = PlotHelpers.Kernel.RangeInfo(1, 3)
             Else
                 ' Rows run linearly from RangeInfo(,4) at row 0 down to RangeInfo(,3) at row 20.
                 ' Endpoints are assigned directly rather than computed. For example, with 100 and
                 ' 20, row 5 gives 100 - 5/20 * 80 = 80.
-                psi = CSng(PlotHelpers.Kernel.RangeInfo(MegaStage, 4) - rows / 20 * (PlotHelpers.Kernel.RangeInfo(MegaStage, 4) - PlotHelpers.Kernel.RangeInfo(MegaStage, 3)))
+                psi = CSng(PlotHelpers.Kernel.RangeInfo(1, 4) - rows / 20 * (PlotHelpers.Kernel.RangeInfo(1, 4) - PlotHelpers.Kernel.RangeInfo(1, 3)))
             End If
             For cols = 1 To 21
                 If cols = 1 Then
-                    PdStepMax = CSng(PlotHelpers.Kernel.RangeInfo(MegaStage, 1))
+                    PdStepMax = CSng(PlotHelpers.Kernel.RangeInfo(1, 1))
                 ElseIf cols = 21 Then
-                    PdStepMax = CSng(PlotHelpers.Kernel.RangeInfo(MegaStage, 2))
+                    PdStepMax = CSng(PlotHelpers.Kernel.RangeInfo(1, 2))
                 Else
                     ' Columns run linearly from RangeInfo(,1) at column 1 up to RangeInfo(,2) at
                     ' column 21.
-                    PdStepMax = CSng(PlotHelpers.Kernel.RangeInfo(MegaStage, 1) + (cols - 1) / 20 * (PlotHelpers.Kernel.RangeInfo(MegaStage, 2) - PlotHelpers.Kernel.RangeInfo(MegaStage, 1)))
+                    PdStepMax = CSng(PlotHelpers.Kernel.RangeInfo(1, 1) + (cols - 1) / 20 * (PlotHelpers.Kernel.RangeInfo(1, 2) - PlotHelpers.Kernel.RangeInfo(1, 1)))
                 End If
 
 
@@ -224,10 +224,10 @@ Partial Public Class GenerateTableForm
         PdMaxuc.ReturnValue = CSng(Int(1.1 * (tempPdMax + PlotHelpers.Kernel.AtmPress) - PlotHelpers.Kernel.AtmPress))
 
         If stage = 2 Then
-            PdMaxuc.ReturnUnit = ucStg1PdMax.ReturnValue
+            PdMaxuc.ReturnValue = ucStg1PdMax.ReturnValue
         End If
         If stage = 3 Then
-            PdMaxuc.ReturnUnit = ucStg2PdMax.ReturnValue
+            PdMaxuc.ReturnValue = ucStg2PdMax.ReturnValue
         End If
 
         PdMaxuc = CType(PlotHelpers.FindControlByName(stagePanel, "ucStg" & stage & "PdMax"), UnitConvert)
