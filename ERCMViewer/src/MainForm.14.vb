@@ -182,7 +182,7 @@ Partial Public Class MainForm
 
         For iCount = 1 To ColumnPadding
             'This tag has been set and its OPC tag value is set - a value that is not set typically indicates that the value cannot be queried because the variant type is incorrect (text in most cases) 
-            If _sectorCounts(iCount) <> 0 And PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)) <> Nothing Then
+            If _sectorCounts(iCount) <> 0 And PlotHelpers.LiveMonitor.ItemValue(_sectorCounts(iCount)) IsNot Nothing Then
 
                 Select Case iCount
                     ' Formatting before CSng rounds the value to the shown precision, so 12.345

@@ -1,19 +1,24 @@
 Public Class UnitFileStateTests
 
     <Fact>
-    Public Sub OpcLoadStepOneSelectsTheFirstLoadStep()
+    Public Sub OpcLoadStepOneSelectsTheFirstLoadStepAndAZeroLoadShowsAsZero()
         Dim tagFile As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllLines(tagFile, {"Unit1.LoadStep = 1"})
+        IO.File.WriteAllLines(tagFile, {"Unit1.LoadStep = 1", "Unit1.Load = 500"})
         OpcServer.TagFile = tagFile
         Using form As New ERCMViewer.MainForm()
             OpenInMainForm(form, ExampleUnit())
             form.lstLoadSteps.SelectedIndex = 2
             ERCMViewer.PlotHelpers.Report.Name = OpcServer.ServerName
             ERCMViewer.PlotHelpers.Report.Labels.FormatText = "Unit1.LoadStep"
+            ERCMViewer.PlotHelpers.Report.Labels.PrefixText = "Unit1.Load"
             ERCMViewer.PlotHelpers.Report.Labels.FooterText = "1000"
             form.mnuActivateMonitoring.PerformClick()
             GetType(Timer).GetMethod("OnTick", Flags).Invoke(form.timerOPC, {EventArgs.Empty})
             Assert.Equal(0, form.lstLoadSteps.SelectedIndex)
+            ' A tag that reads exactly zero is a value too, not an unset slot.
+            IO.File.WriteAllLines(tagFile, {"Unit1.LoadStep = 1", "Unit1.Load = 0"})
+            GetType(Timer).GetMethod("OnTick", Flags).Invoke(form.timerOPC, {EventArgs.Empty})
+            Assert.Equal(0.0F, form.ucLoadInfo0.DisplayValue)
             form.mnuActivateMonitoring.PerformClick()
         End Using
         ERCMViewer.PlotHelpers.Report = Nothing
