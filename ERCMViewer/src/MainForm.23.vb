@@ -50,7 +50,7 @@ Partial Public Class MainForm
 				'Now start pushing the pressures first out to their limits while keeping the pressure ratio the same as the current one
 				spds(0) = CSng(.StageInfo(1, 1))
 				For i = 1 To .NumberOfStages
-					spds(i) = .StageInfo(1, 3)
+					spds(i) = .StageInfo(i, 3)
 				Next
 				spds(7) = .StageInfo(.NumberOfStages, 2)
 				spds(8) = .ACI_CurrentRPM
