@@ -185,7 +185,7 @@ Partial Public Class ConversionForm
                 If lstItems.GetItemChecked(19) Then 'cylinder temperature limit 
                     If myRCM.ThrowInfo([throw], 23) > 1 And myRCM.ThrowInfo([throw], 15) > 0 And myRCM.ThrowInfo([throw], 16) > 0 Then
                         sRet = sRet & Format(myRCM.ThrowInfo([throw], 25) / myRCM.ThrowInfo([throw], 15), "##0.0000%") & vbTab 'cylinder % of temperature limit
-                        sRet = sRet & Format(myRCM.ThrowInfo([throw], 26) / myRCM.ThrowInfo([throw], 12), "##0.0000%") & vbTab 'cylinder % of loading limit
+                        sRet = sRet & Format(myRCM.ThrowInfo([throw], 26) / myRCM.ThrowInfo([throw], 16), "##0.0000%") & vbTab 'cylinder % of loading limit
                     Else
                         sRet = sRet & "-999999" & vbTab 'cylinder % of temperature limit
                         sRet = sRet & "-999999" & vbTab 'cylinder % of loading limit
