@@ -324,6 +324,7 @@ Partial Public Class CurvePrintForm
             curveCount = -1
             ' There is one pass per 5% step, up to 100 times the rated torque factor when that
             ' factor is above 1. For example, a factor of 1.2 gives 25 passes, 0% to 120%.
+            ReDim labels(CInt(100 * Max(1, .ACI_FrameRatedTorque())) \ 5)
             For pct = 0 To 100 * Max(1, .ACI_FrameRatedTorque()) Step 5
                 maxBhp = .ACI_FrameMaxAllowedBHP() * PlotHelpers.SafetyFactor
                 If PlotHelpers.ReportMode = 0 Then

@@ -1336,6 +1336,7 @@ Module PlotHelpers
 
             'The range goes up to the rated torque (at least 100%)
             Dim maxPercent As Integer = CInt(100 * Math.Max(1, .ACI_FrameRatedTorque()))
+            ReDim labels(maxPercent \ 5)
 
             For percent = 0 To maxPercent Step 5
 
@@ -1391,6 +1392,7 @@ Module PlotHelpers
                             v10 = .ACI_XYTable(column + 1, row, 0)
                             v11 = .ACI_XYTable(column + 1, row + 1, 0)
                             v01 = .ACI_XYTable(column, row + 1, 0)
+                            hasUnknown = (v00 = -2000000000 Or v10 = -2000000000 Or v11 = -2000000000 Or v01 = -2000000000)
 
                             If Not v00 = -2000000000 And Not v10 = -2000000000 And Not v01 = -2000000000 Then
                                 If TryInterpolate(level, v01, v10, edgeC) Then
@@ -1680,7 +1682,9 @@ Module PlotHelpers
                                     End If
                                     curvePen.Color = cellColor
 
+                                    segmentPoints(0).X = cellX - binWidth / 2
                                     segmentPoints(0).Y = cellY - binHeight / 2
+                                    segmentPoints(1).X = cellX + binWidth / 2
                                     segmentPoints(1).Y = cellY + binHeight / 2
                                     canvas.DrawLine(curvePen, segmentPoints(0).X, segmentPoints(0).Y, segmentPoints(1).X, segmentPoints(1).Y)
 
@@ -1705,8 +1709,8 @@ Module PlotHelpers
                     Next ' column
 
                     If labelY > 0 And drawLabels Then
-                        ' Each label slot is percent \ 5. The array has 27 slots (0% to 130%), but
-                        ' only slots 0 to 20 (0% to 100%) are drawn below.
+                        ' Each label slot is percent \ 5. The array has a slot for every step up to
+                        ' maxPercent, but only slots 0 to 20 (0% to 100%) are drawn below.
                         row = percent \ 5
                         labels(row).PeakX = labelX
                         labels(row).PeakY = labelY

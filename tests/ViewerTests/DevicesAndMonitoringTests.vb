@@ -33,6 +33,21 @@ Public Class DevicesAndMonitoringTests
     End Sub
 
     <Fact>
+    Public Sub LoadCurvesPreviewLabelsTheStepsAboveThirtyPercentOverRatedLoad()
+        Dim unit As String = Path.Combine(Path.GetTempPath(), "HighTorqueUnit.rvf")
+        File.WriteAllText(unit, File.ReadAllText(ExampleUnit()).Replace("RatedHP=700", "RatedHP=300").Replace("TorqueMaxFrac=1.00", "TorqueMaxFrac=1.40"))
+        Dim main As ERCMViewer.MainForm = ERCMViewer.My.MyProject.Forms.MainForm
+        OpenInMainForm(main, unit)
+        main.tabCurves.SelectedIndex = 4 ' the load-step curves, drawn with labels in the preview
+        ERCMViewer.PlotHelpers.Kernel.ACI_CalcThumbNails(1)
+        Using print As New ERCMViewer.CurvePrintForm()
+            GetType(ERCMViewer.CurvePrintForm).GetMethod("OnFormLoad", Flags).Invoke(print, {print, EventArgs.Empty})
+        End Using
+        main.tabCurves.SelectedIndex = 0
+        File.Delete(unit)
+    End Sub
+
+    <Fact>
     Public Sub AMonitoredSuctionPressureSetByCodeIsRecalculated()
         Using form As New ERCMViewer.MainForm()
             OpenInMainForm(form, ExampleUnit())
