@@ -102,28 +102,28 @@ Partial Public Class MainForm
         ' partner controls below cannot start a second pass.
         If reentrancy Then Exit Sub
         reentrancy = True
+        Try
+            Dim ctlDevice As UnitConvert = sender
+            'note: we have to manually sync the HE to respective CE, if it's HE unit it will sync automatically
 
-        Dim ctlDevice As UnitConvert = sender
-        'note: we have to manually sync the HE to respective CE, if it's HE unit it will sync automatically
-
-        Select Case ctlDevice.Tag
-            Case 1
-                ApplyHeCylinderConversion(ctlDevice)
-            Case 2
-                ApplyHeAndCeCylinderConversion(ctlDevice)
-            Case Else
-                UpdateDeviceValue(ctlDevice)
-        End Select
-
-        ' The flag is cleared only here. An early exit added above this line would leave every
-        ' slider ignored from then on.
-        reentrancy = False
+            Select Case ctlDevice.Tag
+                Case 1
+                    ApplyHeCylinderConversion(ctlDevice)
+                Case 2
+                    ApplyHeAndCeCylinderConversion(ctlDevice)
+                Case Else
+                    UpdateDeviceValue(ctlDevice)
+            End Select
+        Finally
+            ' The flag is cleared even when the dispatch throws, so the sliders keep working.
+            reentrancy = False
+        End Try
     End Sub
     ''' <summary>
     ''' This is the same dispatch as the slider handler, run when focus leaves the control so a
     ''' typed value is also applied. It has no reentrancy guard.
     ''' </summary>
-    Private Sub OnUnitConvertChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ucPerfVarDevice1.Leave, ucPerfVarDevice3.Leave, ucPerfVarDevice6.Leave, ucPerfVarDevice7.Leave, ucPerfVarDevice4.Leave, ucPerfVarDevice9.Leave, ucPerfVarDevice8.Leave, ucPerfVarDevice2.Leave, ucPerfVarDevice5.Leave
+    Private Sub OnUnitConvertChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ucPerfVarDevice1.Leave, ucPerfVarDevice3.Leave, ucPerfVarDevice6.Leave, ucPerfVarDevice7.Leave, ucPerfVarDevice4.Leave, ucPerfVarDevice9.Leave, ucPerfVarDevice8.Leave, ucPerfVarDevice2.Leave, ucPerfVarDevice5.Leave, ucPerfVarDevice10.Leave
         Dim ctlDevice As UnitConvert = sender
         If ctlDevice.Tag = 1 Then
             ApplyHeCylinderConversion(ctlDevice)
