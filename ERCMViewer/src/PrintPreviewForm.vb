@@ -58,7 +58,7 @@ Public Class PrintPreviewForm
 				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 
 			Case 3
-				Me.lblYAxisTitle.Text = "Flow (" & PowerUnit & ")"
+				Me.lblYAxisTitle.Text = "Flow (" & FlowRateUnit & ")"
 				Me.lblXAxisTitle.Text = "Discharge Pressure (" & PressureUnit & ")"
 				Me.lblTitle.Text = "Discharge vs Flow"
 				Me.lblOptCond.Text = "Ps=" & CStr(MainForm.ucOptCond0.DisplayValue) & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
@@ -183,7 +183,7 @@ Public Class PrintPreviewForm
 			If Options.ShowMarkers Then
 				' get the override max and min value
 				sngYVal = Options.LineWidth
-				sngYVal = Options.MarkerSize
+				sngYValOverride = Options.MarkerSize
 			Else
 				Select Case iLoopResolution
 					Case 0
@@ -663,26 +663,26 @@ Public Class PrintPreviewForm
 		Else
 			ReDim bmPrint(UBound(vaUserDefineCurves))
 			Dim iLoop As Integer
-			' The last element from Split is skipped. Input ending in ";" makes that element
-			' empty. For example, "100;200;300;" splits into four items and gives three curves.
+			' The last element from Split is skipped. The input always ends in ";", so that element
+			' is empty. For example, "100;200;300;" splits into four items and gives three curves.
 			For iLoop = 0 To UBound(vaUserDefineCurves) - 1
 				'build the plot information
 				Dim value As Single
 				If MainForm.tabCurves.SelectedIndex < 2 Then
 					'suction pressure curves
-					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), Kernel.RangeInfo(1, 4)), Kernel.RangeInfo(1, 3)))
+					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), MainForm.ucOptCond1.Convert(Kernel.RangeInfo(1, 4), UnitTypeEnum.TypePressure, "psiG", PressureUnit)), MainForm.ucOptCond1.Convert(Kernel.RangeInfo(1, 3), UnitTypeEnum.TypePressure, "psiG", PressureUnit)))
 					lblOptCond.Text = "Pd=" & value & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 					MainForm.ucOptCond1.DisplayValue = value
 					' The kernel and the graph panel keep the last pressure in the list after this
 					' loop ends. ACI_CalcWholeMap must run before showPicture, or the capture
 					' shows the previous map.
-					Kernel.ACI_ChangeDischPressG(CDbl(value), Kernel.NumberOfStages, False)
+					Kernel.ACI_ChangeDischPressG(MainForm.ucOptCond1.ReturnValue, Kernel.NumberOfStages, False)
 				Else
 					'pd curves
-					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), Kernel.RangeInfo(1, 12)), Kernel.RangeInfo(1, 1)))
+					value = CSng(Math.Max(Math.Min(CSng(vaUserDefineCurves(iLoop)), MainForm.ucOptCond0.Convert(Kernel.RangeInfo(1, 2), UnitTypeEnum.TypePressure, "psiG", PressureUnit)), MainForm.ucOptCond0.Convert(Kernel.RangeInfo(1, 1), UnitTypeEnum.TypePressure, "psiG", PressureUnit)))
 					lblOptCond.Text = "Ps=" & value & " " & PressureUnit & ", Ts=" & CStr(MainForm.ucOptCond3.DisplayValue) & " " & TemperatureLabel & ", " & CStr(MainForm.ucOptCond2.DisplayValue) & " rpm"
 					MainForm.ucOptCond0.DisplayValue = value
-					Kernel.ACI_ChangeSuctPressG(CDbl(value), 1, False)
+					Kernel.ACI_ChangeSuctPressG(MainForm.ucOptCond0.ReturnValue, 1, False)
 				End If
 
 				Me.Cursor = Cursors.WaitCursor
@@ -781,12 +781,11 @@ Public Class PrintPreviewForm
 		If Trim(sVal1) <> "" Then
 			Dim iHot As Integer = Len(sVal1)
 			Dim i As Integer
-			' Every character other than a digit, ";" or a space becomes a space, and all spaces
-			' are then removed. Decimal points and minus signs are dropped, so "12.5" turns into
-			' "125".
+			' Every character other than a digit, ".", ";" or a space becomes a space, and all
+			' spaces are then removed. Minus signs are dropped, so "-5" turns into "5".
 			For i = 1 To iHot
 				sDefault = Mid(sVal1, i, 1)
-				If InStr("0123456789; ", sDefault) = 0 Then
+				If InStr("0123456789.; ", sDefault) = 0 Then
 					Mid(sVal1, i, 1) = " "
 				End If
 			Next
@@ -800,6 +799,7 @@ Public Class PrintPreviewForm
 				sVal1 = Strings.Left(sVal1, i - 1) & Mid(sVal1, i + 1)
 			Loop
 			vaUserDefineCurves = VariantType.Empty
+			If Strings.Right(sVal1, 1) <> ";" Then sVal1 = sVal1 & ";"
 			'Convert input to array
 			vaUserDefineCurves = Split(sVal1, ";", , CompareMethod.Text)
 
