@@ -173,8 +173,6 @@ Partial Public Class SensitivityCheckForm
 
             ' initialize
             OldPs = -2000000000
-            OldPd = OldPs
-            OldSpd = OldPs
 
             ' The maximum starts very low and the minimum (Mx_Load2) starts very high, so the
             ' first accepted point sets both.
