@@ -781,11 +781,11 @@ Public Class PrintPreviewForm
 		If Trim(sVal1) <> "" Then
 			Dim iHot As Integer = Len(sVal1)
 			Dim i As Integer
-			' Every character other than a digit, ".", ";" or a space becomes a space, and all
-			' spaces are then removed. Minus signs are dropped, so "-5" turns into "5".
+			' Every character other than a digit, ".", "-", ";" or a space becomes a space, and all
+			' spaces are then removed, so "-5; 12.5" is kept as "-5;12.5".
 			For i = 1 To iHot
 				sDefault = Mid(sVal1, i, 1)
-				If InStr("0123456789.; ", sDefault) = 0 Then
+				If InStr("0123456789.-; ", sDefault) = 0 Then
 					Mid(sVal1, i, 1) = " "
 				End If
 			Next
